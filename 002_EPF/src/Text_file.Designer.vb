@@ -1,0 +1,275 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class text_file
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(text_file))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btn_show = New System.Windows.Forms.Button()
+        Me.cmb_month = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.chk_delete = New System.Windows.Forms.CheckBox()
+        Me.chk_update = New System.Windows.Forms.CheckBox()
+        Me.chk_insert = New System.Windows.Forms.CheckBox()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.SteelBlue
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.Button4)
+        Me.Panel1.Controls.Add(Me.Button3)
+        Me.Panel1.Controls.Add(Me.Button2)
+        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.btn_show)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel1.Location = New System.Drawing.Point(0, 132)
+        Me.Panel1.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(393, 129)
+        Me.Panel1.TabIndex = 22
+        '
+        'Button3
+        '
+        Me.Button3.BackColor = System.Drawing.Color.Transparent
+        Me.Button3.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.Button3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button3.ImageList = Me.ImageList1
+        Me.Button3.Location = New System.Drawing.Point(196, 12)
+        Me.Button3.Margin = New System.Windows.Forms.Padding(4)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(109, 35)
+        Me.Button3.TabIndex = 51
+        Me.Button3.Text = "Gen. Leave File"
+        Me.Button3.UseVisualStyleBackColor = False
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList1.Images.SetKeyName(0, "exit.png")
+        Me.ImageList1.Images.SetKeyName(1, "report.png")
+        '
+        'Button2
+        '
+        Me.Button2.BackColor = System.Drawing.Color.Transparent
+        Me.Button2.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.Button2.ImageKey = "exit.png"
+        Me.Button2.Location = New System.Drawing.Point(75, 88)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(230, 35)
+        Me.Button2.TabIndex = 50
+        Me.Button2.Text = "E&xit"
+        Me.Button2.UseVisualStyleBackColor = False
+        '
+        'Button1
+        '
+        Me.Button1.BackColor = System.Drawing.Color.Transparent
+        Me.Button1.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button1.ImageList = Me.ImageList1
+        Me.Button1.Location = New System.Drawing.Point(196, 49)
+        Me.Button1.Margin = New System.Windows.Forms.Padding(4)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(109, 35)
+        Me.Button1.TabIndex = 28
+        Me.Button1.Text = "Browse Folder"
+        Me.Button1.UseVisualStyleBackColor = False
+        '
+        'btn_show
+        '
+        Me.btn_show.BackColor = System.Drawing.Color.Transparent
+        Me.btn_show.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.btn_show.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btn_show.ImageList = Me.ImageList1
+        Me.btn_show.Location = New System.Drawing.Point(75, 12)
+        Me.btn_show.Margin = New System.Windows.Forms.Padding(4)
+        Me.btn_show.Name = "btn_show"
+        Me.btn_show.Size = New System.Drawing.Size(119, 35)
+        Me.btn_show.TabIndex = 6
+        Me.btn_show.Text = "GEN. &Text File"
+        Me.btn_show.UseVisualStyleBackColor = False
+        '
+        'cmb_month
+        '
+        Me.cmb_month.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_month.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmb_month.FormattingEnabled = True
+        Me.cmb_month.Items.AddRange(New Object() {"--Select Any--", "January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"})
+        Me.cmb_month.Location = New System.Drawing.Point(150, 89)
+        Me.cmb_month.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmb_month.Name = "cmb_month"
+        Me.cmb_month.Size = New System.Drawing.Size(130, 23)
+        Me.cmb_month.TabIndex = 21
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(98, 92)
+        Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(43, 15)
+        Me.Label2.TabIndex = 24
+        Me.Label2.Text = "Month"
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.SteelBlue
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.Label37)
+        Me.Panel2.Controls.Add(Me.GroupBox2)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(393, 45)
+        Me.Panel2.TabIndex = 86
+        '
+        'Label37
+        '
+        Me.Label37.AutoSize = True
+        Me.Label37.BackColor = System.Drawing.Color.Transparent
+        Me.Label37.Font = New System.Drawing.Font("Cambria", 21.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label37.ForeColor = System.Drawing.Color.FromArgb(CType(CType(65, Byte), Integer), CType(CType(33, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label37.Location = New System.Drawing.Point(4, 3)
+        Me.Label37.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Size = New System.Drawing.Size(126, 34)
+        Me.Label37.TabIndex = 81
+        Me.Label37.Text = "Text File"
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.BackColor = System.Drawing.Color.SteelBlue
+        Me.GroupBox2.Controls.Add(Me.chk_delete)
+        Me.GroupBox2.Controls.Add(Me.chk_update)
+        Me.GroupBox2.Controls.Add(Me.chk_insert)
+        Me.GroupBox2.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox2.Location = New System.Drawing.Point(533, 22)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(9, 9)
+        Me.GroupBox2.TabIndex = 5
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Authentication"
+        Me.GroupBox2.Visible = False
+        '
+        'chk_delete
+        '
+        Me.chk_delete.AutoSize = True
+        Me.chk_delete.Location = New System.Drawing.Point(79, 20)
+        Me.chk_delete.Name = "chk_delete"
+        Me.chk_delete.Size = New System.Drawing.Size(68, 20)
+        Me.chk_delete.TabIndex = 7
+        Me.chk_delete.Text = "Delete"
+        Me.chk_delete.UseVisualStyleBackColor = True
+        '
+        'chk_update
+        '
+        Me.chk_update.AutoSize = True
+        Me.chk_update.Location = New System.Drawing.Point(157, 20)
+        Me.chk_update.Name = "chk_update"
+        Me.chk_update.Size = New System.Drawing.Size(72, 20)
+        Me.chk_update.TabIndex = 8
+        Me.chk_update.Text = "Update"
+        Me.chk_update.UseVisualStyleBackColor = True
+        '
+        'chk_insert
+        '
+        Me.chk_insert.AutoSize = True
+        Me.chk_insert.Location = New System.Drawing.Point(11, 20)
+        Me.chk_insert.Name = "chk_insert"
+        Me.chk_insert.Size = New System.Drawing.Size(62, 20)
+        Me.chk_insert.TabIndex = 6
+        Me.chk_insert.Text = "Insert"
+        Me.chk_insert.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.BackColor = System.Drawing.Color.Transparent
+        Me.Button4.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.Button4.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button4.ImageList = Me.ImageList1
+        Me.Button4.Location = New System.Drawing.Point(75, 49)
+        Me.Button4.Margin = New System.Windows.Forms.Padding(4)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(119, 35)
+        Me.Button4.TabIndex = 52
+        Me.Button4.Text = "Gen. Arrear File"
+        Me.Button4.UseVisualStyleBackColor = False
+        '
+        'text_file
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.AutoSize = True
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(393, 261)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.cmb_month)
+        Me.Controls.Add(Me.Label2)
+        Me.Font = New System.Drawing.Font("Calibri", 9.75!)
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "text_file"
+        Me.ShowIcon = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Generate Text File"
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btn_show As System.Windows.Forms.Button
+    Friend WithEvents cmb_month As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_delete As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_update As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_insert As System.Windows.Forms.CheckBox
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+End Class
