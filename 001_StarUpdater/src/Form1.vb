@@ -75,7 +75,7 @@ Public Class Form1
 
     Public Function connection_online() As Boolean
         Try
-            conn = New MySqlConnection("server=203.0.113.10;user id=<user>;password=<password>;database=<database>;pooling=false;")
+            conn = New MySqlConnection("server=" & My.Settings.Server & ";user id=" & My.Settings.UserId & ";password=" & My.Settings.Password & ";database=" & My.Settings.Database & ";pooling=false;")
 
             If conn.State = ConnectionState.Closed Then
                 conn.Open()

@@ -37,6 +37,41 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property Server() As String
+            Get
+                Return CType(Me("Server"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("epf")> _
+        Public ReadOnly Property UserId() As String
+            Get
+                Return CType(Me("UserId"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("epf")> _
+        Public ReadOnly Property Password() As String
+            Get
+                Return CType(Me("Password"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("updates")> _
+        Public ReadOnly Property Database() As String
+            Get
+                Return CType(Me("Database"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
