@@ -6,13 +6,23 @@ Imports Ionic.Zip
 Partial Public Class MDIParent1
     Inherits System.Windows.Forms.Form
 
-    Private Sub RestoreToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RestoreToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s5.Click
         RESTOREVAR = "File"
         restore.MdiParent = Me
         restore.Show()
     End Sub
 
-    Private Sub ChallanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s4.Click
+        backup.MdiParent = Me
+        backup.Show()
+    End Sub
+
+    Private Sub UnlockApplicationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s6.Click
+        Unlock.MdiParent = Me
+        Unlock.Show()
+    End Sub
+
+    Private Sub ChallanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r1.Click
         close_from()
         ' Employer_Report serves several reports. REPORTVAR, set first, is the only thing here
         ' that tells them apart.
@@ -23,18 +33,18 @@ Partial Public Class MDIParent1
         Employer_Report.Show()
     End Sub
 
-    Private Sub EmployerDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EmployerDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m1.Click
         firm_detail.MdiParent = Me
         firm_detail.Show()
     End Sub
 
-    Private Sub EmployeeDetailToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EmployeeDetailToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m2.Click
         STATUSVAR = ""
         employee_detail.MdiParent = Me
         employee_detail.Show()
     End Sub
 
-    Private Sub GenTextReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GenTextReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles f1.Click
         ' The feature is blocked while DEMO_Name is "DEMO".
         If DEMO_Name = "DEMO" Then
             MsgBox("Please Purchase Full Version to Access This Feature", MsgBoxStyle.Critical)
@@ -45,7 +55,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s7.Click
         If check_internet_connection() = False Then
             MsgBox("Please Connect To Internet First", MsgBoxStyle.Critical)
         Else
@@ -57,7 +67,7 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
 
@@ -69,7 +79,7 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub Form7ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form7ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form7ToolStripMenuItem.Click
         close_from()
         REPORTVAR = "ESI_Form_7"
         Employee_Report.MdiParent = Me
@@ -78,7 +88,7 @@ Partial Public Class MDIParent1
         Employee_Report.Show()
     End Sub
 
-    Private Sub EPFRegistorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EPFRegistorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep1.Click
         close_from()
         REPORTVAR = "EPF_Register"
         Employee_Report.MdiParent = Me
@@ -91,19 +101,19 @@ Partial Public Class MDIParent1
         Employee_Report.Show()
     End Sub
 
-    Private Sub ToolStripStatusLabel1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripStatusLabel1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
         STATUSVAR = "Employer"
         select_employer.MdiParent = Me
         select_employer.Show()
     End Sub
 
-    Private Sub txt_employer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_employer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_employer.Click
         STATUSVAR = "Employer"
         select_employer.MdiParent = Me
         select_employer.Show()
     End Sub
 
-    Private Sub Employee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Employee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Employee.Click
         ' An employee can be picked only after an employer. An empty or blank employer label
         ' redirects to the employer picker instead.
         If Trim(txt_employer.Text) = "" Then
@@ -118,7 +128,7 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub txt_employee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_employee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_employee.Click
         If Trim(txt_employer.Text) = "" Then
             STATUSVAR = "Employer"
             select_employer.MdiParent = Me
@@ -134,16 +144,26 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub StatusMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StatusMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m3.Click
         status_master.MdiParent = Me
         status_master.Show()
+    End Sub
+
+    Private Sub DesignationMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m5.Click
+        designation_master.MdiParent = Me
+        designation_master.Show()
+    End Sub
+
+    Private Sub DepartmentMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m6.Click
+        Department_master.MdiParent = Me
+        Department_master.Show()
     End Sub
 
     Private Sub ImportFromExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
 
-    Private Sub BonusReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BonusReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r3.Click
         close_from()
         REPORTVAR = "Bonus_Report_RPT"
         Employee_Report_bonus.MdiParent = Me
@@ -152,7 +172,7 @@ Partial Public Class MDIParent1
         Employee_Report_bonus.Show()
     End Sub
 
-    Private Sub GratuityReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GratuityReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r4.Click
         REPORTVAR = "Gratuity_Report"
         ' ShowDialog is modal, so this handler waits until the dialog closes.
         all_employee.ShowDialog()
@@ -162,12 +182,12 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub ContactUsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ContactUsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s8.Click
         AboutBox1.MdiParent = Me
         AboutBox1.Show()
     End Sub
 
-    Private Sub DeductionReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeductionReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r6.Click
         close_from()
         REPORTVAR = "Deduc_Report"
         Employee_Report.MdiParent = Me
@@ -176,7 +196,7 @@ Partial Public Class MDIParent1
         Employee_Report.Show()
     End Sub
 
-    Private Sub UploadECRFileToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UploadECRFileToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles f2.Click
         If DEMO_Name = "DEMO" Then
             MsgBox("Please Purchase Full Version to Access This Feature", MsgBoxStyle.Critical)
         Else
@@ -187,7 +207,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub TDSReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TDSReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r7.Click
         close_from()
         REPORTVAR = "TDS_Summ"
         Employee_Report.MdiParent = Me
@@ -205,13 +225,13 @@ Partial Public Class MDIParent1
         Employee_Report.Show()
     End Sub
 
-    Private Sub Form6AToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form6AToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep4.Click
         close_from()
         REPORTVAR = "Form_6A"
         all_employee.ShowDialog()
     End Sub
 
-    Private Sub LoanSummaryReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoanSummaryReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r8.Click
         close_from()
         REPORTVAR = "Loan_Report"
         Employee_Report_loan.MdiParent = Me
@@ -220,24 +240,24 @@ Partial Public Class MDIParent1
         Employee_Report_loan.Show()
     End Sub
 
-    Private Sub Form3AToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form3AToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep2.Click
         close_from()
         REPORTVAR = "Form_3A"
         all_employee.ShowDialog()
     End Sub
-    Private Sub txt_year_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_year_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_year.Click
 
         REPORTVAR = "Select_year"
         select_year.ShowDialog()
 
 
     End Sub
-    Private Sub SystemSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SystemSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s3.Click
         system_setup.MdiParent = Me
         system_setup.Show()
     End Sub
 
-    Private Sub Form10ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form10ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep5.Click
         close_from()
         REPORTVAR = "Form_10"
         Employee_Report_from.MdiParent = Me
@@ -248,7 +268,7 @@ Partial Public Class MDIParent1
         Employee_Report_from.Show()
     End Sub
 
-    Private Sub Form5ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form5ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep3.Click
 
         close_from()
         REPORTVAR = "Form_5"
@@ -260,11 +280,16 @@ Partial Public Class MDIParent1
         Employee_Report_from.Show()
     End Sub
 
-    Private Sub ExpenseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExpenseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles e3.Click
 
         expense_register_new.MdiParent = Me
         expense_register_new.Show()
 
+    End Sub
+
+    Private Sub SalaryGenerationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles e1.Click
+        Salary_generation.MdiParent = Me
+        Salary_generation.Show()
     End Sub
     ''' <summary>
     ''' Closing these forms disposes their default instances, so the next access gets a fresh form.
@@ -282,7 +307,7 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub PAYSLIPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PAYSLIPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r2.Click
         close_from()
         REPORTVAR = "Pay_Slip"
         Employee_Report.MdiParent = Me
@@ -296,7 +321,7 @@ Partial Public Class MDIParent1
         Employee_Report.Show()
     End Sub
 
-    Private Sub EmployeeListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EmployeeListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rj1.Click
         close_from()
         REPORTVAR = "Emp_List"
         Employee_Report_left_join.MdiParent = Me

@@ -457,8 +457,8 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ImportEmployeeMasterToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ImportEmployeeMasterToolStripMenuItem1.Click
-        import_employee_master.MdiParent = Me
-        import_employee_master.Show()
+        import_employee_master1.MdiParent = Me
+        import_employee_master1.Show()
 
     End Sub
 

@@ -85,5 +85,64 @@ Partial Public Class MDIParent1
     Private rel As String
     Private date_of_birth As String
     Dim scma_tmp As String
+    Dim File As String
+    Dim fol As String
+    Dim ftp_path As String = My.Settings.FtpPath
+    Dim ftp_path_main As String = My.Settings.FtpPathMain
+    Dim ftp_username As String = My.Settings.FtpUser
+    Dim ftp_password As String = My.Settings.FtpPassword
+
+    Private Sub MDIParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If connect_database.ShowDialog() <> DialogResult.OK OrElse login.ShowDialog() <> DialogResult.OK Then
+            Me.Close()
+            Exit Sub
+        End If
+        ' The licence recorded by unlock_with_year for this machine; without one the program runs as DEMO.
+        ShowDriveInfo()
+        Licensed_To = "DEMO"
+        DEMO_Name = "DEMO"
+        SYS_VerDet = "Full Version"
+        If connection_unlock() Then
+            cmd = New MySqlCommand("select name, to_date, verdet from unlock_soft where drive_serial=@drive_serial order by from_date desc", conn)
+            cmd.Parameters.AddWithValue("@drive_serial", HD_Serial)
+            reader = cmd.ExecuteReader
+            If reader.Read Then
+                Licensed_To = reader("name").ToString
+                DEMO_Name = Licensed_To
+                d2.Value = Convert.ToDateTime(Decrypt(reader("to_date").ToString))
+                SYS_VerDet = Decrypt(reader("verdet").ToString)
+            End If
+            reader.Close()
+            conn.Close()
+        End If
+        version_detail_disable_menu()
+        txt_date.Text = Format(Now, "dd/MMM/yyyy")
+        tool_strip_from.MdiParent = Me
+        tool_strip_from.Show()
+        select_year.MdiParent = Me
+        select_year.Show()
+    End Sub
+
+    Private Sub MDIParent1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If connect_database.DialogResult = DialogResult.OK AndAlso login.DialogResult = DialogResult.OK Then
+            If MsgBox("Do You Want To Exit ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
+                e.Cancel = True
+                Exit Sub
+            End If
+        End If
+        conn.Close()
+    End Sub
+
+    Private Sub MDIParent1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        txt_date.Text = Format(Now, "dd/MMM/yyyy")
+    End Sub
+
+    Private Sub MDIParent1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyData = Keys.Escape AndAlso Me.ActiveMdiChild IsNot Nothing Then
+            Me.ActiveMdiChild.Close()
+        ElseIf e.KeyData = (Keys.X Or Keys.Alt) Then
+            Me.Close()
+        End If
+    End Sub
 
 End Class

@@ -18,6 +18,7 @@ Public BAKVAR As String
 Public FORMVAR As String
 Public HD_Serial As String
 Public DEMO_Name As String
+Public Licensed_To As String
 Public COMP_N As String
 Public STATUSVAR As String
 Public BAKCONNSTRING As String
@@ -336,7 +337,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
     End Function
     Public Function connection_online() As Boolean
         Try
-            conn = New MySqlConnection("server=203.0.113.10;user id=licence_user;password=YOUR_DB_PASSWORD;database=licence_db;pooling=false;")
+            conn = New MySqlConnection(My.Settings.OnlineServer & ";user id=licence_user;password=YOUR_DB_PASSWORD;database=licence_db;pooling=false;")
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If

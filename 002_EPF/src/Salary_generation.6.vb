@@ -348,7 +348,7 @@ Partial Public Class Salary_generation
 
     End Sub
 
-    Private Sub chk_Cut_ESI_on_Arrear_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chk_Cut_ESI_on_Arrear_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_Cut_ESI_on_Arrear.CheckedChanged
         cal()
 
     End Sub
@@ -357,7 +357,7 @@ Partial Public Class Salary_generation
 
     End Sub
 
-    Private Sub txt_lic_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_lic_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_lic.TextChanged
         If check <> "Basic" Then
 
             ' days_against_basic is set to -1 before the btn_status check, so it changes even when

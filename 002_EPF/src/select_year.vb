@@ -122,7 +122,7 @@ Public Class select_year
             ' MDIParent1, not this form.
             Me.Close()
             Try
-                Dim d As Date = Convert.ToDateTime(MDIParent1.d2)
+                Dim d As Date = Convert.ToDateTime(MDIParent1.d2.Value)
                 ' Val reads only the leading digits, so "2024-2025" gives 2024. Unlock opens only
                 ' when the year of d2 equals the session's starting year.
                 If d.Year = Val(MDIParent1.txt_year.Text) Then

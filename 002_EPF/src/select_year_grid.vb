@@ -96,9 +96,8 @@ Public Class select_year_grid
             select_employer.Show()
             Me.Close()
             Try
-                Dim curDate As Date = Convert.ToDateTime(MDIParent1.d2)
-                ' Unlock is shown only when d2 falls in the selected year. A d2 that cannot be
-                ' parsed leaves it hidden.
+                Dim curDate As Date = Convert.ToDateTime(MDIParent1.d2.Value)
+                ' Unlock is shown only when d2 falls in the selected year.
                 If curDate.Year = Val(MDIParent1.txt_year.Text) Then
                     Unlock.MdiParent = MDIParent1
                     Unlock.Show()
@@ -398,7 +397,7 @@ Public Class select_year_grid
         Me.Close()
 
         Try
-            Dim curDate As Date = Convert.ToDateTime(MDIParent1.d2)
+            Dim curDate As Date = Convert.ToDateTime(MDIParent1.d2.Value)
             If curDate.Year = Val(MDIParent1.txt_year.Text) Then
                 Unlock.MdiParent = MDIParent1
                 Unlock.Show()

@@ -34,7 +34,7 @@ Module Module1
 
     Public Function connection_online() As Boolean
         Try
-            conn = New MySqlConnection("server=203.0.113.10;user id=appdata;" & _
+            conn = New MySqlConnection("server=" & My.Settings.OnlineServer & ";user id=appdata;" & _
             "password=YOUR_PASSWORD;database=appdata;pooling=false;")
             If conn.State = ConnectionState.Closed Then
                 conn.Open()

@@ -43,5 +43,28 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property OnlineServer() As String
+            Get
+                Return CType(Me("OnlineServer"), String)
+            End Get
+        End Property
     End Class
+End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
+        Friend ReadOnly Property Settings() As Global.dorvarix.My.MySettings
+            Get
+                Return Global.dorvarix.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

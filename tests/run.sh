@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Builds everything and runs all tests: starts MariaDB (as root) and Xvfb when they are not running.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export LANG=C.UTF-8 MONO_IOMAP=all Temp=/tmp
+if [ "$(id -u)" = 0 ]; then
+  printf '[mysqld]\nlower_case_table_names=1\n' > /etc/mysql/mariadb.conf.d/99-epf.cnf
+  mysqladmin ping >/dev/null 2>&1 || service mariadb start >/dev/null
+  [ "$(mysql -N -e 'select @@lower_case_table_names')" = 1 ] || service mariadb restart >/dev/null
+  mysql -e "CREATE USER IF NOT EXISTS 'epf'@'localhost' IDENTIFIED BY 'epf'; CREATE USER IF NOT EXISTS 'epf'@'127.0.0.1' IDENTIFIED BY 'epf';
+            GRANT ALL ON *.* TO 'epf'@'localhost' WITH GRANT OPTION; GRANT ALL ON *.* TO 'epf'@'127.0.0.1' WITH GRANT OPTION;"
+fi
+if [ -z "${DISPLAY:-}" ]; then
+  export DISPLAY=:99
+  pgrep -f "Xvfb :99" >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
+fi
+dotnet build Program.sln -nologo -v q
+dotnet test tests/Program.Tests.vbproj --no-build -nologo 2>&1 | tee /tmp/epf-test.log
+# the plain closing line: N passed, N failed
+grep -E "^(Passed|Failed)!" /tmp/epf-test.log | sed -E 's/.*Failed: +([0-9]+), Passed: +([0-9]+).*/\2 passed, \1 failed/'
