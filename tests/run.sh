@@ -4,9 +4,9 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export LANG=C.UTF-8 MONO_IOMAP=all Temp=/tmp
 if [ "$(id -u)" = 0 ]; then
-  printf '[mysqld]\nlower_case_table_names=1\n' > /etc/mysql/mariadb.conf.d/99-epf.cnf
+  printf '[mysqld]\nlower_case_table_names=1\nsql_mode=NO_ENGINE_SUBSTITUTION\n' > /etc/mysql/mariadb.conf.d/99-epf.cnf
   mysqladmin ping >/dev/null 2>&1 || service mariadb start >/dev/null
-  [ "$(mysql -N -e 'select @@lower_case_table_names')" = 1 ] || service mariadb restart >/dev/null
+  [ "$(mysql -N -e 'select @@lower_case_table_names, @@sql_mode')" = "1	NO_ENGINE_SUBSTITUTION" ] || service mariadb restart >/dev/null
   mysql -e "CREATE USER IF NOT EXISTS 'epf'@'localhost' IDENTIFIED BY 'epf'; CREATE USER IF NOT EXISTS 'epf'@'127.0.0.1' IDENTIFIED BY 'epf';
             GRANT ALL ON *.* TO 'epf'@'localhost' WITH GRANT OPTION; GRANT ALL ON *.* TO 'epf'@'127.0.0.1' WITH GRANT OPTION;"
 fi

@@ -44,13 +44,15 @@ Partial Public Class Salary_generation
     Sub cell_click()
         ' A fresh DataSet is made before each Fill into "sal". Filling an existing table would add
         ' rows to the earlier result, and the Rows(0) reads would then see stale data.
+        ' btn_status is cleared before clr, whose TextChanged events would otherwise recalculate
+        ' and replace ds with the allowance table while an add or edit is still open.
+        btn_status = ""
         ds = New DataSet
         ds.Clear()
         clr()
         dtg_allow.Enabled = True
         dtg_deduc.Enabled = True
         incre = 0
-        btn_status = ""
         cmd = New MySqlCommand("select * from sal_gen where emp_id=@emp_id and mon=@mon", conn)
         cmd.Parameters.AddWithValue("@emp_id", txt_emp_id.Text)
         cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)

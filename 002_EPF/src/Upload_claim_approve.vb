@@ -179,6 +179,32 @@ Public Class Upload_claim_approve
         pbar.Value = e.progress
     End Sub
 
+    ' Set when the portal's login form has been sent, until the next page shows the outcome.
+    Dim login_sent As Boolean = False
+
+    ''' <summary>
+    ''' Runs once a page has loaded. The portal's login page gets the user name and password above
+    ''' and is sent; when it comes back instead of the next page the login was refused, and Login
+    ''' starts over. Signed in, the form grows to show the portal, where the claims are handled. The
+    ''' UAN list page turns on the Download link.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+        Label6.Text = WebBrowser1.LocationURL
+        Select Case WebBrowser1.LocationURL
+            Case "about:blank"
+                login_sent = False
+            Case "https://employerclaims.epfoservices.in/"
+                login_sent = Not login_sent AndAlso portal_login(GetCurrentWebForm(), Trim(TextBox1.Text), Trim(TextBox2.Text))
+            Case "https://employerclaims.epfoservices.in/uan_listing.php"
+                LinkLabel1.Visible = True
+            Case Else
+                If login_sent Then
+                    login_sent = False
+                    Me.Size = New Size(1100, 700)
+                End If
+        End Select
+    End Sub
+
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then

@@ -216,6 +216,34 @@ Public Class Upload_ecr
         pbar.Value = e.progress
     End Sub
 
+    ' Set when the portal's login form has been sent, until the next page shows the outcome.
+    Dim login_sent As Boolean = False
+
+    ''' <summary>
+    ''' Runs once a page has loaded. The portal's login page gets the user name and password above
+    ''' and is sent; when it comes back instead of the next page the login was refused, and Login
+    ''' starts over. Signed in, the browser goes on to the ECR upload page, which turns on the
+    ''' browse panel, Upload and Logout.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent) Handles WebBrowser1.DocumentComplete
+        Label6.Text = WebBrowser1.LocationURL
+        Select Case WebBrowser1.LocationURL
+            Case "about:blank"
+                login_sent = False
+            Case "http://esewa.epfoservices.in/"
+                login_sent = Not login_sent AndAlso portal_login(GetCurrentWebForm(), Trim(TextBox1.Text), Trim(TextBox2.Text))
+            Case "http://esewa.epfoservices.in/upload_ecr_latest.php"
+                Panel2.Visible = True
+                btn_show.Text = "Upload"
+                btn_logout.Visible = True
+            Case Else
+                If login_sent Then
+                    login_sent = False
+                    WebBrowser1.Navigate("http://esewa.epfoservices.in/upload_ecr_latest.php")
+                End If
+        End Select
+    End Sub
+
     Private Sub cmb_from_month_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_from_month.SelectedIndexChanged
         Dim year() As String = MDIParent1.txt_year.Text.Split("-")
         If cmb_from_month.SelectedIndex > 3 And cmb_from_month.SelectedIndex <= 12 Then

@@ -1,7 +1,6 @@
 Imports MySql.Data.MySqlClient
 Imports System.Net
 Imports System.IO
-Imports System.String
 Imports OpenQA
 Imports OpenQA.Selenium
 Imports OpenQA.Selenium.Firefox
@@ -274,6 +273,19 @@ Partial Public Class Upload_ecr_n
     Private Sub WebBrowser1_ProgressChange(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles WebBrowser1.ProgressChange
         pbar.Maximum = e.progressMax
         pbar.Value = e.progress
+    End Sub
+
+    ''' <summary>
+    ''' Runs once a page has loaded: shows its address, and the ECR upload page turns on the browse
+    ''' panel, Upload and Logout. Signing in is done in Chrome (OnNavigated), not in this browser.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+        Label6.Text = WebBrowser1.LocationURL
+        If WebBrowser1.LocationURL = "http://esewa.epfoservices.in/upload_ecr_latest.php" Then
+            Panel2.Visible = True
+            btn_show.Text = "Upload"
+            btn_logout.Visible = True
+        End If
     End Sub
 
     Private Sub cmb_from_month_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_from_month.SelectedIndexChanged

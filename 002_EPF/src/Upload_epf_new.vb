@@ -232,6 +232,31 @@ Public Class Upload_epf_new
         pbar.Value = e.progress
     End Sub
 
+    ' Set when the portal's login form has been sent, until the next page shows the outcome.
+    Dim login_sent As Boolean = False
+
+    ''' <summary>
+    ''' Runs once a page has loaded. The portal's login page gets the user name and password above
+    ''' and is sent; when it comes back instead of the next page the login was refused, and Login
+    ''' starts over. Signed in, the form grows to show the portal, where the file is uploaded, until
+    ''' Logout.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+        Label6.Text = WebBrowser1.LocationURL
+        Select Case WebBrowser1.LocationURL
+            Case "about:blank"
+                login_sent = False
+            Case "http://esewa.epfoservices.in/"
+                login_sent = Not login_sent AndAlso portal_login(GetCurrentWebForm(), Trim(TextBox1.Text), Trim(TextBox2.Text))
+            Case Else
+                If login_sent Then
+                    login_sent = False
+                    btn_logout.Visible = True
+                    Me.Size = New System.Drawing.Size(1100, 700)
+                End If
+        End Select
+    End Sub
+
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If (REPORTVAR = "employee's_uan_no") Then
             If (WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php") Then

@@ -257,6 +257,41 @@ Partial Public Class Upload_kyc
         pbar.Value = e.progress
     End Sub
 
+    ' Set when the portal's login form has been sent, until the next page shows the outcome.
+    Dim login_sent As Boolean = False
+
+    ''' <summary>
+    ''' Runs once a page has loaded. The portal's login page gets the user name and password above
+    ''' and is sent; when it comes back instead of the next page the login was refused, and Login
+    ''' starts over. Signed in, the browser goes on to the page this mode works on, which turns on
+    ''' its buttons: the browse panel and Upload for KYC, the Download link for the UAN list.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+        Label6.Text = WebBrowser1.LocationURL
+        Select Case WebBrowser1.LocationURL
+            Case "about:blank"
+                login_sent = False
+            Case "https://employerclaims.epfoservices.in/"
+                login_sent = Not login_sent AndAlso portal_login(GetCurrentWebForm(), Trim(TextBox1.Text), Trim(TextBox2.Text))
+            Case "https://employerclaims.epfoservices.in/upload_kyc_text_file.php"
+                Panel2.Visible = True
+                btn_show.Text = "Upload"
+                btn_logout.Visible = True
+            Case "https://employerclaims.epfoservices.in/uan_listing.php"
+                LinkLabel1.Visible = True
+                btn_logout.Visible = True
+            Case Else
+                If login_sent Then
+                    login_sent = False
+                    If REPORTVAR = "Upload_kyc" Then
+                        WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php")
+                    ElseIf REPORTVAR = "employee's_uan_no" Then
+                        WebBrowser1.Navigate("https://employerclaims.epfoservices.in/uan_listing.php")
+                    End If
+                End If
+        End Select
+    End Sub
+
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then

@@ -249,7 +249,7 @@ Public Class all_employee
             a.ShowDialog()
         ElseIf REPORTVAR = "Pay_Slip" Then
 
-            Dim a As New grid_pay_slip
+            Dim a As New grid_pay_slip_comb
             a.ShowDialog()
         ElseIf REPORTVAR = "Compu" Then
 

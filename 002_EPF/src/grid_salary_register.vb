@@ -164,10 +164,13 @@ Public Class grid_salary_register
             dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(col).Value = Math.Round(sum_colwise, 2)
         Next
         dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(1).Value = "TOTAL"
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle.BackColor = Color.Black
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle.SelectionBackColor = Color.Black
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle.ForeColor = Color.White
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle.SelectionForeColor = Color.White
+        ' A style of its own: under Mono the added rows share one DefaultCellStyle.
+        Dim total_style As New DataGridViewCellStyle
+        total_style.BackColor = Color.Black
+        total_style.SelectionBackColor = Color.Black
+        total_style.ForeColor = Color.White
+        total_style.SelectionForeColor = Color.White
+        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle = total_style
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

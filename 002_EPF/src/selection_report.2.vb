@@ -119,7 +119,7 @@ Partial Public Class selection_report
             Case "CompositeForm"
                 CompositeForm(cr)
             Case "Salar_Report_Mansa"
-                Salar_Report_Mansa(cr)
+                Salar_Report_Lanteria(cr)
             Case "ESI_Detail"
                 ESI_Detail(cr)
             Case "ESI_Detail_Inspection"

@@ -2,7 +2,6 @@ Imports MySql.Data.MySqlClient
 Imports MySql.Data
 Imports WebDriverBackedSelenium
 Imports Selenium
-Imports OpenQA.Selenium
 Imports OpenQA.Selenium.Firefox
 Imports System.Windows.Forms
 Imports mshtml

@@ -26,6 +26,13 @@ Partial Public Class upload_fund_transfer
     End Sub
 
     ''' <summary>
+    ''' Runs once a page has loaded. The page fills the window and the member works it by hand, so
+    ''' nothing is filled in here.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentComplete(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+    End Sub
+
+    ''' <summary>
     ''' Returns the first form of the current page, or Nothing when there is no page, no form, or
     ''' the read fails.
     ''' </summary>
