@@ -2,7 +2,7 @@
 # Builds everything and runs all tests: starts MariaDB (as root) and Xvfb when they are not running.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export LANG=C.UTF-8 MONO_IOMAP=all Temp=/tmp
+export LANG=en_GB.UTF-8 MONO_IOMAP=all Temp=/tmp
 if [ "$(id -u)" = 0 ]; then
   printf '[mysqld]\nlower_case_table_names=1\nsql_mode=NO_ENGINE_SUBSTITUTION\n' > /etc/mysql/mariadb.conf.d/99-epf.cnf
   mysqladmin ping >/dev/null 2>&1 || service mariadb start >/dev/null

@@ -38,8 +38,12 @@ Public Class select_employer
         adp.SelectCommand = cmd
         adp.Fill(ds, "data")
         conn.Close()
+        Dim open_db As Boolean = False
         For i As Integer = 0 To ds.Tables("data").Rows.Count - 1
             Dim db As String = ds.Tables("data").Rows(i)(0)
+            If db = CURRENT_DATABASE Then
+                open_db = True
+            End If
             If db.IndexOf(Trim(MDIParent1.txt_year.Text).Replace("-", "_")) <> -1 Then
                 Try
                     connection_for_session(db)
@@ -54,8 +58,13 @@ Public Class select_employer
                 conn.Close()
             End If
         Next
-        ' conn goes back to the company already open, if any, for the forms still using it.
-        connection()
+        ' conn goes back to the company already open, for the forms still using it. A company whose
+        ' database is gone (deleted in firm_detail) is no longer open.
+        If open_db Then
+            connection()
+        Else
+            CURRENT_DATABASE = ""
+        End If
         dis_header(dtg_emp)
     End Sub
 

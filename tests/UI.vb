@@ -1,0 +1,54 @@
+Imports System.Reflection
+
+' Drives the real forms as a user would: fills a dialog when it shows, and answers the message boxes
+' (their texts are kept in Messages so that a test can read what the program said).
+Public Module UI
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.Yes
+    Private ReadOnly pending As New List(Of KeyValuePair(Of Form, Action))
+    Private timer As Timer
+
+    ' Runs action once, the first time form is visible (e.g. inside its ShowDialog).
+    Public Sub WhenShown(ByVal form As Form, ByVal action As Action)
+        pending.Add(New KeyValuePair(Of Form, Action)(form, action))
+        Hook()
+    End Sub
+
+    ' A WinForms timer also ticks inside the modal loops of ShowDialog and MsgBox.
+    Public Sub Hook()
+        If timer Is Nothing Then
+            timer = New Timer With {.Interval = 50}
+            AddHandler timer.Tick, AddressOf OnIdle
+            timer.Start()
+        End If
+    End Sub
+
+    Public Sub Pump(Optional ByVal times As Integer = 20)
+        Hook()
+        For i As Integer = 1 To times
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+            OnIdle(Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
+    Private Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs)
+        For Each p In pending.ToArray()
+            If p.Key.Visible Then
+                pending.Remove(p)
+                p.Key.BeginInvoke(p.Value)
+            End If
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Messages.Add(CStr(text.GetValue(f)).Trim())
+                f.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    Public Function LastMessage() As String
+        Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
+    End Function
+End Module
