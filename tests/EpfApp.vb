@@ -42,4 +42,38 @@ Friend Module EpfApp
         End If
         Return Forms.MDIParent1
     End Function
+
+    ' Creates an employer for the year through Employer Detail, then picks it in select_employer as a
+    ' user does; returns its database (CURRENT_DATABASE).
+    Public Function NewCompany(ByVal name As String, Optional ByVal year As String = "2024-2025") As String
+        Dim main = EpfApp.Main()
+        main.txt_year.Text = year
+        Dim f = Forms.firm_detail
+        f.MdiParent = main
+        f.Show()
+        Pump()
+        f.btn_add.PerformClick()
+        f.txt_c_name.Text = name
+        f.txt_from.Text = "01/04/" & year.Split("-")(0)
+        f.txt_to.Text = "31/03/" & year.Split("-")(1)
+        f.btn_save.PerformClick()
+        Pump()
+        f.Close()
+        Pump()
+        Dim pick = Forms.select_employer
+        For Each r As DataGridViewRow In pick.dtg_emp.Rows
+            If r.Cells(1).Value = name Then pick.dtg_emp.CurrentCell = r.Cells(1)
+        Next
+        Global.EPF.Module1.STATUSVAR = ""
+        pick.cell_click()
+        Pump()
+        Return Global.EPF.Module1.CURRENT_DATABASE
+    End Function
+
+    Public Function Scalar(ByVal sql As String) As Object
+        Using c As New MySqlConnection(ConnString & "database=" & Global.EPF.Module1.CURRENT_DATABASE)
+            c.Open()
+            Return New MySqlCommand(sql, c).ExecuteScalar()
+        End Using
+    End Function
 End Module

@@ -309,7 +309,7 @@ Partial Public Class employee_detail
     Sub clr()
         ' Image.FromFile throws if logo.png is missing from the startup folder. It also keeps the
         ' file locked while the image is in use.
-        PIC.Image = Image.FromFile(Application.StartupPath & "\logo.png")
+        PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
 
         txt_basic_prev.Text = ""
         txt_tds_prev.Text = ""

@@ -113,7 +113,7 @@ Partial Public Class employee_detail
             Else
                 ' With no stored photo, logo.png from the startup folder is shown; if that file is
                 ' absent, Image.FromFile throws.
-                PIC.Image = Image.FromFile(Application.StartupPath & "\logo.png")
+                PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
             End If
 
             txt_pin.Text = reader("pincode").ToString

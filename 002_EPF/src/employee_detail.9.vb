@@ -169,7 +169,7 @@ Partial Public Class employee_detail
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_refresh.LinkClicked
-        PIC.Image = Image.FromFile(Application.StartupPath & "\logo.png")
+        PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
     End Sub
 
     Private Sub cmb_disability_80dd_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_disability_80dd.SelectedIndexChanged

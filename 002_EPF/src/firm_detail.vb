@@ -171,7 +171,7 @@ Public Class firm_detail
         chk_brick.Checked = False
         chk_exe.Checked = False
         ' New records start with the default logo, so pictobytes always has an image to encode.
-        PIC.Image = Image.FromFile(Application.StartupPath & "\logo.png")
+        PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
         txt_c_id.Focus()
     End Sub
     ''' <summary>
@@ -280,7 +280,7 @@ Public Class firm_detail
             Else
                 ' A record with no logo falls back to logo.png in the startup folder. clr also
                 ' loads it, so the file must be there.
-                PIC.Image = Image.FromFile(Application.StartupPath & "\logo.png")
+                PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
             End If
             txt_sign_name.Text = Trim(reader("sign_name").ToString)
             txt_sign_desi.Text = Trim(reader("sign_desi").ToString)
