@@ -19,6 +19,21 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Closing_AsksFirstAndStaysOpenOnNo()
+        Dim main = EpfApp.Main()
+        Messages.Clear()
+        UI.Answer = DialogResult.No
+        Try
+            main.Close()
+            Pump()
+        Finally
+            UI.Answer = DialogResult.Yes
+        End Try
+        Assert.Equal("Do You Want To Exit ?", LastMessage())
+        Assert.True(main.Visible)
+    End Sub
+
+    <Fact>
     Public Sub Connect_WithAWrongPassword_GivesTheCodesMessageAndStaysOpen()
         Hook()
         PlaceProgramFiles()

@@ -351,7 +351,7 @@ Public Class Employee_Report
 
             cmd = New MySqlCommand("SELECT e.emp_name,if(date_format(e.dob,'%d/%m/%Y')='01/01/1900','',date_format(e.dob,'%d/%m/%Y')) as dob, " & _
                                        "if(date_format(e.doj,'%d/%m/%Y')='01/01/1900','',date_format(e.doj,'%d/%m/%Y')) as doj,e.address,e.f_name,e.contact,d.designation,s.gross_sal " & _
-                                       " ,c.c_name,c.address,c.sign_name,c.sign_mob " & _
+                                       " ,c.c_name,c.address as c_address,c.sign_name,c.sign_mob " & _
                                        " FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join designation_master d on d.id=e.designation left join sal_gen_dtg g on g.emp_id=s.emp_id and g.mon=s.mon left join allowance_master a on a.id=g.a_id cross join firm_detail c where a.link='LWF' and g.amt>0 and s.mon=@mon group by s.emp_id", conn)
             cmd.Parameters.AddWithValue("@mon", cmb_month.SelectedIndex)
             adp.SelectCommand = cmd
@@ -368,7 +368,7 @@ Public Class Employee_Report
                 ' Firm details go into fixed header cells and are rewritten for every employee
                 ' row.
                 objectExcel.cells(1, 3).Value = reader.Item("c_name").ToString()
-                objectExcel.cells(2, 3).Value = reader.Item("address").ToString()
+                objectExcel.cells(2, 3).Value = reader.Item("c_address").ToString()
                 objectExcel.cells(3, 3).Value = reader.Item("sign_name").ToString()
                 objectExcel.cells(4, 4).Value = reader.Item("sign_mob").ToString()
 

@@ -1,12 +1,13 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Keeps the application users in table create_user (name, password): the name and password the
-''' Upload forms ask for again before they show a saved portal password.
+''' Keeps the application users in table paydyn.create_user (name, password), the users the sign-in
+''' (login) checks. The form keeps its own connection to paydyn (cn) and leaves conn on the company.
 ''' </summary>
 Public Class create_user
     Dim cmd As MySqlCommand
     Dim ds As DataSet
     Dim adp As New MySqlDataAdapter
+    Dim cn As MySqlConnection
 
     Public Sub New()
         InitializeComponent()
@@ -20,16 +21,18 @@ Public Class create_user
     End Sub
 
     Private Sub create_user_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If connection() = False Then
+        If connection_cmp() = False Then
             Me.Close()
             Exit Sub
         End If
+        cn = conn
+        connection()
         datagrid_data()
     End Sub
 
     Sub datagrid_data()
         ds = New DataSet
-        cmd = New MySqlCommand("select name as 'User Name' from create_user order by name", conn)
+        cmd = New MySqlCommand("select name as 'User Name' from create_user order by name", cn)
         adp.SelectCommand = cmd
         adp.Fill(ds, "create_user")
         dtg_user.DataSource = ds
@@ -47,13 +50,13 @@ Public Class create_user
             Exit Sub
         End If
         Dim msg As String
-        cmd = New MySqlCommand("select name from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select name from create_user where name=@name", cn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         If cmd.ExecuteScalar() Is Nothing Then
-            cmd = New MySqlCommand("insert into create_user(name, password) values(@name, @password)", conn)
+            cmd = New MySqlCommand("insert into create_user(name, password) values(@name, @password)", cn)
             msg = "Record Added"
         Else
-            cmd = New MySqlCommand("update create_user set password=@password where name=@name", conn)
+            cmd = New MySqlCommand("update create_user set password=@password where name=@name", cn)
             msg = "Record Updated"
         End If
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
@@ -71,7 +74,7 @@ Public Class create_user
             Exit Sub
         End If
         If MsgBox("Do You Want To Delete Selected User?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-            cmd = New MySqlCommand("delete from create_user where name=@name", conn)
+            cmd = New MySqlCommand("delete from create_user where name=@name", cn)
             cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
             cmd.ExecuteNonQuery()
             MsgBox("Record Deleted", MsgBoxStyle.Information)

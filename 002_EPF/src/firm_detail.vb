@@ -533,12 +533,11 @@ Public Class firm_detail
                     txt_to.Focus()
                     Exit Sub
                 End If
-                ' Rejects the code if another row (a different id) in the same session already
-                ' uses it.
-                cmd = New MySqlCommand("Select c_id from firm_detail where c_id=@c_id  and id<>@id and session=@session", conn)
+                ' Rejects the code if another row (a different id) of this company's database, which
+                ' holds one session, already uses it. drop_cols has removed its session column.
+                cmd = New MySqlCommand("Select c_id from firm_detail where c_id=@c_id  and id<>@id", conn)
                 cmd.Parameters.AddWithValue("@c_id", (txt_c_id.Text))
                 cmd.Parameters.AddWithValue("@id", id)
-                cmd.Parameters.AddWithValue("@session", Trim(MDIParent1.txt_year.Text))
                 reader = cmd.ExecuteReader
                 If reader.Read Then
                     MsgBox("Company Id Already Exist", MsgBoxStyle.Critical)

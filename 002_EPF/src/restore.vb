@@ -35,8 +35,8 @@ Public Class restore
         OpenFile.InitialDirectory = Application.StartupPath & "/Star Accounts Backup"
         OpenFile.ShowDialog()
         TextBox1.Text = OpenFile.FileName
-        Dim lastSlashIndex As Integer = TextBox1.Text.LastIndexOf("\")
-        ' Mid is 1-based, so +2 starts just after the last backslash.
+        Dim lastSlashIndex As Integer = TextBox1.Text.LastIndexOf(Path.DirectorySeparatorChar)
+        ' Mid is 1-based, so +2 starts just after the last path separator.
         Dim result As String = Mid$(TextBox1.Text, lastSlashIndex + 2)
 
         Try
