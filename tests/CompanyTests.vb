@@ -96,7 +96,6 @@ Public Class CompanyTests
     Public Sub ImportPreviousCompany_CarriesTheEmployerAndItsMastersIntoTheNextYear()
         Dim name As String = "Copy Co " & Format(Now, "HHmmssfff")
         Dim old = EpfApp.NewCompany(name, "2023-2024")
-        Dim dbg As String = ""
         Scalar("insert into department_master(department) values('Accounts')")
         Scalar("insert into employee_detail(emp_id, emp_code, emp_name) values('1', 'E1', 'Asha Rao')")
         Dim main = Forms.MDIParent1
@@ -104,25 +103,18 @@ Public Class CompanyTests
         Forms.select_year.Close()
         WhenModal(Of Global.EPF.select_year)(Sub(y)
                                                   y.dtg_emp.CurrentCell = y.dtg_emp.Rows.Cast(Of DataGridViewRow).Last().Cells(0)
-                                                  dbg &= "Y:" & Global.EPF.Module1.REPORTVAR & ";"
-                                                  Try
-                                                      y.cell_click()
-                                                  Catch ex As Exception
-                                                      dbg &= ex.ToString()
-                                                  End Try
-                                                  dbg &= "Yend;"
+                                                  y.cell_click()
                                               End Sub)
+        ' The grid is ticked once its Load (which asks first) has listed the previous year's companies.
         WhenModal(Of Global.EPF.select_year_grid)(Sub(g)
                                                        For Each r As DataGridViewRow In g.dtg_cash.Rows
-                                                           dbg &= r.Cells(2).Value & "/" & r.Visible & ";"
                                                            If r.Cells(2).Value = name Then r.Cells(1).Value = -1
                                                        Next
                                                        g.Button1.PerformClick()
-                                                   End Sub)
+                                                   End Sub, Function(g) g.dtg_cash.Rows.Count > 0)
         Messages.Clear()
         main.ImportPreviousCompanyToolStripMenuItem.PerformClick()
         Pump()
-        IO.File.WriteAllText("/tmp/h5_dbg.txt", String.Join("|", Messages) & vbLf & main.txt_year.Text & vbLf & String.Join(",", Forms.select_employer.dtg_emp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value))) & vbLf & dbg)
         Assert.Equal("Do You Want To Import Previous Session Data", LastMessage())
         Assert.Equal("2024-2025", main.txt_year.Text)
         Dim pick = Forms.select_employer
@@ -213,12 +205,13 @@ Public Class CompanyTests
         Pump()
     End Sub
 
-    ' Runs action once on the first form of type T shown modally (its instance is made by the program).
-    Private Shared Sub WhenModal(Of T As Form)(ByVal action As Action(Of T))
+    ' Runs action once on the first form of type T shown modally (its instance is made by the program),
+    ' once ready holds for it.
+    Private Shared Sub WhenModal(Of T As Form)(ByVal action As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing)
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
                                 For Each f In Application.OpenForms.OfType(Of T)().ToArray()
-                                    If f.Visible AndAlso f.Modal Then
+                                    If f.Visible AndAlso f.Modal AndAlso (ready Is Nothing OrElse ready(f)) Then
                                         tm.Stop()
                                         tm.Dispose()
                                         f.BeginInvoke(action, f)

@@ -159,7 +159,7 @@ Public Class MasterTests
         f.Close()
         Assert.Equal("Ravi Kumar/101", Scalar("select group_concat(emp_name,'/',epf) from employee_detail"))
         Assert.Equal("Asha", Scalar("select group_concat(nom_name) from emp_nominee_master where emp_id=" & ravi))
-        Assert.Equal("1500.00", Scalar("select group_concat(f.amt) from allowance_fix f join allowance_master a on a.id=f.a_id where a.name='HRA'").ToString)
+        Assert.Equal(1500D, CDec(Scalar("select sum(f.amt) from allowance_fix f join allowance_master a on a.id=f.a_id where a.name='HRA'")))
     End Sub
 
     ' A duplicate EPF number: leaving the box shows the notice, Save gives the message.
@@ -240,8 +240,8 @@ Public Class MasterTests
         Dim file = IO.Directory.GetFiles(desktop, "Employee_List_*").Except(before).Single()
         Dim xl As New Global.Microsoft.Office.Interop.Excel.Application
         xl.Workbooks.Open(file)
-        Assert.Equal("Sub Co", xl.Cells(1, 1).Value)
-        Assert.Equal({"1", "Ravi", "WORKS", "2", "Sita"}, {xl.Cells(4, 2).Value, xl.Cells(4, 3).Value, xl.Cells(4, 5).Value, xl.Cells(5, 2).Value, xl.Cells(5, 3).Value})
+        Dim cell = Function(r As Integer, c As Integer) CStr(xl.Cells(r, c).Value)
+        Assert.Equal({"Sub Co", "1", "Ravi", "WORKS", "2", "Sita"}, {cell(1, 1), cell(4, 2), cell(4, 3), cell(4, 5), cell(5, 2), cell(5, 3)})
         IO.File.Delete(file)
     End Sub
 

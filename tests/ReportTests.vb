@@ -16,13 +16,13 @@ Public Class ReportTests
         For Each q In {
             "insert into allowance_master(id, name, type) values (1, 'HRA', 'C'), (2, 'Canteen', 'D')",
             "insert into employee_detail(emp_id, emp_code, emp_name, f_name, epf, esi, uan, email, doj) values " &
-            "('E1', '1', 'Asha Rao', 'Ravi Rao', 'PF101', 'ESI101', '100000000001', 'asha@epflocal.com', '2020-06-01'), " &
-            "('E2', '2', 'Binu Das', 'Hari Das', 'PF102', 'ESI102', '100000000002', 'binu@epflocal.com', '2021-07-01')",
+            "('101', '1', 'Asha Rao', 'Ravi Rao', 'PF101', 'ESI101', '100000000001', 'asha@epflocal.com', '2020-06-01'), " &
+            "('102', '2', 'Binu Das', 'Hari Das', 'PF102', 'ESI102', '100000000002', 'binu@epflocal.com', '2021-07-01')",
             "insert into sal_gen(emp_id, mon, year1, date1, mon_days, basic, w_days, p_days, cal_basic, gross_sal, tot_ded, net_pay, epf_sal, esi_sal, esi) values " &
-            "('E1', 4, 2024, '2024-04-30', 30, 10000, 30, 30, 10000, 12000, 1290, 10710, 10000, 12000, 90), " &
-            "('E2', 4, 2024, '2024-04-30', 30, 15000, 30, 30, 15000, 17000, 1928, 15072, 15000, 17000, 128)",
+            "('101', 4, 2024, '2024-04-30', 30, 10000, 30, 30, 10000, 12000, 1290, 10710, 10000, 12000, 90), " &
+            "('102', 4, 2024, '2024-04-30', 30, 15000, 30, 30, 15000, 17000, 1928, 15072, 15000, 17000, 128)",
             "insert into sal_gen_dtg(emp_id, mon, a_id, amt, status, year1) values " &
-            "('E1', 4, 1, 2000, 'C', 2024), ('E1', 4, 2, 90, 'D', 2024), ('E2', 4, 1, 2000, 'C', 2024), ('E2', 4, 2, 128, 'D', 2024)"}
+            "('101', 4, 1, 2000, 'C', 2024), ('101', 4, 2, 90, 'D', 2024), ('102', 4, 1, 2000, 'C', 2024), ('102', 4, 2, 128, 'D', 2024)"}
             Using c As New MySqlConnection(ConnString & "database=" & db)
                 c.Open()
                 Call New MySqlCommand(q, c).ExecuteNonQuery()
@@ -37,12 +37,24 @@ Public Class ReportTests
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                    If f.Name = formName AndAlso f.Visible Then
                                        t.Stop()
-                                       f.BeginInvoke(Sub() action(f))
+                                       f.BeginInvoke(Sub() Closing(f, Sub() action(f)))
                                        Return
                                    End If
                                Next
                            End Sub
         t.Start()
+    End Sub
+
+    ' Runs action, then closes the dialog it runs in, so a failed step never leaves a modal open; a
+    ' fault is kept in Messages.
+    Private Shared Sub Closing(ByVal f As Form, ByVal action As Action)
+        Try
+            action()
+        Catch ex As Exception
+            Messages.Add(ex.ToString())
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     ' Ticks both employees in an all_employee-style picker and presses OK.
@@ -57,7 +69,7 @@ Public Class ReportTests
     ' Presses Preview on selection_report, reads the viewer, then exports to PDF and XLS and closes.
     Private Shared Function PreviewAndExport(ByVal exported As List(Of String)) As String
         Dim shown As String = ""
-        WhenShown(Forms.selection_report, Sub()
+        WhenShown(Forms.selection_report, Sub() Closing(Forms.selection_report, Sub()
                                               Dim sr = Forms.selection_report
                                               sr.btn_preview.PerformClick()
                                               Dim view As Form = Application.OpenForms.OfType(Of Global.EPF.show_report)().Last()
@@ -70,8 +82,7 @@ Public Class ReportTests
                                                       exported.AddRange(Directory.GetFiles("/tmp").Except(before))
                                                   Next
                                               End If
-                                              sr.Close()
-                                          End Sub)
+                                          End Sub))
         Return shown
     End Function
 
@@ -88,9 +99,6 @@ Public Class ReportTests
         Dim shown = PreviewAndExport(files)
         Forms.Employee_Report.Button3.PerformClick()
         Pump()
-        For Each f As Form In Application.OpenForms.OfType(Of Global.EPF.grid_pay_slip_comb)().ToArray()
-            f.Close()
-        Next
         Forms.Employee_Report.Close()
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_pay_slip_dynamic_new", shown)
@@ -103,6 +111,117 @@ Public Class ReportTests
             Assert.Contains("Asha Rao", text)
             Assert.Contains("Binu Das", text)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub Bonus_HandsTheRowsOfThePickedEmployeesAndItsRateToTheReport()
+        Company()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        main.r3.PerformClick()
+        Dim f = Forms.Employee_Report_bonus
+        f.cmb_month_from.SelectedIndex = 4
+        f.cmb_mon_to.SelectedIndex = 4
+        f.TextBox1.Text = "8.33"
+        WhenOpen("all_employee", AddressOf PickBoth)
+        Dim shown = PreviewAndExport(Nothing)
+        f.Button3.PerformClick()
+        Pump()
+        f.Close()
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Contains("rpt_bonus", shown)
+        Assert.Contains("price = 8.33", shown)
+        Assert.Contains("h = Bonus Report As On From 01/04/2024 To 30/04/2024", shown)
+        Assert.Contains("challanECR: 2 row(s)", shown)
+        Assert.Matches("102 +2 +Binu Das .* 15000", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeList_ListsAllEmployeesInTheLandscapeLayout()
+        Company()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        main.rj1.PerformClick()
+        Dim shown = PreviewAndExport(Nothing)
+        Forms.Employee_Report_left_join.Button3.PerformClick()
+        Pump()
+        Forms.Employee_Report_left_join.Close()
+        Assert.Equal("Do You Want to Print Landscape", String.Join("|", Messages))
+        Assert.Contains("rpt_emp_list_land", shown)
+        Assert.Contains("Asha Rao", shown)
+        Assert.Contains("Binu Das", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EsiSummary_SumsTheMonthOfBothEmployees()
+        Company()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        main.ESISummaryReportToolStripMenuItem1.PerformClick()
+        Forms.Employer_Report.cmb_month.SelectedIndex = 4
+        Dim shown = PreviewAndExport(Nothing)
+        Forms.Employer_Report.Button3.PerformClick()
+        Pump()
+        Forms.Employer_Report.Close()
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Contains("rpt_challan_esi", shown)
+        Assert.Contains("challanECR: 1 row(s)", shown)
+        Assert.Matches(" 218(\.00)? .* 29000(\.00)? ", shown)
+        Assert.Contains("April", shown)
+    End Sub
+
+    <Fact>
+    Public Sub Form2A_ShowsThePickedEmployee()
+        Company()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        Dim shown = PreviewAndExport(Nothing)
+        WhenShown(Forms.selectemployee, Sub() Closing(Forms.selectemployee, Sub()
+                                            Dim f = Forms.selectemployee
+                                            f.ComboBox1.SelectedValue = "102"
+                                            f.txt_empcode.Text = "2"
+                                            f.txt_epfno.Text = "PF102"
+                                            f.btn_next.PerformClick()
+                                        End Sub))
+        main.ToolStripMenuItem1.PerformClick()
+        Pump()
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Contains("rpt_2A", shown)
+        Assert.Contains("std: 1 row(s)", shown)
+        Assert.Contains("Binu Das", shown)
+    End Sub
+
+    ' The receiver (stubs/SmtpReceiver) runs on port 587 of this machine, which the run's setup
+    ' names smtp.epflocal.com; it stores each message in /tmp/epf-mail.
+    <Fact>
+    Public Sub PaySlipMail_ReachesTheLocalReceiverWithTheSlipAttached()
+        Company()
+        Messages.Clear()
+        Dim before = If(Directory.Exists("/tmp/epf-mail"), Directory.GetFiles("/tmp/epf-mail"), {})
+        Dim main = EpfApp.Main()
+        main.r2.PerformClick()
+        Forms.Employee_Report.cmb_month.SelectedIndex = 4
+        WhenOpen("all_employee", AddressOf PickBoth)
+        WhenOpen("grid_pay_slip_comb", Sub(f) CType(f, Global.EPF.grid_pay_slip_comb).Button2.PerformClick())
+        WhenOpen("email_send", Sub(f)
+                                   Dim m = CType(f, Global.EPF.email_send)
+                                   m.txt_from.Text = "payroll@epflocal.com"
+                                   m.txt_pass.Text = "secret"
+                                   m.txt_subject.Text = "Pay slip April"
+                                   m.dtg_cash.Rows(0).Cells(1).Value = -1
+                                   CType(m.Controls.Find("btn_send", True)(0), Button).PerformClick()
+                               End Sub)
+        Forms.Employee_Report.Button3.PerformClick()
+        Pump()
+        Forms.Employee_Report.Close()
+        Assert.Equal("", String.Join("|", Messages))
+        Dim mails = Directory.GetFiles("/tmp/epf-mail").Except(before).ToArray()
+        Assert.Single(mails)
+        Dim mail = File.ReadAllText(mails(0))
+        Assert.Contains("To: asha@epflocal.com", mail)
+        Assert.Contains("Subject: Pay slip April", mail)
+        Assert.Matches("Content-Disposition: attachment; filename=""?[0-9_-]+\.pdf", mail)
+        Assert.Equal("1", Convert.ToString(Scalar("select count(*) from email_log where emp_id='101' and mon=4")))
     End Sub
 
 End Class

@@ -9,8 +9,22 @@ Public Class SalaryTests
                "('1', 'A1', 'Asha', 20000, 'Yes', 'Yes', '1990-01-01'), ('2', 'B2', 'Bala', 12000, 'Yes', 'Yes', '1990-01-01'), ('3', 'C3', 'Chitra', 15000, 'No', 'No', '1990-01-01')")
         Scalar("insert into allowance_fix (emp_id, a_id, amt) values ('1', 30, 3000)")
         Scalar("insert into loan_master (id, name) values (1, 'Advance')")
-        Scalar("insert into loan_assign (lid, emp_id, amt, ins, bal) values (1, '1', 5000, 1000, 5000)")
-        Return EpfApp.Main()
+        ' The loan is assigned through Assign Loan as a user does (leaving the amount fills the balance).
+        Dim main = EpfApp.Main()
+        main.AssignLoanToolStripMenuItem.PerformClick()
+        Pump()
+        Dim la = Forms.loan_assign
+        la.btn_add.PerformClick()
+        la.cmb_emp.SelectedIndex = la.cmb_emp.FindStringExact("A1-Asha")
+        la.cmb_loan.SelectedIndex = la.cmb_loan.FindStringExact("Advance")
+        la.txt_amt.Text = "5000"
+        la.txt_bal.Text = "5000"
+        la.txt_ins.Text = "1000"
+        la.btn_save.PerformClick()
+        la.Close()
+        Pump()
+        Assert.Equal(5000, CInt(Scalar("select bal from loan_assign where emp_id='1' and lid=1")))
+        Return main
     End Function
 
     Private Function OpenSalary(ByVal main As Global.EPF.MDIParent1) As Global.EPF.Salary_generation
@@ -24,9 +38,11 @@ Public Class SalaryTests
 
     Private Sub Pick(ByVal f As Global.EPF.Salary_generation, ByVal name As String)
         If f.bMgr.Position > 0 Then f.btn_first.PerformClick()
-        While f.txt_name.Text <> name
+        For i As Integer = 1 To f.bMgr.Count
+            If f.txt_name.Text = name Then Exit For
             f.btn_next.PerformClick()
-        End While
+        Next
+        Assert.Equal(name, f.txt_name.Text)
         Pump(2)
     End Sub
 
@@ -66,6 +82,123 @@ Public Class SalaryTests
             ' C: no PF, no ESI.
             Assert.Equal({15000, 0, 0, 15000}, {Sal("3", "gross_sal"), Sal("3", "ot"), Sal("3", "esi"), Sal("3", "net_pay")})
             Assert.Equal("3 of 3", f.lbl_t_emp.Text)
+        Finally
+            f.Close()
+            Pump()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Regenerating_AfterEditingTheDays_ReplacesTheMonthAndKeepsTheLoanBalance()
+        Messages.Clear()
+        Dim f = OpenSalary(NewStaff("Salary Edits"))
+        Try
+            Generate(f, "Asha", 27)
+            Pick(f, "Bala")
+            Pick(f, "Asha")
+            f.btn_edit.PerformClick()
+            f.txt_w_days.Text = "25"
+            f.btn_save.PerformClick()
+            Pump(2)
+            Assert.Equal("", String.Join("|", Messages))
+            ' 20000 / 31 * 29 = 18710 (+ HRA 3000 = 21710, still over the ESI limit).
+            Assert.Equal({29, 21710, 1800, 0, 2800, 18910}, {Sal("1", "p_days"), Sal("1", "gross_sal"), Sal("1", "ot"), Sal("1", "esi"), Sal("1", "tot_ded"), Sal("1", "net_pay")})
+            Assert.Equal(18710, Dtg("1", "Basic"))
+            Assert.Equal(1, CInt(Scalar("select count(*) from sal_gen where mon=5")))
+            Assert.Equal(1, CInt(Scalar("select count(*) from sal_gen_loan where mon=5")))
+            Assert.Equal(4000, CInt(Scalar("select bal from loan_assign where emp_id='1'")))
+        Finally
+            f.Close()
+            Pump()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DaAndOvertime_FromTheirMenus_StoreTheAmounts()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        EpfApp.NewCompany("Overtime Works")
+        Scalar("insert into employee_detail (emp_id, emp_code, emp_name, basic_pay, da_status) values ('1', 'D1', 'Dev', 15000, 'Yes')")
+        Scalar("update system_setup set da='Yes', ovt='Yes'")
+        Global.EPF.Module1.system_set()
+        Try
+            Assert.True(main.e4.Available AndAlso main.e5.Available)
+            main.e4.PerformClick()
+            Pump()
+            Dim da = Forms.da_calculation
+            da.cmb_month.SelectedIndex = 4
+            da.txt_amt.Text = "500"
+            da.Button1.PerformClick()
+            Assert.Equal("DA Added Successfully", LastMessage())
+            Assert.Equal("500", da.txt_tot_da.Text)
+            da.Close()
+
+            main.e5.PerformClick()
+            Pump()
+            Dim ot = Forms.overtime
+            ot.cmb_month.SelectedIndex = 5
+            Assert.Equal("500", ot.txt_da.Text)
+            ot.btn_add.PerformClick()
+            ot.txt_ot_days.Text = "2"
+            ot.txt_ot_hour.Text = "4"
+            ot.txt_ot_rate.Text = "2"
+            ot.btn_save.PerformClick()
+            ot.Close()
+            Pump()
+            ' (15000 + 500) / 31 = 500 a day: 2 days 1000 + 4 hours 250, twice = 2500; ESI 1.75% = 43.75 up to 44.
+            Assert.Equal({2500, 44, 2456}, {CInt(Scalar("select ot_amt from overtime where mon=5")), CInt(Scalar("select esi from overtime where mon=5")), CInt(Scalar("select net_amt from overtime where mon=5"))})
+        Finally
+            Scalar("update system_setup set da='No', ovt='No'")
+            Global.EPF.Module1.system_set()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseRegister_ForAMonthsSalary_StoresThePassedAmount()
+        Messages.Clear()
+        Dim main = NewStaff("Expense Works")
+        Dim f = OpenSalary(main)
+        Generate(f, "Chitra", 27)
+        f.Close()
+        Scalar("update system_setup set exp='Yes'")
+        Global.EPF.Module1.system_set()
+        Try
+            Assert.True(main.e3.Available)
+            main.e3.PerformClick()
+            Pump()
+            Dim x = Forms.expense_register_new
+            x.cmb_month.SelectedIndex = 5
+            Assert.Equal(1, x.dtg_cash.Rows.Count)
+            Assert.Equal("Chitra", x.dtg_cash.Rows(0).Cells(2).Value)
+            ' Claimed 1200, deducted 200: passed 1000, which also goes to the month's salary row.
+            x.dtg_cash.Rows(0).Cells(4).Value = 1200
+            x.dtg_cash.Rows(0).Cells(7).Value = 200
+            x.dtg_cash.CurrentCell = x.dtg_cash.Rows(0).Cells(7)
+            x.dtg_cash.BeginEdit(False)
+            x.dtg_cash.EndEdit()
+            Pump(2)
+            x.Close()
+            Assert.Equal(1000, CInt(Scalar("select amt_pass from expense_master where mon=5 and emp_id='3'")))
+            Assert.Equal(1000, Sal("3", "exp"))
+        Finally
+            Scalar("update system_setup set exp='No'")
+            Global.EPF.Module1.system_set()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SalaryGeneration_WithNoEmployees_RefusesToAdd()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        EpfApp.NewCompany("Empty Works")
+        Dim f = OpenSalary(main)
+        Try
+            Assert.Equal("0 of 0", f.lbl_p_no.Text)
+            Assert.False(f.btn_next.Enabled)
+            f.btn_add.PerformClick()
+            Pump(2)
+            Assert.Equal("You Cannot Enter Record For Leaved Employee", LastMessage())
+            Assert.False(f.btn_save.Enabled)
         Finally
             f.Close()
             Pump()

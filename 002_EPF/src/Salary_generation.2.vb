@@ -318,8 +318,8 @@ Partial Public Class Salary_generation
 
     Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
         ' A leave_date of 01/01/1900 means the employee has not left, and any other date blocks
-        ' adding a record.
-        If Convert.ToDateTime(Trim(txt_dol.Text)).Date <> "01/01/1900" Then
+        ' adding a record; so does a blank one, when no employee is listed.
+        If Not IsDate(Trim(txt_dol.Text)) OrElse Convert.ToDateTime(Trim(txt_dol.Text)).Date <> "01/01/1900" Then
             MsgBox("You Cannot Enter Record For Leaved Employee", MsgBoxStyle.Critical)
             Exit Sub
         End If

@@ -378,11 +378,10 @@ Public Class grid_pay_slip_comb
 
 
         cmd = New mysqlcommand("select  logo  from firm_detail", conn)
-        ' Only the first firm_detail logo is used. With no row, photo_aray stays Nothing.
-        ' DirectCast needs the logo column to hold binary data.
+        ' Only the first firm_detail logo is used. With no row or no logo, photo_aray stays Nothing.
         reader = cmd.ExecuteReader()
         Dim photo_aray() As Byte = Nothing
-        If reader.Read Then
+        If reader.Read AndAlso Not IsDBNull(reader("logo")) Then
             photo_aray = DirectCast(reader("logo"), Byte())
         End If
         reader.Close()
@@ -491,7 +490,7 @@ Public Class grid_pay_slip_comb
         cmd = New mysqlcommand("select  logo  from firm_detail", conn)
         reader = cmd.ExecuteReader()
         Dim photo_aray() As Byte = Nothing
-        If reader.Read Then
+        If reader.Read AndAlso Not IsDBNull(reader("logo")) Then
             photo_aray = DirectCast(reader("logo"), Byte())
         End If
         reader.Close()
