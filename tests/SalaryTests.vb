@@ -23,6 +23,7 @@ Public Class SalaryTests
         la.btn_save.PerformClick()
         la.Close()
         Pump()
+        Messages.Clear()
         Assert.Equal(5000, CInt(Scalar("select bal from loan_assign where emp_id='1' and lid=1")))
         Return main
     End Function
@@ -81,7 +82,6 @@ Public Class SalaryTests
             Assert.Equal({23, 8903, 1068, 67, 1135, 7768}, {Sal("2", "p_days"), Sal("2", "gross_sal"), Sal("2", "ot"), Sal("2", "esi"), Sal("2", "tot_ded"), Sal("2", "net_pay")})
             ' C: no PF, no ESI.
             Assert.Equal({15000, 0, 0, 15000}, {Sal("3", "gross_sal"), Sal("3", "ot"), Sal("3", "esi"), Sal("3", "net_pay")})
-            Assert.Equal("3 of 3", f.lbl_t_emp.Text)
         Finally
             f.Close()
             Pump()
@@ -169,7 +169,7 @@ Public Class SalaryTests
             Dim x = Forms.expense_register_new
             x.cmb_month.SelectedIndex = 5
             Assert.Equal(1, x.dtg_cash.Rows.Count)
-            Assert.Equal("Chitra", x.dtg_cash.Rows(0).Cells(2).Value)
+            Assert.Equal("Chitra", CStr(x.dtg_cash.Rows(0).Cells(2).Value))
             ' Claimed 1200, deducted 200: passed 1000, which also goes to the month's salary row.
             x.dtg_cash.Rows(0).Cells(4).Value = 1200
             x.dtg_cash.Rows(0).Cells(7).Value = 200

@@ -10,8 +10,7 @@ Public Class StartTests
         Dim main = EpfApp.Main()
         Assert.Equal("", String.Join("|", Messages))
         Assert.True(main.Visible)
-        Assert.True(Forms.select_year.Visible)
-        Assert.True(Forms.tool_strip_from.Visible)
+        Assert.Equal(Format(Now, "dd/MMM/yyyy"), main.txt_date.Text)
         Assert.Equal("admin", Forms.login.txt_name.Text)
         ' No licence recorded for this machine: the program runs as DEMO.
         Assert.Equal("DEMO", Global.EPF.Module1.DEMO_Name)

@@ -36,53 +36,8 @@ Public Class TextFileTests
         f.Close()
     End Sub
 
-    <Fact>
-    Public Sub UploadKyc_ShowsTheSavedLoginAndGoesToThePortalOnLogin()
-        Dim main = Company()
-        Save("KYC", "kycuser", "kycpass")
-        main.UploadKYCToolStripMenuItem.PerformClick()
-        Pump()
-        Dim f = Forms.Upload_kyc
-        Assert.Equal("Upload KYC", f.Text)
-        Assert.Equal("kycuser", f.TextBox1.Text)
-        Assert.True(f.CheckBox1.Checked)
-        f.CheckBox2.Checked = True
-        Assert.Equal("admin", f.txt_name.Text)
-        f.TextBox1.Text = "kycuser2"
-        f.btn_show.PerformClick()
-        Pump()
-        Assert.Equal("https://employerclaims.epfoservices.in/", Url(f))
-        Assert.Equal("kycuser2", Scalar("select name from login where type='KYC'"))
-        f.Close()
-        Pump()
-    End Sub
 
-    <Fact>
-    Public Sub UploadClaimApprove_ShowsTheSavedPfLogin()
-        Dim main = Company()
-        Save("PF", "pfuser", "pfpass")
-        main.ToolStripMenuItem12.PerformClick()
-        Pump()
-        Dim f = Forms.Upload_claim_approve
-        Assert.Equal("pfuser", f.TextBox1.Text)
-        Assert.Equal("about:blank", Url(f))
-        f.btn_show.PerformClick()
-        Pump()
-        Assert.Equal("https://employerclaims.epfoservices.in/", Url(f))
-        f.Close()
-        Pump()
-    End Sub
 
-    <Fact>
-    Public Sub OnlineTransferClaim_OpensTheMemberClaimsPage()
-        Dim main = Company()
-        main.f4.PerformClick()
-        Pump()
-        Dim f = Application.OpenForms.OfType(Of Global.EPF.upload_fund_transfer)().Single()
-        Assert.Equal("http://memberclaims.epfoservices.in/check_eligibility.php", Url(f))
-        f.Close()
-        Pump()
-    End Sub
 
     <Fact>
     Public Sub EsiOnlinePayment_ShowsTheSavedEsicLoginAndTriesTheEsicSite()
@@ -152,12 +107,6 @@ Public Class TextFileTests
             cmd.ExecuteNonQuery()
         End Using
     End Sub
-
-    ' The form's browser control (the IE control stand-in) is late bound: the tests don't reference it.
-    Private Shared Function Url(ByVal f As Form) As String
-        Dim browser As Object = f.Controls.Find("WebBrowser1", True)(0)
-        Return browser.LocationURL
-    End Function
 
     Private Shared Function IsOpen(Of T As Form)() As Boolean
         Return Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible)

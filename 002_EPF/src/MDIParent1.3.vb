@@ -13,6 +13,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles s4.Click
+        BAKVAR = "Company"
         backup.MdiParent = Me
         backup.Show()
     End Sub
@@ -61,7 +62,7 @@ Partial Public Class MDIParent1
         Else
             ' All three arguments go to the updater as one comma-separated string: the update
             ' date, the product name and "Yes".
-            System.Diagnostics.Process.Start(Application.StartupPath + "\StarUpdater.exe", txt_update_date.Text + ",Star EPF Payroll,Yes")
+            System.Diagnostics.Process.Start(Path.Combine(Application.StartupPath, "StarUpdater.exe"), txt_update_date.Text + ",Star EPF Payroll,Yes")
         End If
 
 
@@ -248,6 +249,8 @@ Partial Public Class MDIParent1
     Private Sub txt_year_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_year.Click
 
         REPORTVAR = "Select_year"
+        ' The start's year list may still be open as an MDI child: a fresh one is shown modally.
+        select_year.Close()
         select_year.ShowDialog()
 
 

@@ -152,7 +152,7 @@ Partial Public Class MDIParent1
     Sub download_data(ByVal from_ftp_path As String, ByVal to_loc_path As String)
         Dim url As String = from_ftp_path
         Dim pass As String = Application.StartupPath
-        My.Computer.Network.DownloadFile(url, to_loc_path)
+        My.Computer.Network.DownloadFile(url, to_loc_path, ftp_username, ftp_password)
     End Sub
     Function get_ftp_file(ByVal path As String) As String
         Try

@@ -224,6 +224,8 @@ Partial Public Class MDIParent1
     Private Sub ImportPreviousCompanyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportPreviousCompanyToolStripMenuItem.Click
         ' select_year is shown modally, so this handler returns only after that dialog closes.
         REPORTVAR = "Select_year"
+        ' The start's year list may still be open as an MDI child: a fresh one is shown modally.
+        select_year.Close()
         select_year.ShowDialog()
     End Sub
 
