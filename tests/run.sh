@@ -21,6 +21,18 @@ fi
 mkdir -p /tmp/epf-ftp
 pgrep -f "pyftpdlib -i 127.0.0.1 -p 2121" >/dev/null || { /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u epf -P epf -w -d /tmp/epf-ftp >/dev/null 2>&1 & sleep 1; }
 dotnet build Program.sln -nologo -v q
+# the mail server of email_send (smtp.<sender's domain>.com:587, STARTTLS): stubs/MailServer keeps each
+# message in /tmp/epf-mail; the tests send from example.com, mapped to this machine with a trusted certificate
+if [ "$(id -u)" = 0 ]; then
+  grep -q " smtp.example.com" /etc/hosts || echo "127.0.0.1 smtp.example.com" >> /etc/hosts
+  if [ ! -f /etc/ssl/private/epf-smtp.pfx ]; then
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=smtp.example.com" -addext "subjectAltName=DNS:smtp.example.com" \
+      -keyout /etc/ssl/private/epf-smtp.key -out /usr/local/share/ca-certificates/epf-smtp.crt 2>/dev/null
+    openssl pkcs12 -export -legacy -in /usr/local/share/ca-certificates/epf-smtp.crt -inkey /etc/ssl/private/epf-smtp.key -out /etc/ssl/private/epf-smtp.pfx -passout pass:
+    update-ca-certificates >/dev/null && cert-sync /etc/ssl/certs/ca-certificates.crt >/dev/null
+  fi
+  pgrep -f "MailServer.exe 127.0.0.1 587" >/dev/null || { mono stubs/MailServer/bin/Debug/net48/MailServer.exe 127.0.0.1 587 /tmp/epf-mail /etc/ssl/private/epf-smtp.pfx >/dev/null 2>&1 & sleep 1; }
+fi
 rc=0
 timeout 2400 dotnet test tests/Program.Tests.vbproj --no-build -nologo 2>&1 | tee /tmp/epf-test.log || rc=$?
 # the plain closing line: N passed, N failed
