@@ -36,8 +36,55 @@ Public Class TextFileTests
         f.Close()
     End Sub
 
+    ' The EPFO portal forms: each shows its saved login and sends the browser to the portal.
+    <Fact>
+    Public Sub UploadKyc_ShowsTheSavedLoginAndGoesToThePortalOnLogin()
+        Dim main = Company()
+        Save("KYC", "kycuser", "kycpass")
+        main.UploadKYCToolStripMenuItem.PerformClick()
+        Pump()
+        Dim f = Forms.Upload_kyc
+        Assert.Equal("Upload KYC", f.Text)
+        Assert.Equal("kycuser", f.TextBox1.Text)
+        Assert.True(f.CheckBox1.Checked)
+        f.CheckBox2.Checked = True
+        Assert.Equal("admin", f.txt_name.Text)
+        f.TextBox1.Text = "kycuser2"
+        f.btn_show.PerformClick()
+        Pump()
+        Assert.Equal("https://employerclaims.epfoservices.in/", f.WebBrowser1.LocationURL)
+        Assert.Equal("kycuser2", Scalar("select name from login where type='KYC'"))
+        f.Close()
+        Pump()
+    End Sub
 
+    <Fact>
+    Public Sub UploadClaimApprove_ShowsTheSavedPfLoginAndClosesAfterLogin()
+        Dim main = Company()
+        Save("PF", "pfuser", "pfpass")
+        main.ToolStripMenuItem12.PerformClick()
+        Pump()
+        Dim f = Forms.Upload_claim_approve
+        Assert.Equal("pfuser", f.TextBox1.Text)
+        Assert.Equal("about:blank", f.WebBrowser1.LocationURL)
+        f.btn_show.PerformClick()
+        Pump()
+        Assert.Equal("https://employerclaims.epfoservices.in/", f.WebBrowser1.LocationURL)
+        f.Close()
+        Pump()
+        Assert.True(f.IsDisposed)
+    End Sub
 
+    <Fact>
+    Public Sub OnlineTransferClaim_OpensTheMemberClaimsPage()
+        Dim main = Company()
+        main.f4.PerformClick()
+        Pump()
+        Dim f = Application.OpenForms.OfType(Of Global.EPF.upload_fund_transfer)().Single()
+        Assert.Equal("http://memberclaims.epfoservices.in/check_eligibility.php", f.WebBrowser1.LocationURL)
+        f.Close()
+        Pump()
+    End Sub
 
     <Fact>
     Public Sub EsiOnlinePayment_ShowsTheSavedEsicLoginAndTriesTheEsicSite()
