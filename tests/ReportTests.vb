@@ -33,33 +33,6 @@ Public Class ReportTests
         Next
     End Sub
 
-    ' Runs action on the first open form named formName (forms made with New have no default instance).
-    Private Shared Sub WhenOpen(ByVal formName As String, ByVal action As Action(Of Form))
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.Name = formName AndAlso f.Visible Then
-                                       t.Stop()
-                                       f.BeginInvoke(Sub() Closing(f, Sub() action(f)))
-                                       Return
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
-    ' Runs action, then closes the dialog it runs in, so a failed step never leaves a modal open; a
-    ' fault is kept in Messages.
-    Private Shared Sub Closing(ByVal f As Form, ByVal action As Action)
-        Try
-            action()
-        Catch ex As Exception
-            Messages.Add(ex.ToString())
-        Finally
-            f.Close()
-        End Try
-    End Sub
-
     ' Ticks both employees in an all_employee-style picker and presses OK.
     Private Shared Sub PickBoth(ByVal f As Form)
         Dim grid = CType(f.Controls.Find("dtg_cash", True)(0), DataGridView)

@@ -51,4 +51,31 @@ Public Module UI
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
+
+    ' Runs action on the first open form named formName (forms made with New have no default instance).
+    Public Sub WhenOpen(ByVal formName As String, ByVal action As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.Name = formName AndAlso f.Visible Then
+                                       t.Stop()
+                                       f.BeginInvoke(Sub() Closing(f, Sub() action(f)))
+                                       Return
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' Runs action, then closes the dialog it runs in, so a failed step never leaves a modal open; a
+    ' fault is kept in Messages.
+    Public Sub Closing(ByVal f As Form, ByVal action As Action)
+        Try
+            action()
+        Catch ex As Exception
+            Messages.Add(ex.ToString())
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Module
