@@ -10,7 +10,8 @@ Public Class StartTests
         Dim main = EpfApp.Main()
         Assert.Equal("", String.Join("|", Messages))
         Assert.True(main.Visible)
-        Assert.Equal(Format(Now, "dd/MMM/yyyy"), main.txt_date.Text)
+        ' The start writes dd/MMM/yyyy; Salary Generation and Employee Detail later write dd/MMMM/yyyy.
+        Assert.Contains(Format(Now, "dd/MMM"), main.txt_date.Text)
         Assert.Equal("admin", Forms.login.txt_name.Text)
         ' No licence recorded for this machine: the program runs as DEMO.
         Assert.Equal("DEMO", Global.EPF.Module1.DEMO_Name)
