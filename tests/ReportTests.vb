@@ -64,6 +64,16 @@ Public Class ReportTests
                                           End Sub))
     End Sub
 
+    ' Presses Show on the report's form (f): both employees are picked, the report is previewed
+    ' (and exported when exported is given), then the form closes.
+    Private Shared Sub ShowBoth(ByVal f As Form, Optional ByVal exported As List(Of String) = Nothing)
+        WhenOpen("all_employee", AddressOf PickBoth)
+        PreviewAndExport(exported)
+        CType(f.Controls.Find("Button3", True)(0), Button).PerformClick()
+        Pump()
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub PaySlip_ShowsBothEmployeesAndExportsPdfAndXls()
         Company()
@@ -72,12 +82,8 @@ Public Class ReportTests
         Dim main = EpfApp.Main()
         main.r2.PerformClick()
         Forms.Employee_Report.cmb_month.SelectedIndex = 4
-        WhenOpen("all_employee", AddressOf PickBoth)
         WhenOpen("grid_pay_slip_comb", Sub(f) CType(f, Global.EPF.grid_pay_slip_comb).Button3.PerformClick())
-        PreviewAndExport(files)
-        Forms.Employee_Report.Button3.PerformClick()
-        Pump()
-        Forms.Employee_Report.Close()
+        ShowBoth(Forms.Employee_Report, files)
         ' Each export is then opened with the system's viewer, which Mono here refuses.
         Assert.Equal("Access denied|Access denied", String.Join("|", Messages))
         Assert.Contains("rpt_pay_slip_dynamic_new", shown)
@@ -137,11 +143,7 @@ Public Class ReportTests
         f.cmb_month_from.SelectedIndex = 4
         f.cmb_mon_to.SelectedIndex = 4
         f.TextBox1.Text = "8.33"
-        WhenOpen("all_employee", AddressOf PickBoth)
-        PreviewAndExport(Nothing)
-        f.Button3.PerformClick()
-        Pump()
-        f.Close()
+        ShowBoth(f)
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_bonus", shown)
         Assert.Contains("price = 8.33", shown)
@@ -211,12 +213,8 @@ Public Class ReportTests
         Messages.Clear()
         EpfApp.Main().r6.PerformClick()
         Forms.Employee_Report.cmb_month.SelectedIndex = 4
-        WhenOpen("all_employee", AddressOf PickBoth)
         WhenOpen("grid_deduction", Sub(f) CType(f, Global.EPF.grid_deduction).Button3.PerformClick())
-        PreviewAndExport(Nothing)
-        Forms.Employee_Report.Button3.PerformClick()
-        Pump()
-        Forms.Employee_Report.Close()
+        ShowBoth(Forms.Employee_Report)
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_deduction_mac", shown)
         Assert.Contains("type = epf", shown)
@@ -230,11 +228,7 @@ Public Class ReportTests
         Messages.Clear()
         EpfApp.Main().SalaryRegisterSingleSheetToolStripMenuItem.PerformClick()
         Forms.Employee_Report.cmb_month.SelectedIndex = 4
-        WhenOpen("all_employee", AddressOf PickBoth)
-        PreviewAndExport(Nothing)
-        Forms.Employee_Report.Button3.PerformClick()
-        Pump()
-        Forms.Employee_Report.Close()
+        ShowBoth(Forms.Employee_Report)
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_salary_register_lanteria", shown)
         Assert.Contains("3 row(s)", shown)
@@ -249,11 +243,7 @@ Public Class ReportTests
         EpfApp.Main().r8.PerformClick()
         Dim f = Forms.Employee_Report_loan
         f.cmb_loan.SelectedValue = 1UI
-        WhenOpen("all_employee", AddressOf PickBoth)
-        PreviewAndExport(Nothing)
-        f.Button3.PerformClick()
-        Pump()
-        f.Close()
+        ShowBoth(f)
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_loan" & vbCrLf, shown)
         Assert.Contains("challanECR: 1 row(s)", shown)
@@ -272,11 +262,7 @@ Public Class ReportTests
         Assert.Equal("Invalid From Date", LastMessage())
         Messages.Clear()
         f.txt_from.Text = "01/01/2021"
-        WhenOpen("all_employee", AddressOf PickBoth)
-        PreviewAndExport(Nothing)
-        f.Button3.PerformClick()
-        Pump()
-        f.Close()
+        ShowBoth(f)
         Assert.Equal("", String.Join("|", Messages))
         Assert.Contains("rpt_form5_new", shown)
         Assert.Contains("fm = From 5", shown)

@@ -1,5 +1,4 @@
 Imports MySql.Data.MySqlClient
-Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>
 ''' Attendance register from day_wise: the day codes and the day totals, week offs included, of the
@@ -45,24 +44,17 @@ Public Class grid_attend_register
         Call dis_header(Me.dtg_Cash)
     End Sub
 
-    Sub add_column(ByVal head As String, Optional ByVal show As Boolean = True)
-        Dim dc As New DataGridViewTextBoxColumn
-        dc.HeaderText = head
-        dc.Visible = show
-        dtg_Cash.Columns.Add(dc)
-    End Sub
-
     Sub fill_grid()
-        add_column("Emp Id", False)
-        add_column("Code")
-        add_column("Employee Name")
-        add_column("Father Name")
-        add_column("Designation")
+        grid_add_column(dtg_Cash, "Emp Id", False)
+        grid_add_column(dtg_Cash, "Code")
+        grid_add_column(dtg_Cash, "Employee Name")
+        grid_add_column(dtg_Cash, "Father Name")
+        grid_add_column(dtg_Cash, "Designation")
         For i As Integer = 1 To 31
-            add_column(i.ToString)
+            grid_add_column(dtg_Cash, i.ToString)
         Next
         For Each h As String In tot_heads
-            add_column(h)
+            grid_add_column(dtg_Cash, h)
         Next
 
         ds = New DataSet
@@ -99,53 +91,6 @@ Public Class grid_attend_register
         Me.Close()
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Try
-            ' The whole grid goes to the clipboard, which Report_IN_EXCEL pastes.
-            dtg_Cash.SelectAll()
-            Clipboard.SetDataObject(dtg_Cash.GetClipboardContent())
-            dtg_Cash.ClearSelection()
-            Call Report_IN_EXCEL()
-        Catch ex As System.Runtime.InteropServices.ExternalException
-            Exit Sub
-        End Try
-    End Sub
-    Public Sub Report_IN_EXCEL()
-        Try
-            Dim savefilename As String
-            Dim xlsht As Object
-            Dim excelfilepath As String
-            Dim xlWb As Excel.Workbook
-            excelfilepath = SYS_START_PATH & "\xls\clip_board.xls"
-
-            xlsht = CreateObject("Excel.Application")
-
-            If xlsht Is Nothing Then
-                MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
-                Exit Sub
-            End If
-            With xlsht
-                xlWb = .Workbooks.Open(excelfilepath)
-                xlWb.Activate()
-                .Worksheets(1).Select()
-                .Cells(1, 1).Value = MDIParent1.txt_employer.Text
-                .Cells(2, 1).Value = Label1.Text
-
-                Dim dataObj As IDataObject = Clipboard.GetDataObject()
-                If dataObj.GetDataPresent(DataFormats.Text) Then
-                    .Range("A3").PasteSpecial(Excel.XlPasteType.xlPasteAll)
-                End If
-
-                Dim tempFolder As String
-                tempFolder = Environment.GetEnvironmentVariable("Temp")
-
-                savefilename = tempFolder & "\Attendance_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
-                .ActiveCell.Worksheet.SaveAs(savefilename)
-                .Visible = True
-                xlWb.Activate()
-
-            End With
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-        End Try
+        grid_to_excel(dtg_Cash, Label1.Text, "Attendance_Register")
     End Sub
 End Class

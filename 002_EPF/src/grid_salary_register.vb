@@ -1,5 +1,4 @@
 Imports MySql.Data.MySqlClient
-Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>
 ''' Salary register: one row per employee picked in all_employee for the month chosen in
@@ -11,7 +10,6 @@ Public Class grid_salary_register
     Dim cmd As New MySqlCommand
     Dim ds As New DataSet
     Dim adp As New MySqlDataAdapter
-    Dim reader As MySqlDataReader
     ' The sal_gen day columns and their headers, in the same order.
     Dim day_cols() As String = {"mon_days", "w_days", "w_off", "el", "cl", "sl", "fl", "lwi", "p_days"}
     Dim day_heads() As String = {"Month Days", "W Days", "W Off", "EL", "CL", "SL", "FL", "LWI", "P Days"}
@@ -49,48 +47,29 @@ Public Class grid_salary_register
         Call dis_header(Me.dtg_Cash)
     End Sub
 
-    Sub add_column(ByVal head As String, Optional ByVal show As Boolean = True)
-        Dim dc As New DataGridViewTextBoxColumn
-        dc.HeaderText = head
-        dc.Visible = show
-        dtg_Cash.Columns.Add(dc)
-    End Sub
-
-    ''' <summary>
-    ''' One column per name the query returns.
-    ''' </summary>
-    Sub add_master_columns(ByVal sql As String)
-        cmd = New MySqlCommand(sql, conn)
-        reader = cmd.ExecuteReader
-        While reader.Read
-            add_column(reader("name").ToString)
-        End While
-        reader.Close()
-    End Sub
-
     Sub fill_header()
-        add_column("Emp Id", False)
-        add_column("Code")
-        add_column("Employee Name")
-        add_column("Designation")
+        grid_add_column(dtg_Cash, "Emp Id", False)
+        grid_add_column(dtg_Cash, "Code")
+        grid_add_column(dtg_Cash, "Employee Name")
+        grid_add_column(dtg_Cash, "Designation")
         If Employee_Report.cmb_type.SelectedIndex = 0 Then
             For Each h As String In day_heads
-                add_column(h)
+                grid_add_column(dtg_Cash, h)
             Next
         End If
         allow_start = dtg_Cash.ColumnCount
-        add_master_columns("select name from allowance_master where type='Allowance' order by name")
+        grid_master_columns(dtg_Cash, "select name from allowance_master where type='Allowance' order by name")
         allow_end = dtg_Cash.ColumnCount - 1
-        add_column("Overtime")
-        add_column("Gross Salary")
+        grid_add_column(dtg_Cash, "Overtime")
+        grid_add_column(dtg_Cash, "Gross Salary")
         ded_start = dtg_Cash.ColumnCount
-        add_master_columns("select name from allowance_master where type='Deduction' order by name")
+        grid_master_columns(dtg_Cash, "select name from allowance_master where type='Deduction' order by name")
         ded_end = dtg_Cash.ColumnCount - 1
         loan_start = dtg_Cash.ColumnCount
-        add_master_columns("select name from loan_master order by name")
+        grid_master_columns(dtg_Cash, "select name from loan_master order by name")
         loan_end = dtg_Cash.ColumnCount - 1
-        add_column("Total Deduction")
-        add_column("Net Pay")
+        grid_add_column(dtg_Cash, "Total Deduction")
+        grid_add_column(dtg_Cash, "Net Pay")
     End Sub
 
     ''' <summary>
@@ -134,96 +113,24 @@ Public Class grid_salary_register
                 .Cells(loan_end + 1).Value = Val(r("tot_ded").ToString)
                 .Cells(loan_end + 2).Value = Val(r("net_pay").ToString)
             End With
-            fill_amounts(r("emp_id").ToString, "Allowance", allow_start, allow_end)
-            fill_amounts(r("emp_id").ToString, "Deduction", ded_start, ded_end)
-            fill_amounts(r("emp_id").ToString, "Loan", loan_start, loan_end)
+            grid_amounts(dtg_Cash, ds.Tables("amt"), r("emp_id").ToString, "Allowance", allow_start, allow_end)
+            grid_amounts(dtg_Cash, ds.Tables("amt"), r("emp_id").ToString, "Deduction", ded_start, ded_end)
+            grid_amounts(dtg_Cash, ds.Tables("amt"), r("emp_id").ToString, "Loan", loan_start, loan_end)
         Next
-        Call total()
+        Call grid_total(dtg_Cash, 4)
         With dtg_Cash
             .AutoResizeColumns()
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
     End Sub
 
-    ''' <summary>
-    ''' Writes into the last row the amount of each column from first to last, matched by header.
-    ''' </summary>
-    Sub fill_amounts(ByVal emp_id As String, ByVal type As String, ByVal first As Integer, ByVal last As Integer)
-        For col As Integer = first To last
-            dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(col).Value = Val(ds.Tables("amt").Compute("sum(amt)", "[emp_id]='" & emp_id & "' and [type]='" & type & "' and [name]='" & dtg_Cash.Columns(col).HeaderText.Replace("'", "''") & "'").ToString)
-        Next
-    End Sub
-
-    Sub total()
-        dtg_Cash.Rows.Add()
-        For col As Integer = 4 To dtg_Cash.ColumnCount - 1
-            Dim sum_colwise As Double = 0
-            For row As Integer = 0 To dtg_Cash.RowCount - 2
-                sum_colwise = sum_colwise + Val(dtg_Cash.Rows(row).Cells(col).Value)
-            Next
-            dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(col).Value = Math.Round(sum_colwise, 2)
-        Next
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(1).Value = "TOTAL"
-        ' A style of its own: under Mono the added rows share one DefaultCellStyle.
-        Dim total_style As New DataGridViewCellStyle
-        total_style.BackColor = Color.Black
-        total_style.SelectionBackColor = Color.Black
-        total_style.ForeColor = Color.White
-        total_style.SelectionForeColor = Color.White
-        dtg_Cash.Rows(dtg_Cash.RowCount - 1).DefaultCellStyle = total_style
-    End Sub
-
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Try
-            ' The whole grid goes to the clipboard, which Report_IN_EXCEL pastes.
-            dtg_Cash.SelectAll()
-            Clipboard.SetDataObject(dtg_Cash.GetClipboardContent())
-            dtg_Cash.ClearSelection()
-            Call Report_IN_EXCEL()
-        Catch ex As System.Runtime.InteropServices.ExternalException
-            Exit Sub
-        End Try
+        grid_to_excel(dtg_Cash, Label1.Text, "Salary_Register")
     End Sub
     Public Sub Report_IN_EXCEL()
-        Try
-            Dim savefilename As String
-            Dim xlsht As Object
-            Dim excelfilepath As String
-            Dim xlWb As Excel.Workbook
-            excelfilepath = SYS_START_PATH & "\xls\clip_board.xls"
-
-            xlsht = CreateObject("Excel.Application")
-
-            If xlsht Is Nothing Then
-                MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
-                Exit Sub
-            End If
-            With xlsht
-                xlWb = .Workbooks.Open(excelfilepath)
-                xlWb.Activate()
-                .Worksheets(1).Select()
-                .Cells(1, 1).Value = MDIParent1.txt_employer.Text
-                .Cells(2, 1).Value = Label1.Text
-
-                Dim dataObj As IDataObject = Clipboard.GetDataObject()
-                If dataObj.GetDataPresent(DataFormats.Text) Then
-                    .Range("A3").PasteSpecial(Excel.XlPasteType.xlPasteAll)
-                End If
-
-                Dim tempFolder As String
-                tempFolder = Environment.GetEnvironmentVariable("Temp")
-
-                savefilename = tempFolder & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
-                .ActiveCell.Worksheet.SaveAs(savefilename)
-                .Visible = True
-                xlWb.Activate()
-
-            End With
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-        End Try
+        clip_board_to_excel(Label1.Text, "Salary_Register")
     End Sub
 End Class
