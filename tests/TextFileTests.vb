@@ -102,10 +102,10 @@ Public Class TextFileTests
         Dim main = Company()
         Scalar("delete from employee_detail; insert into employee_detail (emp_id, emp_code, emp_name, uan, dob) values ('7', '7', 'Asha', '100000000007', '1990-05-12'), ('8', '8', 'Bala', '', '1985-11-03')")
         Dim listed As String = "", url As String = ""
-        WhenShown(Forms.all_employee, Sub() Closing(Forms.all_employee, Sub()
-                                                                            Forms.all_employee.dtg_cash.Rows(0).Cells(1).Value = 1
-                                                                            Forms.all_employee.Button1.PerformClick()
-                                                                        End Sub))
+        WhenOpen("all_employee", Sub(f)
+                                     Forms.all_employee.dtg_cash.Rows(0).Cells(1).Value = 1
+                                     Forms.all_employee.Button1.PerformClick()
+                                 End Sub)
         WhenOpen("Upload_uan_sign", Sub(f)
                                         Dim u = CType(f, Global.EPF.Upload_uan_sign)
                                         listed = String.Join("|", u.dtg_emp.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & " " & r.Cells(2).Value & " " & r.Cells(3).Value))
