@@ -34,8 +34,7 @@ Public Class CompanyTests
         Assert.Equal("", Global.EPF.Module1.CMP_CITY)
         Dim emp = Forms.select_employee
         emp.dtg_emp.CurrentCell = emp.dtg_emp.Rows(0).Cells(4)
-        emp.cell_click()
-        Pump()
+        DoubleClick(emp.dtg_emp)
         Assert.Equal("Ravi Kumar", main.txt_employee.Text)
         Assert.False(Forms.select_employer.Visible)
 
@@ -79,6 +78,7 @@ Public Class CompanyTests
         f.txt_c_name.Text = name
         f.txt_from.Text = "01/04/2024"
         f.txt_to.Text = "31/03/2025"
+        f.cmb_status.SelectedIndex = f.cmb_status.FindStringExact("FIRM")
         f.btn_save.PerformClick()
         f.btn_edit.PerformClick()
         f.txt_c_name.Text = name & " Ltd"
@@ -87,7 +87,12 @@ Public Class CompanyTests
         Assert.Equal({"Record Added", "Record has been Updated"}, Messages.ToArray())
         f.Close()
         Pump()
-        Assert.Contains(name & " Ltd", Forms.select_employer.dtg_emp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
+        Dim db = Forms.select_employer.dtg_emp.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(1).Value) = name & " Ltd").Select(Function(r) CStr(r.Cells(0).Value)).Single()
+        ' The edit keeps the status (3, FIRM) it was added with.
+        Using c As New MySqlConnection(ConnString & "database=" & db)
+            c.Open()
+            Assert.Equal(3, CInt(New MySqlCommand("select status from firm_detail", c).ExecuteScalar()))
+        End Using
         Forms.select_employer.Close()
         Pump()
     End Sub
@@ -201,7 +206,12 @@ Public Class CompanyTests
         For Each r As DataGridViewRow In pick.dtg_emp.Rows
             If r.Cells(0).Value = db Then pick.dtg_emp.CurrentCell = r.Cells(1)
         Next
-        pick.cell_click()
+        DoubleClick(pick.dtg_emp)
+    End Sub
+
+    ' A double-click on the grid, as Mono raises it from the mouse (the picker closes itself inside it).
+    Private Shared Sub DoubleClick(ByVal grid As DataGridView)
+        GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
         Pump()
     End Sub
 

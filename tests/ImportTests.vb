@@ -142,19 +142,20 @@ Public Class ImportTests
     Public Sub ImportActiveMembers_SetsUanOfEmployeesFoundByNameAndBirthDate()
         Dim main = Company()
         Employees()
-        ' Chitra's birth date is not a date: her row is passed over.
-        Dim book = Sheet("emp_master.xls", 2,
-            {"100000000001", "", "Asha", "FEMALE", "12/05/1990", "01/04/2024", "Ravi", "FATHER"},
-            {"100000000002", "", "Bala", "MALE", "03/11/1985", "01/04/2024", "Hari", "FATHER"},
-            {"100000000003", "", "Chitra", "FEMALE", "not known", "01/04/2024", "Mohan", "FATHER"})
-        WhenShown(Forms.import_Active_Member, Sub()
-                                                   Choose(Forms.import_Active_Member, "opd1", book)
-                                                   Forms.import_Active_Member.Button2.PerformClick()
-                                                   Forms.import_Active_Member.Close()
-                                               End Sub)
+        ' The .csv the dialog offers, with quoted fields; Chitra's birth date is not a date: her row is passed over.
+        Dim book = IO.Path.Combine(IO.Path.GetTempPath(), "members.csv")
+        IO.File.WriteAllText(book, "UAN,Member ID,Name,Gender,DOB,DOJ,Father,Relation" & vbCrLf &
+                                   "100000000001,,""Asha"",FEMALE,12/05/1990,01/04/2024,""Rao, Ravi"",FATHER" & vbCrLf &
+                                   "100000000002,,Bala,MALE,03/11/1985,01/04/2024,""Hari """"Das"""""",FATHER" & vbCrLf &
+                                   "100000000003,,Chitra,FEMALE,not known,01/04/2024,Mohan,FATHER" & vbCrLf)
+        WhenShown(Forms.import_Active_Member, Sub() Closing(Forms.import_Active_Member, Sub()
+                                                                                            Choose(Forms.import_Active_Member, "opd1", book)
+                                                                                            Forms.import_Active_Member.Button2.PerformClick()
+                                                                                        End Sub))
         main.ImportActiveMemberDetailsToolStripMenuItem.PerformClick()
         Assert.Equal("Employee Records Imported Successfully", LastMessage())
         Assert.Equal("100000000001,100000000002,", Scalar("select group_concat(uan order by emp_code) from employee_detail"))
+        Assert.Equal("Rao, Ravi|Hari ""Das""|", Scalar("select group_concat(f_name order by emp_code separator '|') from employee_detail"))
     End Sub
 
     <Fact>

@@ -120,12 +120,13 @@ Public Class MasterTests
         Assert.Equal("chief", Scalar("select password from admin_master where name='admin'"))
     End Sub
 
-    ' Employee Detail: two employees with an allowance, a nominee for the first, the first edited,
-    ' the second deleted; Save with no name gives the form's own message.
+    ' Employee Detail: two employees with an allowance, a nominee for the first, the first edited
+    ' twice (its nominee and branch kept), the second deleted; Save with no name gives the form's own message.
     <Fact>
     Public Sub Employee_AddsWithAllowanceAndNomineeEditsAndDeletes()
         EpfApp.NewCompany("Staff Co")
         AddAllowance("HRA")
+        Scalar("insert into branch_master (name) values ('Pune')")
         Dim f = Open("m2", "employee_detail")
         Dim e = Forms.employee_detail
         Messages.Clear()
@@ -138,6 +139,7 @@ Public Class MasterTests
             e.chk_epf.Checked = True
             e.txt_epf.Text = p(1)
             e.dtg_allow.Rows(0).Cells(2).Value = 1500
+            e.cmb_branch.SelectedIndex = e.cmb_branch.FindStringExact("Pune")
             Click(f, "btn_save")
         Next
         Click(f, "btn_first")
@@ -156,8 +158,12 @@ Public Class MasterTests
         Click(f, "btn_save")
         Click(f, "btn_last")
         Click(f, "btn_delete")
+        Click(f, "btn_first")
+        Click(f, "btn_edit")
+        Click(f, "btn_save")
         f.Close()
         Assert.Equal("Ravi Kumar/101", Scalar("select group_concat(emp_name,'/',epf) from employee_detail"))
+        Assert.Equal("Asha|Pune", Scalar("select concat_ws('|', n.nom_name, b.name) from employee_detail e join emp_nominee_master n on n.id = e.nomi join branch_master b on b.id = e.branch1"))
         Assert.Equal("Asha", Scalar("select group_concat(nom_name) from emp_nominee_master where emp_id=" & ravi))
         Assert.Equal(1500D, CDec(Scalar("select sum(f.amt) from allowance_fix f join allowance_master a on a.id=f.a_id where a.name='HRA'")))
     End Sub

@@ -489,7 +489,7 @@ Partial Public Class MDIParent1
 
     End Sub
 
-    Private Sub EmployeeIDCardToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EmployeeIDCardToolStripMenuItem1.Click
+    Private Sub EmployeeIDCardToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EmployeeIDCardToolStripMenuItem1.Click, EmployeeIDCardToolStripMenuItem.Click
         REPORTVAR = "ID_CARD"
         all_employee.MdiParent = Me
         all_employee.Show()

@@ -35,10 +35,12 @@ Public Class advance
         cmd.Parameters.AddWithValue("lid", Salary_generation.dtg_loan.CurrentRow.Cells(0).Value)
         reader = cmd.ExecuteReader
         Dim tot As Double = Nothing
+        Dim amt As Double = 0
         While (reader.Read)
             ' Rewritten for every row, so the last row's amount shows; with no rows the label
             ' keeps its designer text.
             lbl_amt.Text = "Amt: " + reader("amt").ToString
+            amt = Val(reader("amt").ToString)
             dtg_loan.Rows.Add()
             dtg_loan.Rows(dtg_loan.Rows.Count - 1).Cells(0).Value = reader("mon").ToString
             dtg_loan.Rows(dtg_loan.Rows.Count - 1).Cells(1).Value = reader("ins").ToString
@@ -53,6 +55,7 @@ Public Class advance
 
         dtg_loan.Rows.Add()
         dtg_loan.Rows(dtg_loan.Rows.Count - 1).Cells(0).Value = "Balance"
+        dtg_loan.Rows(dtg_loan.Rows.Count - 1).Cells(1).Value = amt - tot
         dtg_loan.Rows(dtg_loan.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Black
 
         dtg_loan.Rows(dtg_loan.Rows.Count - 1).DefaultCellStyle.SelectionBackColor = Color.Black

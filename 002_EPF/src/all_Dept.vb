@@ -21,7 +21,7 @@ Public Class all_Dept
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
             For i As Integer = 0 To dtg_cash.Rows.Count - 1
-                dtg_cash.Rows(i).Cells(1).Value = -1
+                dtg_cash.Rows(i).Cells(1).Value = True
             Next
         ElseIf e.KeyData = (Keys.U Or Keys.Alt) Then
             For i As Integer = 0 To dtg_cash.Rows.Count - 1
@@ -102,9 +102,8 @@ Public Class all_Dept
 
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 1 Then
-            ' Ticks are stored as 0 and -1 so that Not flips between them: Not 0 is -1 and Not -1
-            ' is 0.
-            dtg_cash.CurrentCell.Value = Not dtg_cash.CurrentCell.Value
+            ' Ticks are stored as Booleans, which Mono's check box draws; True compares equal to -1.
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
     End Sub
 
@@ -142,7 +141,7 @@ Public Class all_Dept
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            dtg_cash.Rows(i).Cells(1).Value = -1
+            dtg_cash.Rows(i).Cells(1).Value = True
         Next
     End Sub
 

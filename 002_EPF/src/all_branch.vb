@@ -22,7 +22,7 @@ Public Class all_branch
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
             For c = 0 To dtg_cash.Rows.Count - 1
-                dtg_cash.Rows(c).Cells(1).Value = -1
+                dtg_cash.Rows(c).Cells(1).Value = True
             Next
         ElseIf e.KeyData = (Keys.U Or Keys.Alt) Then
             For c = 0 To dtg_cash.Rows.Count - 1
@@ -113,9 +113,9 @@ Public Class all_branch
     Public dd As New DataTable
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 1 Then
-            ' The column is read-only, so ticks change only here. Not 0 gives -1 and Not -1 gives
-            ' 0, so a tick is stored as -1.
-            dtg_cash.CurrentCell.Value = Not dtg_cash.CurrentCell.Value
+            ' The column is read-only, so ticks change only here. A tick is stored as True, which
+            ' Mono's check box draws and which compares equal to -1.
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
 
 
@@ -135,7 +135,7 @@ Public Class all_branch
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Branch_Id_Report_new = ""
         For i = 0 To dtg_cash.Rows.Count - 1
-            ' Ticks are -1 from the toggle, Select All and Alt+A; a row counts as chosen when its
+            ' Ticks are True (-1) from the toggle, Select All and Alt+A; a row counts as chosen when its
             ' value is -1 or 1.
             If dtg_cash.Rows(i).Cells(1).Value = -1 Or dtg_cash.Rows(i).Cells(1).Value = 1 Then
                 Branch_Id_Report_new = Branch_Id_Report_new & "," & dtg_cash.Rows(i).Cells(0).Value
@@ -154,7 +154,7 @@ Public Class all_branch
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For i = 0 To dtg_cash.Rows.Count - 1
-            dtg_cash.Rows(i).Cells(1).Value = -1
+            dtg_cash.Rows(i).Cells(1).Value = True
         Next
     End Sub
 

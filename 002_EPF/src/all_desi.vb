@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Imports System.IO
 Imports System.Text.RegularExpressions
 ''' <summary>
-''' Job-title picker. Ticks are stored in column 1 as -1 (ticked) or 0 (unticked), and Next turns
+''' Job-title picker. Ticks are stored in column 1 as True (-1) or 0/False (unticked), and Next turns
 ''' them into a comma list of designation ids.
 ''' </summary>
 Public Class all_desi
@@ -38,7 +38,7 @@ Public Class all_desi
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
             For i As Integer = 0 To dtg_cash.Rows.Count - 1
-                dtg_cash.Rows(i).Cells(1).Value = -1
+                dtg_cash.Rows(i).Cells(1).Value = True
             Next
         ElseIf e.KeyData = (Keys.U Or Keys.Alt) Then
             For i As Integer = 0 To dtg_cash.Rows.Count - 1
@@ -122,8 +122,8 @@ Public Class all_desi
 
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 1 Then
-            ' The column is read-only, so ticking happens here. Not 0 gives -1 and Not -1 gives 0.
-            dtg_cash.CurrentCell.Value = Not dtg_cash.CurrentCell.Value
+            ' The column is read-only, so ticking happens here, as Booleans (Mono draws only those).
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
     End Sub
 
@@ -221,7 +221,7 @@ Public Class all_desi
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            dtg_cash.Rows(i).Cells(1).Value = -1
+            dtg_cash.Rows(i).Cells(1).Value = True
         Next
     End Sub
 

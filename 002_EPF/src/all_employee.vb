@@ -22,7 +22,7 @@ Public Class all_employee
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
             For i As Integer = 0 To Me.dtg_cash.Rows.Count() - 1
-                Me.dtg_cash.Rows(i).Cells(1).Value() = -1
+                Me.dtg_cash.Rows(i).Cells(1).Value() = True
             Next
         ElseIf e.KeyData = (Keys.U Or Keys.Alt) Then
             For i As Integer = 0 To Me.dtg_cash.Rows.Count() - 1
@@ -199,10 +199,10 @@ Public Class all_employee
 
     Private Sub dtg_cash_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
 
-        ' The grid and this column are read-only, so ticks are toggled here in code. Not 0 gives
-        ' -1 and Not -1 gives 0, so a cell only ever holds 0 or -1.
+        ' The grid and this column are read-only, so ticks are toggled here in code, as Booleans:
+        ' Mono's check box draws only those, and True compares equal to -1.
         If e.ColumnIndex = 1 Then
-            dtg_cash.CurrentCell.Value = Not dtg_cash.CurrentCell.Value
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
     End Sub
 
@@ -221,7 +221,7 @@ Public Class all_employee
         End If
         Employee_Id_Report_new = ""
         For i As Integer = 0 To Me.dtg_cash.Rows.Count() - 1
-            ' A ticked row holds -1, from a click, Alt+A or Select All. A value of 1 is also
+            ' A ticked row holds True (-1), from a click, Alt+A or Select All. A value of 1 is also
             ' accepted as ticked.
             If Me.dtg_cash.Rows(i).Cells(1).Value() = -1 Or Me.dtg_cash.Rows(i).Cells(1).Value() = 1 Then
                 Employee_Id_Report_new = Employee_Id_Report_new & "," & Me.dtg_cash.Rows(i).Cells(0).Value()
@@ -402,7 +402,7 @@ Public Class all_employee
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For i As Integer = 0 To Me.dtg_cash.Rows.Count() - 1
-            Me.dtg_cash.Rows(i).Cells(1).Value() = -1
+            Me.dtg_cash.Rows(i).Cells(1).Value() = True
         Next
     End Sub
 

@@ -113,8 +113,8 @@ Public Class email_send
         End If
         Dim extra_month As Integer = 0
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            ' A row counts as selected when its check cell holds -1 (VB True, set by the links and
-            ' by Not on 0) or 1.
+            ' A row counts as selected when its check cell holds True (-1, set by the links and
+            ' the click) or 1.
             If dtg_cash.Rows(i).Cells(1).Value = -1 Or dtg_cash.Rows(i).Cells(1).Value = 1 Then
                 extra_month += 1
                 ' Only emptiness is checked here. A malformed address passes and fails later when
@@ -356,7 +356,7 @@ Public Class email_send
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.A) Then
             For i As Integer = 0 To dtg_cash.Rows.Count - 1
-                dtg_cash.Rows(i).Cells(1).Value = -1
+                dtg_cash.Rows(i).Cells(1).Value = True
 
             Next
         ElseIf e.KeyData = (Keys.Alt Or Keys.U) Then
@@ -430,7 +430,7 @@ Public Class email_send
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            dtg_cash.Rows(i).Cells(1).Value = -1
+            dtg_cash.Rows(i).Cells(1).Value = True
         Next
     End Sub
 
@@ -469,9 +469,9 @@ Public Class email_send
     End Sub
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 1 Then
-            ' The check column is ReadOnly, so the grid does not toggle it. Not on the Integer
-            ' turns 0 into -1 and -1 into 0.
-            dtg_cash.CurrentRow.Cells(1).Value = Not dtg_cash.CurrentRow.Cells(1).Value
+            ' The check column is ReadOnly, so the grid does not toggle it. The tick is a Boolean,
+            ' which Mono's check box draws.
+            dtg_cash.CurrentRow.Cells(1).Value = Not CBool(dtg_cash.CurrentRow.Cells(1).Value)
         End If
     End Sub
     Private Sub dtg_cash_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellContentClick

@@ -63,7 +63,7 @@ Partial Public Class employee_detail
             If Val(reader("branch1").ToString) = 0 Then
                 cmb_branch.SelectedIndex = 0
             Else
-                cmb_branch.SelectedValue = Val(reader("branch1").ToString)
+                cmb_branch.SelectedValue = CUInt(Val(reader("branch1").ToString))
             End If
 
 
@@ -170,7 +170,7 @@ Partial Public Class employee_detail
             txt_epf.Text = Trim(reader("epf").ToString)
             txt_city.Text = Trim(reader("city").ToString)
 
-            cmb_reason.SelectedValue = reader("reason")
+            cmb_reason.SelectedValue = CUInt(Val(reader("reason").ToString))
 
             If Trim(reader("designation").ToString) = "" Then
                 cmb_desi.SelectedIndex = 0
@@ -419,7 +419,7 @@ Partial Public Class employee_detail
         End If
 
         fill_nom(txt_emp_id.Text)
-        cmb_nominee.SelectedValue = nomi
+        cmb_nominee.SelectedValue = CUInt(nomi)
 
         ' After a load the form is in view mode. Save and Cancel stay off until Edit is pressed.
         Call enbl(True)

@@ -256,7 +256,7 @@ Public Class firm_detail
                 cmb_state.Text = Trim(reader("state").ToString)
             End If
             ' The stored status is matched against the ValueMember ids set in Fill_status.
-            cmb_status.SelectedValue = Val(reader("status").ToString)
+            cmb_status.SelectedValue = CInt(Val(reader("status").ToString))
             ' Any type other than Brick or Exempted, including "No", leaves both boxes unchecked.
             If Trim(reader("type").ToString) = "Brick" Then
                 chk_brick.Checked = True

@@ -518,8 +518,9 @@ Public Class grid_pay_slip_comb
 
         Next
 
-        Dim email As New email_send
-        email.ShowDialog()
+        Using email As New email_send
+            email.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click

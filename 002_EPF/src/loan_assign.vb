@@ -329,8 +329,8 @@ Public Class loan_assign
 
         If reader.Read Then
             txt_code.Text = reader("id").ToString
-            Me.cmb_loan.SelectedValue = Val(reader("lid").ToString)
-            cmb_emp.SelectedValue = Val(reader("emp_id").ToString)
+            Me.cmb_loan.SelectedValue = CUInt(Val(reader("lid").ToString))
+            cmb_emp.SelectedValue = reader("emp_id").ToString
             cmb_month.SelectedIndex = CInt(Val(reader("mon").ToString))
             Me.txt_amt.Text = reader("amt").ToString
             txt_ins.Text = Val(reader("ins").ToString)

@@ -234,7 +234,7 @@ Public Class nominee_master
         ' The employee form's nominee list is refreshed before its selection is set to the current
         ' id.
         employee_detail.fill_nom(dd)
-        employee_detail.cmb_nominee.SelectedValue = txt_id.Text
+        employee_detail.cmb_nominee.SelectedValue = CUInt(Val(txt_id.Text))
     End Sub
 
     Sub clr()

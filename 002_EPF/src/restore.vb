@@ -102,7 +102,7 @@ Public Class restore
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 0 Then
             ' The column is read-only, so a click toggles the value here instead.
-            dtg_cash.CurrentCell.Value = Not (dtg_cash.CurrentCell.Value)
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
     End Sub
 
@@ -113,7 +113,7 @@ Public Class restore
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            dtg_cash.Rows(i).Cells(0).Value = -1
+            dtg_cash.Rows(i).Cells(0).Value = True
         Next
 
     End Sub
@@ -142,7 +142,7 @@ Public Class restore
 
         connection_cmp()
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
-            ' Select All stores -1 in the cell, so both -1 and 1 count as ticked.
+            ' Select All stores True (-1) in the cell, so both -1 and 1 count as ticked.
             If dtg_cash.Rows(i).Cells(0).Value = -1 Or dtg_cash.Rows(i).Cells(0).Value = 1 Then
                 Dim filename As String = dtg_cash.Rows(i).Cells(2).Value
                 Dim sc_name As String = dtg_cash.Rows(i).Cells(1).Value

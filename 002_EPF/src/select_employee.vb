@@ -153,7 +153,8 @@ Public Class select_employee
     End Sub
 
     Private Sub dtg_emp_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtg_emp.DoubleClick
-        cell_click()
+        ' cell_click closes the form, so it runs after the grid has finished with the double-click.
+        BeginInvoke(New MethodInvoker(AddressOf cell_click))
     End Sub
 
     Private Sub dtg_emp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtg_emp.KeyDown

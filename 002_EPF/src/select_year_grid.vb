@@ -33,7 +33,7 @@ Public Class select_year_grid
         ElseIf e.KeyData = (Keys.Alt Or Keys.A) Then
             For moveRow As Integer = 0 To dtg_cash.Rows.Count - 1
 
-                dtg_cash.Rows(moveRow).Cells(1).Value = -1
+                dtg_cash.Rows(moveRow).Cells(1).Value = True
             Next
         ElseIf e.KeyData = (Keys.Alt Or Keys.U) Then
             For moveRow As Integer = 0 To dtg_cash.Rows.Count - 1
@@ -201,9 +201,9 @@ Public Class select_year_grid
 
     Private Sub dtg_cash_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
         If e.ColumnIndex = 1 Then
-            ' The grid is read-only, so the checkbox does not toggle by itself. Not turns Nothing
-            ' or 0 into -1 and -1 back into 0.
-            dtg_cash.CurrentCell.Value = Not dtg_cash.CurrentCell.Value
+            ' The grid is read-only, so the checkbox does not toggle by itself. Nothing or 0 turns
+            ' into True, which Mono's check box draws, and True back into False.
+            dtg_cash.CurrentCell.Value = Not CBool(dtg_cash.CurrentCell.Value)
         End If
     End Sub
     Private Sub dtg_cash_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellContentClick
@@ -250,8 +250,8 @@ Public Class select_year_grid
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         For i As Integer = 0 To dtg_cash.Rows.Count - 1 Step 1
-            ' A checked cell holds -1 (VB True as a number, set by Select All or the click
-            ' toggle). An unchecked cell holds 0 or Nothing.
+            ' A checked cell holds True (-1 as a number, set by Select All or the click
+            ' toggle). An unchecked cell holds False, 0 or Nothing.
             If dtg_cash.Rows(i).Cells(1).Value = -1 Or dtg_cash.Rows(i).Cells(1).Value = 1 Then
                 ' Rows hidden because the company already exists in the new year are skipped even
                 ' when checked by Select All.
@@ -411,7 +411,7 @@ Public Class select_year_grid
     Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         For moveRow As Integer = 0 To dtg_cash.Rows.Count - 1
 
-            dtg_cash.Rows(moveRow).Cells(1).Value = -1
+            dtg_cash.Rows(moveRow).Cells(1).Value = True
         Next
     End Sub
 

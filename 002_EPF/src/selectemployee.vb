@@ -19,7 +19,7 @@ Public Class selectemployee
     Dim btn_status As String
     Public bMgr As BindingManagerBase
     Public tb, dd, tb1 As New DataTable
-    Dim id As Integer
+    Dim id As String
     ''' <summary>
     ''' The reader must be closed before the adapter Fill below, because this connection runs one
     ''' command result at a time. The first pass feeds name autocomplete. The second binds the list,

@@ -28,7 +28,7 @@ Public Class selectemployee_uan
     Public dd As New DataTable
     Public tb1 As New DataTable
     Public emp_id As Integer
-    Dim id As Integer
+    Dim id As String
     Public Sub fill_grid()
         Dim nameCollection As New List(Of String)
         Dim autoCollection As New AutoCompleteStringCollection()

@@ -137,8 +137,9 @@ Partial Public Class selection_report
             End If
             ' EMAILVAR is set before the modal e-mail form is shown.
             EMAILVAR = "selection_report"
-            Dim em As New email_send
-            em.ShowDialog()
+            Using em As New email_send
+                em.ShowDialog()
+            End Using
         End If
     End Sub
 
@@ -158,8 +159,9 @@ Partial Public Class selection_report
                 email_file_Selection = Excel_File_Path_Mail_Save
             End If
             EMAILVAR = "selection_report"
-            Dim em As New email_send
-            em.ShowDialog()
+            Using em As New email_send
+                em.ShowDialog()
+            End Using
         End If
     End Sub
     Public Sub Mail_Ms_Excel()
@@ -178,8 +180,9 @@ Partial Public Class selection_report
                 email_file_Selection = Excel_File_Path_Mail_Save
             End If
             EMAILVAR = "selection_report"
-            Dim em As New email_send
-            em.ShowDialog()
+            Using em As New email_send
+                em.ShowDialog()
+            End Using
         End If
     End Sub
     Public Sub Mail_PDF()
@@ -198,8 +201,9 @@ Partial Public Class selection_report
                 email_file_Selection = Excel_File_Path_Mail_Save
             End If
             EMAILVAR = "selection_report"
-            Dim em As New email_send
-            em.ShowDialog()
+            Using em As New email_send
+                em.ShowDialog()
+            End Using
         End If
     End Sub
     Private Sub btn_email_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_email.Click

@@ -27,7 +27,7 @@ Public Class student_atten
         mon = Salary_generation.cmb_month.SelectedIndex
         lbl_head.Text = Salary_generation.txt_name.Text & " : " & Salary_generation.cmb_month.Text & " " & Salary_generation.year
         For d As Integer = 1 To Val(Salary_generation.lbl_days.Text)
-            dtg_day.Rows.Add(d, WeekdayName(Weekday(DateSerial(Val(Salary_generation.year), mon, d))), "")
+            dtg_day.Rows.Add(d, WeekdayName(Weekday(DateSerial(Val(Salary_generation.year), mon, d)), False, FirstDayOfWeek.Sunday), "")
         Next
         cmd = New MySqlCommand("select * from day_wise where emp_id=@emp_id and month=@month", conn)
         cmd.Parameters.AddWithValue("@emp_id", emp_id)

@@ -15,10 +15,51 @@ Namespace Microsoft.Office.Interop.Excel
 
         Friend Sub New(ByVal app As Application, ByVal filename As String)
             _app = app
+            If Path.GetExtension(filename).ToLowerInvariant() = ".csv" Then
+                ReadCsv(HostPath(filename))
+                Return
+            End If
             Using stream As New MemoryStream(File.ReadAllBytes(HostPath(filename)))
                 Book = WorkbookFactory.Create(stream)
             End Using
             ActiveSheet = New Worksheet(Me, Book.ActiveSheetIndex)
+        End Sub
+
+        ''' <summary>A .csv opens as Excel opens it: one sheet named after the file, comma-separated fields,
+        ''' double-quoted where they hold commas, quotes ("") or line breaks; numbers become numbers.</summary>
+        Private Sub ReadCsv(ByVal path As String)
+            Book = New HSSFWorkbook()
+            Book.CreateSheet(Left(IO.Path.GetFileNameWithoutExtension(path), 31))
+            ActiveSheet = New Worksheet(Me, 0)
+            Dim text As String = File.ReadAllText(path).Replace(vbCrLf, vbLf).TrimEnd(ChrW(10)) & vbLf
+            Dim field As New Text.StringBuilder()
+            Dim quoted As Boolean = False
+            Dim row As Integer = 1, column As Integer = 1
+            For i As Integer = 0 To text.Length - 1
+                Dim c As Char = text(i)
+                If quoted AndAlso c = """"c AndAlso i + 1 < text.Length AndAlso text(i + 1) = """"c Then
+                    field.Append(c)
+                    i += 1
+                ElseIf c = """"c Then
+                    quoted = Not quoted
+                ElseIf quoted OrElse (c <> ","c AndAlso c <> ChrW(10)) Then
+                    field.Append(c)
+                Else
+                    Dim number As Double
+                    Dim cell As Range = DirectCast(ActiveSheet.Cells.Item(row, column), Range)
+                    If Double.TryParse(field.ToString(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, number) Then
+                        cell.Value = number
+                    Else
+                        cell.Value = field.ToString()
+                    End If
+                    field.Clear()
+                    column += 1
+                    If c <> ","c Then
+                        row += 1
+                        column = 1
+                    End If
+                End If
+            Next
         End Sub
 
         Friend ReadOnly Property Version As NPOI.SS.SpreadsheetVersion
