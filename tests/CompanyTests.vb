@@ -34,7 +34,8 @@ Public Class CompanyTests
         Assert.Equal("", Global.EPF.Module1.CMP_CITY)
         Dim emp = Forms.select_employee
         emp.dtg_emp.CurrentCell = emp.dtg_emp.Rows(0).Cells(4)
-        DoubleClick(emp.dtg_emp)
+        Raise(emp.dtg_emp, "OnDoubleClick", EventArgs.Empty)
+        Pump()
         Assert.Equal("Ravi Kumar", main.txt_employee.Text)
         Assert.False(Forms.select_employer.Visible)
 
@@ -206,12 +207,8 @@ Public Class CompanyTests
         For Each r As DataGridViewRow In pick.dtg_emp.Rows
             If r.Cells(0).Value = db Then pick.dtg_emp.CurrentCell = r.Cells(1)
         Next
-        DoubleClick(pick.dtg_emp)
-    End Sub
-
-    ' A double-click on the grid, as Mono raises it from the mouse (the picker closes itself inside it).
-    Private Shared Sub DoubleClick(ByVal grid As DataGridView)
-        GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        ' A double-click, as Mono raises it from the mouse (the picker closes itself inside it).
+        Raise(pick.dtg_emp, "OnDoubleClick", EventArgs.Empty)
         Pump()
     End Sub
 

@@ -275,12 +275,6 @@ Public Class MasterTests
         Pump(3)
     End Sub
 
-    ' Clicks a row as a user does (CellClick enables Edit and Delete).
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
-    End Sub
-
     ' Answers the next InputBox (a plain Form with a TextBox) with text and OK.
     Private Shared Sub Typing(ByVal text As String)
         Dim t As New Timer With {.Interval = 50}

@@ -193,7 +193,7 @@ Public Class SalaryTests
             Pick(f, "Asha")
             Dim firstDay As String = ""
             WhenOpen("student_atten", Sub(d) firstDay = CStr(CType(d.Controls.Find("dtg_day", True)(0), DataGridView).Rows(0).Cells(1).Value))
-            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lnk1, {New LinkLabelLinkClickedEventArgs(f.lnk1.Links(0))})
+            Raise(f.lnk1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.lnk1.Links(0)))
             ' 1 May 2024 was a Wednesday.
             Assert.Equal("Wednesday", firstDay)
         Finally
@@ -209,8 +209,7 @@ Public Class SalaryTests
             Generate(f, "Asha", 27)
             Dim balance As String = ""
             WhenOpen("advance", Sub(d) balance = CStr(CType(d.Controls.Find("dtg_loan", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "Balance").Cells(1).Value))
-            f.dtg_loan.CurrentCell = f.dtg_loan.Rows(0).Cells(1)
-            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dtg_loan, {New DataGridViewCellEventArgs(1, 0)})
+            ClickCell(f.dtg_loan, 0)
             ' 5000 lent, May's instalment of 1000 paid.
             Assert.Equal("4000", balance)
         Finally

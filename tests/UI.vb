@@ -52,6 +52,17 @@ Public Module UI
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
 
+    ' Raises a control's protected On... method as the user's mouse does (e.g. "OnDoubleClick").
+    Public Sub Raise(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
+    End Sub
+
+    ' Clicks a row's column 1 as a user does (the current cell moves there, then CellClick).
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(1, row))
+    End Sub
+
     ' Runs action on the first open form named formName (forms made with New have no default instance).
     Public Sub WhenOpen(ByVal formName As String, ByVal action As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}

@@ -46,12 +46,8 @@ Namespace Microsoft.Office.Interop.Excel
                     field.Append(c)
                 Else
                     Dim number As Double
-                    Dim cell As Range = DirectCast(ActiveSheet.Cells.Item(row, column), Range)
-                    If Double.TryParse(field.ToString(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, number) Then
-                        cell.Value = number
-                    Else
-                        cell.Value = field.ToString()
-                    End If
+                    Dim isNumber As Boolean = Double.TryParse(field.ToString(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, number)
+                    ActiveSheet.Cells.Item(row, column) = If(isNumber, CObj(number), field.ToString())
                     field.Clear()
                     column += 1
                     If c <> ","c Then
