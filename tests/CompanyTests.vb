@@ -50,6 +50,25 @@ Public Class CompanyTests
     End Sub
 
     <Fact>
+    Public Sub EmployeePicker_SearchesByNameAndPfNoAndFillsItsGridAgain()
+        EpfApp.NewCompany("Search Co " & Format(Now, "HHmmssfff"))
+        Scalar("insert into employee_detail(emp_id, emp_code, emp_name, epf, epf_status) values('101', 'E1', 'Ravi Kumar', '101', 'Yes'), ('102', 'E2', 'Asha Rani', '102', 'Yes')")
+        Forms.MDIParent1.txt_employee.PerformClick()
+        Dim emp = Forms.select_employee
+        emp.txt_name.Text = "r"
+        emp.dtg_emp.Refresh()
+        Assert.Equal({"Ravi Kumar"}, emp.dtg_emp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(4).Value)).ToArray())
+        emp.txt_name.Text = ""
+        emp.dtg_emp.Refresh()
+        Assert.Equal(2, emp.dtg_emp.Rows.Count)
+        emp.txt_pfno.Text = "999"
+        emp.dtg_emp.Refresh()
+        Assert.Equal(0, emp.dtg_emp.Rows.Count)
+        emp.Close()
+        Pump()
+    End Sub
+
+    <Fact>
     Public Sub EmployerDetail_WithAnEmptyName_GivesTheFormsMessageAndMakesNoDatabase()
         Dim main = EpfApp.Main()
         Messages.Clear()

@@ -67,6 +67,8 @@ Public Class select_employee
             cmd.Parameters.AddWithValue("@pan", UCase(Trim(txt_pan.Text & "%")))
             adp.SelectCommand = cmd
             adp.Fill(ds, "employee_detail")
+            ' No sizing while the grid drops the last fill's columns (Mono sizes them against the new rows).
+            dtg_emp.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             dtg_emp.DataSource = ds
             dtg_emp.DataMember = "employee_detail"
             cmd.Dispose()
