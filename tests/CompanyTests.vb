@@ -52,7 +52,7 @@ Public Class CompanyTests
     <Fact>
     Public Sub EmployeePicker_SearchesByNameAndPfNoAndFillsItsGridAgain()
         EpfApp.NewCompany("Search Co " & Format(Now, "HHmmssfff"))
-        Scalar("insert into employee_detail(emp_id, emp_code, emp_name, epf, epf_status) values('101', 'E1', 'Ravi Kumar', '101', 'Yes'), ('102', 'E2', 'Asha Rani', '102', 'Yes')")
+        Scalar("insert into employee_detail(emp_id, emp_code, emp_name) values('101', 'E1', 'Ravi Kumar'), ('102', 'E2', 'Asha Rani')")
         Forms.MDIParent1.txt_employee.PerformClick()
         Dim emp = Forms.select_employee
         emp.txt_name.Text = "r"
