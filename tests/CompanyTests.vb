@@ -68,6 +68,24 @@ Public Class CompanyTests
         Pump()
     End Sub
 
+    ' Edit Employee opens Employee Detail on the clicked row, not on the employee picked before.
+    <Fact>
+    Public Sub EmployeePicker_EditEmployeeOpensTheClickedRow()
+        EpfApp.NewCompany("Pick Co " & Format(Now, "HHmmssfff"))
+        Scalar("insert into employee_detail(id, emp_id, emp_code, emp_name) values(1, '201', 'E1', 'Ravi Kumar'), (2, '202', 'E2', 'Asha Rani')")
+        Global.EPF.Module1.E_ID = "2"
+        Forms.MDIParent1.txt_employee.PerformClick()
+        Dim emp = Forms.select_employee
+        ClickCell(emp.dtg_emp, emp.dtg_emp.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(4).Value) = "Ravi Kumar").Index)
+        emp.Button1.PerformClick()
+        Pump()
+        Assert.Equal("Ravi Kumar", Forms.employee_detail.txt_emp_name.Text)
+        Assert.Equal("Ravi Kumar", Forms.MDIParent1.txt_employee.Text)
+        Forms.employee_detail.Close()
+        emp.Close()
+        Pump()
+    End Sub
+
     <Fact>
     Public Sub EmployerDetail_WithAnEmptyName_GivesTheFormsMessageAndMakesNoDatabase()
         Dim main = EpfApp.Main()

@@ -179,6 +179,7 @@ Public Class select_employee
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         MDIParent1.txt_employee.Text = dtg_emp.CurrentRow.Cells(4).Value
+        E_ID = dtg_emp.CurrentRow.Cells(0).Value
         ' Closing the default instance first means Show opens a new one rather than reusing one
         ' already open.
         employee_detail.Close()
