@@ -11,7 +11,7 @@ Public Class Form1
     Private soft As String
     Private lnk As String
     Private status As String
-    Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef conn As Long, ByVal val As Long) As Boolean
+    Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef conn As Integer, ByVal val As Integer) As Boolean
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -107,7 +107,7 @@ Public Class Form1
         Catch ex As Exception
             If reader IsNot Nothing Then reader.Close()
             conn.Close()
-            Return True
+            Throw
 
         End Try
     End Function
