@@ -94,6 +94,10 @@ Public Class Employer_Report
         Dim arr() As String = year.Split("-")
         Dim mon As String
         Dim log As Process
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         ' Index 3 and up, March to December, take the first year and January and February the
         ' second. The index formatted "00" gives the month, as in "01/04/2023".
         If cmb_month.SelectedIndex >= 3 Then
@@ -156,7 +160,7 @@ Public Class Employer_Report
         Next
 
         Dim tempDir As String = Environment.GetEnvironmentVariable("Temp")
-        Dim TmpFile As String = tempDir & "\" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim TmpFile As String = tempDir & "\" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls"
         If Not System.IO.Directory.Exists(Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text)) Then
             System.IO.Directory.CreateDirectory(Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text))
         End If
@@ -165,7 +169,7 @@ Public Class Employer_Report
             System.IO.Directory.CreateDirectory(Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text)
         End If
 
-        Dim file_name As String = Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim file_name As String = Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls"
         oXlApp.ActiveCell.Worksheet.SaveAs(file_name)
         oXlApp = Nothing
         ' Every process named EXCEL is ended, including any the user had open, before a new
