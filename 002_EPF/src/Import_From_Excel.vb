@@ -44,7 +44,11 @@ Public Class Import_From_Excel
         Dim oApp As Object
         ' create Excel Application "object"
 
-        oApp = CreateObject("Excel.Application")
+        Try
+            oApp = CreateObject("Excel.Application")
+        Catch ex As Exception
+            oApp = Nothing
+        End Try
         If oApp Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. " & _
             "This operation requires MS Excel to be installed " & _
@@ -55,12 +59,16 @@ Public Class Import_From_Excel
             ds = New DataSet
             ds.Clear()
             Dim xlWB As Excel.Workbook = .Workbooks.Open(opd.FileName)
+            Dim Progress As ProgressWaitForm = Nothing
+            Dim trans As MySqlTransaction = Nothing
+            Try
             xlWB.Activate()
             .Worksheets(1).Select()
             ' The scan stops at the first blank code in column 1. An empty cell has no Value, so
             ' ToString throws, and the empty Catch ends the loop the same way. row keeps the last
             ' sheet row that had a code.
             Dim i As Integer = 3
+            row = 0
 
             Try
                 While True
@@ -72,6 +80,8 @@ Public Class Import_From_Excel
             Catch ex As Exception
 
             End Try
+
+            If row < 3 Then Return
 
             cmd = New MySqlCommand("delete from emp_tmp", conn)
             cmd.ExecuteNonQuery()
@@ -112,6 +122,7 @@ Public Class Import_From_Excel
                 End Using
             Next
             '-------------
+            trans = conn.BeginTransaction()
             cmd = New MySqlCommand("delete from sal_gen where mon=@mon ", conn)
             ' The month's salary and detail rows are removed so a re-import replaces them. The
             ' filter is the month number only, not the year.
@@ -141,7 +152,7 @@ Public Class Import_From_Excel
             cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
             cmd.ExecuteNonQuery()
 
-            Dim Progress As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
+            Progress = ProgressWaitForm.ShowProgress(Me)
             Dim progressPercentage As Double = 5
             Dim updatePercentage As Double = 95 / Val(row)
             For i = 3 To row
@@ -184,6 +195,7 @@ Public Class Import_From_Excel
                     reader.Close()
                 End If
                 reader.Close()
+                If emp_id = "" Then Continue For
 
                 Try
                     cal_basic = Val(.Cells(i, 4).Value.ToString)
@@ -397,10 +409,10 @@ Public Class Import_From_Excel
                     da_Last = 0
                     If SYS_DA_CAL = "Yes" Then
                         If reader("name").ToString = "DA" Then
-                            ' The division and multiplication by otime cancel, so the DA row holds
-                            ' Math.Round(da_It) whenever otime is non-zero. DA skips the Days Wise
+                            ' DA is divided over the month's days and multiplied by the paid days
+                            ' (otime). DA skips the Days Wise
                             ' proration below.
-                            Dim da_Per_d As Double = Val(da_It) / Val(otime)
+                            Dim da_Per_d As Double = Val(da_It) / mon_days
                             da_Last = Math.Round(da_Per_d * otime)
                             dt.Rows.Add(Val(reader("id").ToString), reader("name").ToString, da_Last, reader("type").ToString, reader("link").ToString, reader("esi").ToString, reader("epf").ToString)
                             Continue While
@@ -451,7 +463,7 @@ Public Class Import_From_Excel
                 ' SYS_epf_10_per set to "Yes", use 10% instead.
                 If epf_status = "Yes" Then
                     If epf_basic = "Yes" Then
-                        epf_sal1 = all_total + IIf(SYS_ARREAR = "Yes", epf_arrear, 0)
+                        epf_sal1 = all_total + IIf(SYS_ARREAR = "Yes" And epf_arrear_status = "No", epf_arrear, 0)
                         epf_sal = epf_sal1
                         If SYS_FIRM_TYPE = "Brick" Or SYS_epf_10_per = "Yes" Then
                             pf_amount = Math.Round(epf_sal1 * 10 / 100)
@@ -463,7 +475,7 @@ Public Class Import_From_Excel
                             epf_sal1 = epf_rateSep(date3) + P_Arrear + increment
                             epf_sal = epf_sal1
                         Else
-                            epf_sal1 = all_total + P_Arrear
+                            epf_sal1 = all_total + IIf(epf_arrear_status = "No", P_Arrear, 0)
                             epf_sal = epf_sal1
                         End If
                         If SYS_FIRM_TYPE = "Brick" Or SYS_epf_10_per = "Yes" Then
@@ -661,6 +673,11 @@ Public Class Import_From_Excel
                             masdi = itformgs_medical_allowance
                         End If
                         itformgs_medical_deduction = masdi
+                        Dim RowSelect() As DataRow = dt.Select("[link]='Medical' and [type]='Deduction'")
+                        If RowSelect.Length > 0 Then
+                            dt.Rows.Remove(RowSelect(0))
+                            dt.Rows.Add(Val(medical_id), medical_det, Val(itformgs_medical_deduction), "Deduction", "Medical", "No", "No")
+                        End If
                     End If
 
                     Dim bonus_name As String = ""
@@ -918,10 +935,11 @@ Public Class Import_From_Excel
                 ' Increment Update Start
                 If Val(increment) > 0 Then
                     ' The master basic becomes this month's computed basic plus the increment
-                    ' (15000 + 500 = 15500). When basic comes from the master, re-importing the
-                    ' same month adds the increment on top of the already raised value.
-                    cmd = New MySqlCommand("update employee_detail set basic_pay=@basic_pay+@incre where emp_id=@emp_id  ", conn)
+                    ' (15000 + 500 = 15500). Re-importing the month already recorded in inc_date
+                    ' leaves the master basic as it is.
+                    cmd = New MySqlCommand("update employee_detail set basic_pay=@basic_pay+@incre where emp_id=@emp_id and (inc_date is null or inc_date<>@date1)  ", conn)
                     cmd.Parameters.AddWithValue("@basic_pay", basic_pay)
+                    cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime(("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & year).ToString).Date)
                     cmd.Parameters.AddWithValue("@emp_id", emp_id)
                     cmd.Parameters.AddWithValue("@incre", Val(increment))
                     cmd.ExecuteNonQuery()
@@ -978,13 +996,20 @@ Public Class Import_From_Excel
                     End If
                 Next
             Next
+            trans.Commit()
+            trans = Nothing
             Progress.Close()
+            Progress = Nothing
             MsgBox("Salary Imported Successfully", MsgBoxStyle.Information)
+            Catch
+                If trans IsNot Nothing Then trans.Rollback()
+                Throw
+            Finally
+                If Progress IsNot Nothing Then Progress.Close()
+                xlWB.Close(False)
+                .Quit()
+            End Try
         End With
-        Dim process_list4 As Process() = Process.GetProcessesByName("EXCEL")
-        For Each p As Process In process_list4
-            p.Kill()
-        Next
 
     End Sub
     ''' <summary>
@@ -1025,7 +1050,7 @@ Public Class Import_From_Excel
                 d = Convert.ToDateTime(ds.Tables("emp").Rows(0).Item("doj")) : me1 = Format(d.Month, "")
                 If ss(1) = year1 Then
                     me1 = ms - me1 + 1
-                ElseIf year = ss(0) Then
+                ElseIf year1 = ss(0) Then
                     me1 = 12 - me1 + ms + 1
                 Else
                     me1 = 12
@@ -1089,7 +1114,7 @@ Public Class Import_From_Excel
         If da_status = "Yes" Then
             get_da = 0.0
             cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime(("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month.SelectedIndex)).ToString).Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(get_year_using_month(cmb_month.SelectedIndex), cmb_month.SelectedIndex, 1))
             reader = cmd.ExecuteReader
             If reader.Read = True Then
                 get_da = Val(reader(0).ToString)
@@ -1158,6 +1183,10 @@ Public Class Import_From_Excel
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         If opd.FileName = "" Then Return
         import_from_excel()
     End Sub
@@ -1191,8 +1220,8 @@ Public Class Import_From_Excel
     Sub Employee_List_to_excel()
         get_year()
         Dim days_month As Integer = Val(cal_days(cmb_month.Text))
+        Dim oXL As Object = Nothing
         Try
-            Dim oXL As Object
             ' create Excel Application "object"
 
 
@@ -1253,7 +1282,7 @@ Public Class Import_From_Excel
                 Dim str As String
                 Dim file_path As String
                 str = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-                file_path = str & "\" & MDIParent1.txt_employer.Text & "_Salary_format_" & cmb_month.Text & "_" & get_year_using_month(cmb_month.SelectedIndex) & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                file_path = str & "\" & MDIParent1.txt_employer.Text & "_Salary_format_" & cmb_month.Text & "_" & get_year_using_month(cmb_month.SelectedIndex) & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
                 .ActiveCell.Worksheet.SaveAs(file_path)
                 ' make visible
                 oXL.Visible = True
@@ -1264,10 +1293,11 @@ Public Class Import_From_Excel
 
 
         Catch ex As Exception
-            Dim process_list4 As Process() = Process.GetProcessesByName("EXCEL")
-            For Each p As Process In process_list4
-                p.Kill()
-            Next
+            Try
+                oXL.DisplayAlerts = False
+                oXL.Quit()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -1275,12 +1305,12 @@ Public Class Import_From_Excel
     Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
 
-            ' Copies x2.xls to the desktop under a timestamped name; copy errors are swallowed
-            ' silently.
-            System.IO.File.Copy(Application.StartupPath & "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "/" & "Employee_Master_Format_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls")
+            ' Copies x2.xls to the desktop under a timestamped name; copy errors are shown
+            ' in a message.
+            System.IO.File.Copy(Application.StartupPath & "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "/" & "Employee_Master_Format_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls")
             MsgBox("Excel Has Been Saved To Your Desktop", MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

@@ -21,8 +21,16 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>Ends this "Excel": its workbooks are let go unsaved.</summary>
+        Public Sub Quit()
+            ActiveWorkbook = Nothing
+        End Sub
+
         ''' <summary>Kept only: this stand-in has no window to show.</summary>
         Public Property Visible As Boolean
+
+        ''' <summary>Kept only: this stand-in asks nothing.</summary>
+        Public Property DisplayAlerts As Boolean = True
 
         Public ReadOnly Property Worksheets As Sheets
             Get

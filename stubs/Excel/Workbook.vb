@@ -64,6 +64,11 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>Closes the workbook unsaved (the program passes SaveChanges False).</summary>
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
+            If _app.ActiveWorkbook Is Me Then _app.ActiveWorkbook = Nothing
+        End Sub
+
         Public Sub Activate()
             _app.ActiveWorkbook = Me
         End Sub
