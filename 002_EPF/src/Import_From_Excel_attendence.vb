@@ -25,7 +25,11 @@ Public Class Import_From_Excel_attendence
         set_theme_in_forms(Me)
     End Sub
     Sub import_from_excel()
-        Dim excel As Object = CreateObject("Excel.Application")
+        Dim excel As Object = Nothing
+        Try
+            excel = CreateObject("Excel.Application")
+        Catch ex As Exception
+        End Try
         If excel Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
         Else
@@ -37,12 +41,16 @@ Public Class Import_From_Excel_attendence
             ' Cells on objExcel reads the active sheet, so the first worksheet must stay active
             ' for the whole import.
             objWB = excel.Workbooks.Open(opd.FileName)
+            Dim pr As ProgressWaitForm = Nothing
+            Dim trans As MySqlTransaction = Nothing
+            Try
             objWB.Activate()
             objExcel.Worksheets(1).Select()
-            ' Row 1 is the header and data starts at row 2. If row 2 is already blank, row keeps
-            ' its earlier value (0 on a fresh form) and the employee loops below do not run.
+            ' Row 1 is the header and data starts at row 2. If row 2 is already blank, row stays 0
+            ' and the import stops before anything is deleted.
             Dim r As Integer = 2
             Dim c As Integer
+            row = 0
             Try
                 While True
                     ' The If has no body, so this loop ends only when reading column 3 throws: an
@@ -56,6 +64,7 @@ Public Class Import_From_Excel_attendence
                 End While
             Catch ex As Exception
             End Try
+            If row < 2 Then Exit Sub
             ' emp_tmp is emptied first, so the duplicate check below only catches PF numbers
             ' repeated within this sheet.
             cmd = New MySqlCommand("delete from emp_tmp", conn)
@@ -82,6 +91,7 @@ Public Class Import_From_Excel_attendence
                 reader.Close()
             Next
             ' Earlier results for this month are removed so the import replaces them.
+            trans = conn.BeginTransaction()
             cmd = New MySqlCommand("delete from sal_gen where mon=@mon ", conn)
             cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
             cmd.ExecuteNonQuery()
@@ -110,7 +120,7 @@ Public Class Import_From_Excel_attendence
             cmd = New MySqlCommand("delete from sal_gen_loan where mon=@mon", conn)
             cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
             cmd.ExecuteNonQuery()
-            Dim pr As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
+            pr = ProgressWaitForm.ShowProgress(Me)
             Dim i, i_inc As Double
             i = 5
             i_inc = (95 / Val(row))
@@ -148,8 +158,8 @@ Public Class Import_From_Excel_attendence
                 cmd.Parameters.AddWithValue("emp_code", Trim(objExcel.Cells(r, 1).Value.ToString))
                 cmd.Parameters.AddWithValue("now", Convert.ToDateTime("01/04/" & get_year_using_month(cmb_month.SelectedIndex)).Date)
                 reader = cmd.ExecuteReader
-                ' When no employee matches column 1, the string fields stay empty and the rows
-                ' below are still written with an empty emp_id.
+                ' When no employee matches column 1, the sheet row is skipped and nothing is
+                ' written for it.
                 If reader.Read Then
                     basic = Val((reader("basic_pay")).ToString)
                     esi_st = Trim((reader("esi_status")).ToString)
@@ -162,6 +172,9 @@ Public Class Import_From_Excel_attendence
                     dob = Val((reader("age")).ToString)
                     sal = (reader("da_status")).ToString
                     reader.Close()
+                Else
+                    reader.Close()
+                    Continue For
                 End If
                 reader.Close()
                 Dim day_A As Integer
@@ -371,10 +384,10 @@ Public Class Import_From_Excel_attendence
                     R_amt = 0.0
                     If sys_da_cal = "Yes" Then
                         If (reader("name")).ToString = "DA" Then
-                            ' Dividing by netpay and multiplying back leaves R_da_amt, so DA is
-                            ' paid in full, not by days. The GoTo skips the generic handling so DA
-                            ' is not added twice.
-                            Dim oneDAllow As Double = Val(R_da_amt) / Val(netpay)
+                            ' DA is prorated by paid days over the month's days, as Days Wise
+                            ' allowances are. The GoTo skips the generic handling so DA is not
+                            ' added twice.
+                            Dim oneDAllow As Double = Val(R_da_amt) / no_days
                             R_amt = Math.Round(oneDAllow * netpay)
                             other_all_tbl.Rows.Add(Val((reader("id")).ToString), (reader("name")).ToString, R_amt, (reader("type")).ToString)
                             GoTo next_line
@@ -653,17 +666,20 @@ nx:
 nx1:
                 Next
             Next
+            trans.Commit()
+            trans = Nothing
             pr.Close()
+            pr = Nothing
             MsgBox("Salary Imported Successfully", MsgBoxStyle.Information)
             objExcel = Nothing
-            Dim p() As System.Diagnostics.Process
-            Dim proc As Process
-            ' This ends every process named EXCEL on the machine, including Excel windows the user
-            ' opened separately.
-            p = Process.GetProcessesByName("EXCEL")
-            For Each proc In p
-                proc.Kill()
-            Next
+            Catch
+                If trans IsNot Nothing Then trans.Rollback()
+                Throw
+            Finally
+                If pr IsNot Nothing Then pr.Close()
+                objWB.Close(False)
+                excel.Quit()
+            End Try
         End If
 
 
@@ -677,7 +693,7 @@ nx1:
 
             Dim da_amt As Double = 0.0
             cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month.SelectedIndex).ToString).Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(get_year_using_month(cmb_month.SelectedIndex), cmb_month.SelectedIndex, 1))
             reader = cmd.ExecuteReader
             If reader.Read Then
                 da_amt = Val((reader(0)).ToString)
@@ -749,6 +765,10 @@ nx1:
         End Try
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         ' The import runs only after a file has been chosen, and opd keeps the last chosen file
         ' between clicks.
         If opd.FileName <> "" Then
@@ -775,8 +795,9 @@ nx1:
         Employee_List_to_excel()
     End Sub
     Sub Employee_List_to_excel()
+        Dim objExcel As Object = Nothing
         Try
-            Dim objExcel As Object = CreateObject("Excel.Application")
+            objExcel = CreateObject("Excel.Application")
             If objExcel Is Nothing Then
                 MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Else
@@ -826,8 +847,8 @@ nx1:
                 pr.Close()
 
                 Dim x As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-                ' The file name carries the employer name and a 12-hour time stamp.
-                Dim fill_name As String = x + "\" + MDIParent1.txt_employer.Text + "_Salary_format_" + Format(Now, "dd-MM-yyyy_hh-mm-ss") + ".xls"
+                ' The file name carries the employer name and a 24-hour time stamp.
+                Dim fill_name As String = x + "\" + MDIParent1.txt_employer.Text + "_Salary_format_" + Format(Now, "dd-MM-yyyy_HH-mm-ss") + ".xls"
                 excel.ActiveCell.Worksheet.SaveAs(fill_name)
                 objExcel.Visible = True
                 objWB.Activate()
@@ -835,14 +856,12 @@ nx1:
             End If
 
         Catch ex As Exception
-            ' On any error every Excel process is ended before the message is shown.
-            Dim p() As System.Diagnostics.Process
-            Dim p1 As Process
-            p = Process.GetProcessesByName("EXCEL")
-
-            For Each p1 In p
-                p1.Kill()
-            Next
+            ' On any error the Excel instance started here is ended before the message is shown.
+            Try
+                objExcel.DisplayAlerts = False
+                objExcel.Quit()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -851,7 +870,7 @@ nx1:
         Try
             ' Copy errors, such as a file of the same name already existing, are ignored without a
             ' message.
-            IO.File.Copy(Application.StartupPath + "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" + Format(Now, "dd-MM-yyyy_hh-mm-ss") + ".xls")
+            IO.File.Copy(Application.StartupPath + "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" + Format(Now, "dd-MM-yyyy_HH-mm-ss") + ".xls")
             MsgBox("Excel Has Been Saved To Your Desktop", MsgBoxStyle.Information)
         Catch ex As Exception
 
