@@ -56,7 +56,12 @@ Public Class Import_From_Excel_biomatrix
 
     End Sub
     Sub import_from_excel()
-        Dim excel_app As Object = CreateObject("Excel.Application")
+        Dim excel_app As Object = Nothing
+        Try
+            excel_app = CreateObject("Excel.Application")
+        Catch ex As Exception
+            excel_app = Nothing
+        End Try
 
         If excel_app Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
@@ -70,11 +75,15 @@ Public Class Import_From_Excel_biomatrix
             ds.Clear()
 
             libro = excel_app.Workbooks.Open(opd.FileName)
+            Dim progressForm As ProgressWaitForm = Nothing
+            Dim trans As MySqlTransaction = Nothing
+            Try
             libro.Activate()
 
             proceso.Worksheets(1).Select()
 
             Dim i As Integer = 2
+            row = 0
             Try
                 ' The scan stops at the first blank cell in column 3. A blank cell's Value is
                 ' Nothing, so ToString throws and the empty Catch ends the loop. That leaves row
@@ -85,6 +94,7 @@ Public Class Import_From_Excel_biomatrix
                 Loop
             Catch ex As Exception
             End Try
+            If row < 2 Then Exit Sub
 
 
             cmd = New MySqlCommand("delete from emp_tmp", conn)
@@ -117,8 +127,9 @@ Public Class Import_From_Excel_biomatrix
             ds.Clear()
             Dim emp_id As String = ""
             Dim emp_id_list As New List(Of Object)
-            cmd = New MySqlCommand("select e.emp_id from sal_gen s left join employee_detail e on e.emp_id=s.emp_id where s.mon=@mon and e.Department=@Department ", conn)
+            cmd = New MySqlCommand("select e.emp_id from sal_gen s left join employee_detail e on e.emp_id=s.emp_id where s.mon=@mon and (e.Department=@Department or @all_dept=1) ", conn)
             cmd.Parameters.AddWithValue("@Department", cmb_dept.SelectedValue)
+            cmd.Parameters.AddWithValue("@all_dept", IIf(cmb_dept.SelectedIndex = 0, 1, 0))
             cmd.Parameters.AddWithValue("mon", Me.cmb_month.SelectedIndex)
             adp.SelectCommand = cmd
             adp.Fill(ds)
@@ -130,6 +141,7 @@ Public Class Import_From_Excel_biomatrix
                 emp_id_list.Add(ds.Tables(0).Rows(i).Item(0))
             Next
             emp_id = Mid(emp_id, 2)
+            trans = conn.BeginTransaction()
             If Not emp_id = "" Then
                 cmd = New MySqlCommand("delete from sal_gen where   emp_id in (" & emp_id & ") and mon=@mon", conn)
                 cmd.Parameters.AddWithValue("mon", Me.cmb_month.SelectedIndex)
@@ -167,7 +179,7 @@ Public Class Import_From_Excel_biomatrix
                 add_emp_id_params(emp_id_list)
                 cmd.ExecuteNonQuery()
             End If
-            Dim progressForm As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
+            progressForm = ProgressWaitForm.ShowProgress(Me)
             Dim val2 As Double = 5
             ' Progress starts at 5 and gains 95/row for each of the row-1 data rows. It therefore
             ' ends just under 100 and is capped at 100.
@@ -243,6 +255,10 @@ Public Class Import_From_Excel_biomatrix
                     reader.Close()
                 End If
                 reader.Close()
+
+                If emp_id1 = "" Then
+                    Continue For
+                End If
 
                 ' Column map: 1 code, 3 worked days, 4 LWI, 5 CL, 6 FL, 7 weekly off, 8 arrear, 9
                 ' increment, 10 bonus advance, 11 VPF, 12 TDS, 13 routine advance. An empty cell
@@ -415,10 +431,10 @@ Public Class Import_From_Excel_biomatrix
                     amt = 0
                     If SYS_DA_CAL = "Yes" Then
                         If reader("name").ToString = "DA" Then
-                            ' Dividing by p_days and multiplying back leaves DA at the full amount
-                            ' from get_da, only rounded. For example, 1234.4 gives 1234 whatever
-                            ' the attendance.
-                            new_amt = Val(da) / Val(p_days)
+                            ' DA from get_da is prorated by present days over the month's days,
+                            ' as Days Wise allowances are: 3100 over 31 days with 28 present days
+                            ' gives 2800.
+                            new_amt = Val(da) / total_day_cal
                             amt = Math.Round(new_amt * p_days)
                             table.Rows.Add(Val(reader("id").ToString), reader("name").ToString, amt, reader("type").ToString, reader("link").ToString, reader("esi").ToString, reader("epf").ToString)
                             Continue Do
@@ -465,7 +481,7 @@ Public Class Import_From_Excel_biomatrix
                 End If
                 If epf_status = "Yes" Then
                     If epf_basic = "Yes" Then
-                        epf_sal3 = pf1 + IIf(SYS_ARREAR = "Yes", arrear, 0)
+                        epf_sal3 = pf1 + IIf(SYS_ARREAR = "Yes" And cl_adv = "No", arrear, 0)
                         epf_sal = epf_sal3
                         If SYS_FIRM_TYPE = "Brick" Or SYS_epf_10_per = "Yes" Then
                             ' The employee contribution is 10% for Brick firms or when
@@ -478,12 +494,12 @@ Public Class Import_From_Excel_biomatrix
                     Else
                         ' Without epf_basic, PF wages are capped at epf_rateSep for the salary
                         ' date, plus the capped arrear and the increment. Below the cap, the
-                        ' actual PF wages plus the capped arrear are used.
+                        ' actual PF wages, which already hold the arrear, are used.
                         If pf1 >= epf_rateSep(slry_dt) Then
                             epf_sal3 = epf_rateSep(slry_dt) + arr + incre
                             epf_sal = epf_sal3
                         Else
-                            epf_sal3 = pf1 + arr
+                            epf_sal3 = pf1 + IIf(cl_adv = "No", arr, 0)
                             epf_sal = epf_sal3
                         End If
                         If SYS_FIRM_TYPE = "Brick" Or SYS_epf_10_per = "Yes" Then
@@ -816,10 +832,12 @@ Public Class Import_From_Excel_biomatrix
                 ' Refreshes the year field, which the inc_date below is built from.
                 get_year()
                 If Val(incre) > 0 Then
-                    ' basic_pay becomes this month's basic plus the increment. Re-importing the
-                    ' same month reads the raised basic_pay.
-                    cmd = New MySqlCommand("update employee_detail set basic_pay=@basic_pay+@incre where emp_id=@emp_id  ", conn)
+                    ' basic_pay becomes this month's basic plus the increment, less any increment
+                    ' already recorded for this month. Re-importing the same month reads the
+                    ' raised basic_pay.
+                    cmd = New MySqlCommand("update employee_detail set basic_pay=@basic_pay+@incre-if(inc_date=@date1, ifnull(inc_amt,0), 0) where emp_id=@emp_id  ", conn)
                     cmd.Parameters.AddWithValue("@basic_pay", basic_pay)
+                    cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime(("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & year).ToString).Date)
                     cmd.Parameters.AddWithValue("@emp_id", emp_id1)
                     cmd.Parameters.AddWithValue("@incre", Val(incre))
                     cmd.ExecuteNonQuery()
@@ -875,16 +893,21 @@ Public Class Import_From_Excel_biomatrix
                 Next
 
             Next
-            ' Every running Excel process is killed, not only the one opened for this import.
+            trans.Commit()
+            trans = Nothing
             progressForm.Close()
+            progressForm = Nothing
             MsgBox("Salary Imported Successfully", MsgBoxStyle.Information)
             proceso = Nothing
-            Dim procs() As Process
-            Dim proc As Process
-            procs = Process.GetProcessesByName("EXCEL")
-            For Each proc In procs
-                proc.Kill()
-            Next
+            Catch
+                If trans IsNot Nothing Then trans.Rollback()
+                Throw
+            Finally
+                ' Only the workbook and the Excel instance opened for this import are closed.
+                If progressForm IsNot Nothing Then progressForm.Close()
+                libro.Close(False)
+                excel_app.Quit()
+            End Try
 
         End If
     End Sub
@@ -906,7 +929,7 @@ Public Class Import_From_Excel_biomatrix
         If da_status = "Yes" Then
             Dim da As Double = 0
             cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime(("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month.SelectedIndex)).ToString).Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(get_year_using_month(cmb_month.SelectedIndex), cmb_month.SelectedIndex, 1))
             reader = cmd.ExecuteReader
             If reader.Read = True Then
                 da = Val(reader.Item(0).ToString)
@@ -979,6 +1002,10 @@ Public Class Import_From_Excel_biomatrix
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         ' Save does nothing until a file has been chosen with Browse.
         If opd.FileName = "" Then
             Exit Sub
@@ -1008,8 +1035,8 @@ Public Class Import_From_Excel_biomatrix
         Employee_List_to_excel()
     End Sub
     Sub Employee_List_to_excel()
+        Dim excel_app As Object = Nothing
         Try
-            Dim excel_app As Object
             excel_app = CreateObject("Excel.Application")
 
             Dim proceso As Object
@@ -1058,8 +1085,8 @@ Public Class Import_From_Excel_biomatrix
             Dim myfilename As String
             Dim DestPath As String
             DestPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-            ' The file name uses the employer name and a 12-hour timestamp.
-            myfilename = DestPath & "\" & MDIParent1.txt_employer.Text & "_Salary_format_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            ' The file name uses the employer name and a 24-hour timestamp.
+            myfilename = DestPath & "\" & MDIParent1.txt_employer.Text & "_Salary_format_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
 
             proceso.ActiveCell.Worksheet.SaveAs(myfilename)
 
@@ -1068,19 +1095,19 @@ Public Class Import_From_Excel_biomatrix
             libro.Activate()
             proceso = Nothing
         Catch ex As Exception
-            ' On any error every Excel process is killed before the message is shown.
-            Dim procs() As Process = Process.GetProcessesByName("EXCEL")
-            Dim proc As Process
-            For Each proc In procs
-                proc.Kill()
-            Next
+            ' On any error the Excel instance started here is ended before the message is shown.
+            Try
+                excel_app.DisplayAlerts = False
+                excel_app.Quit()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
 
-            File.Copy(System.Windows.Forms.Application.StartupPath & "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" & (Format(Now, "dd-MM-yyyy_hh-mm-ss")) & ".xls")
+            File.Copy(System.Windows.Forms.Application.StartupPath & "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" & (Format(Now, "dd-MM-yyyy_HH-mm-ss")) & ".xls")
             MsgBox("Excel Has Been Saved To Your Desktop", MsgBoxStyle.Information)
         Catch ex As Exception
         End Try
