@@ -30,21 +30,29 @@ Public Class Import_From_Excel_daywise
 
     End Sub
     Sub import_from_excel()
-        Dim xlapp As Object = CreateObject("Excel.Application")
+        Dim xlapp As Object = Nothing
+        Try
+            xlapp = CreateObject("Excel.Application")
+        Catch ex As Exception
+        End Try
         If xlapp Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Dim xlsheet As Object
-        Dim xlbook As Microsoft.Office.Interop.Excel.Workbook
+        Dim xlbook As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim i As Integer
         xlsheet = xlapp
         ds = New DataSet
         ds.Clear()
+        Dim f As ProgressWaitForm = Nothing
+        Dim trans As MySqlTransaction = Nothing
+        Try
         xlbook = xlapp.Workbooks.Open(opd.FileName)
         xlbook.Activate()
         xlsheet.Worksheets(1).Select()
         i = 2
+        row = 0
         Try
             Do While True
                 ' The loop ends only when reading a cell throws, as when an empty cell's Value is
@@ -57,6 +65,7 @@ Public Class Import_From_Excel_daywise
         Catch ex As Exception
 
         End Try
+        If row < 2 Then Exit Sub
 
         ' emp_tmp is cleared first so that the duplicate check below only sees fund numbers from
         ' this sheet.
@@ -89,6 +98,7 @@ Public Class Import_From_Excel_daywise
         Next
         ' Earlier salary rows for the month are removed so that a second import replaces them
         ' rather than adding to them. The match is on month number only.
+        trans = conn.BeginTransaction()
         cmd = New MySqlCommand("delete from sal_gen where mon=@mon ", conn)
         cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
         cmd.ExecuteNonQuery()
@@ -118,7 +128,7 @@ Public Class Import_From_Excel_daywise
         cmd = New MySqlCommand("delete from sal_gen_loan where mon=@mon", conn)
         cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
         cmd.ExecuteNonQuery()
-        Dim f As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
+        f = ProgressWaitForm.ShowProgress(Me)
         Dim per As Double = 5
         Dim pf_no As Double
         ' Progress starts at 5 and each of the row - 1 data rows adds 95 / row. Example: row 20
@@ -171,6 +181,7 @@ Public Class Import_From_Excel_daywise
                 reader.Close()
             End If
             reader.Close()
+            If emp_id = "" Then Continue For
             Try
                 ' An empty cell has a Nothing Value, so ToString throws and the catch counts the
                 ' cell as 0.
@@ -209,14 +220,16 @@ Public Class Import_From_Excel_daywise
             ' Sheet column 2 holds the amount earned for the present days, and it is scaled up to
             ' a full month. Example: 13000 for 26 days in a 30-day month gives basic 15000 and
             ' day_basic 500.00, so cal_basic is 500 * 26 = 13000.
+            If p_days <> 0 Then
             da_row = Val(basic_pay / p_days) * month_days  ' month basic from amount of present days
             basic = Math.Round(Val(da_row.ToString))    ' basic auto Round 
+            End If
             day_basic = Math.Round(((Val(basic)) / month_days), 2)     ' per day basic and round with 2
             cal_basic = Math.Round(day_basic * dedu)   ' Calculate basic salary of paid days
             ' The derived full-month basic is written back to the employee, matched on the sheet's
-            ' fund number read as a number.
+            ' fund number as text.
             cmd = New MySqlCommand("update employee_detail set basic_pay=@basic_pay where epf=@epf", conn)
-            cmd.Parameters.AddWithValue("@epf", pf_no)
+            cmd.Parameters.AddWithValue("@epf", Trim(xlsheet.Cells(i, 3).Value.ToString()))
             cmd.Parameters.AddWithValue("@basic_pay", basic)
             cmd.ExecuteNonQuery()
             ' Ids 19 to 24 are the fixed ids for Basic, Arrear, PF, VPF, ESI and TDS in
@@ -281,9 +294,9 @@ Public Class Import_From_Excel_daywise
 
                 If SYS_DA_CAL = "Yes" Then
                     If reader("name").ToString() = "DA" Then
-                        ' Dividing by dedu and then multiplying by it cancels out, so DA is the
-                        ' full get_da amount, rounded, and is not prorated by days.
-                        Dim amt_row As Double = Val(da_amt) / Val(dedu)
+                        ' DA is the get_da amount prorated by paid days over the month's days,
+                        ' as Days Wise amounts are.
+                        Dim amt_row As Double = Val(da_amt) / month_days
                         amt = Math.Round(amt_row * dedu)
                         dt.Rows.Add(Val(reader("id").ToString), reader("name").ToString, amt, reader("type").ToString)
                         Continue Do
@@ -517,14 +530,20 @@ Public Class Import_From_Excel_daywise
 
         Next
         ''''''' main end
+        trans.Commit()
+        trans = Nothing
         f.Close()
+        f = Nothing
         MsgBox("Salary Imported Successfully", MsgBoxStyle.Information)
         xlsheet = Nothing
-        Dim expros() As Process = System.Diagnostics.Process.GetProcessesByName("EXCEL")
-        Dim expro As Process
-        For Each expro In expros
-            expro.Kill()
-        Next
+        Catch
+            If trans IsNot Nothing Then trans.Rollback()
+            Throw
+        Finally
+            If f IsNot Nothing Then f.Close()
+            If xlbook IsNot Nothing Then xlbook.Close(False)
+            xlapp.Quit()
+        End Try
 
 
     End Sub
@@ -611,6 +630,10 @@ Public Class Import_From_Excel_daywise
     ''' Saving does nothing until a file has been picked with Browse.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         If opd.FileName <> "" Then
             import_from_excel()
         End If
@@ -636,7 +659,7 @@ Public Class Import_From_Excel_daywise
         Employee_List_to_excel()
     End Sub
     Sub Employee_List_to_excel()
-        Dim xlapp As Object
+        Dim xlapp As Object = Nothing
         Dim xlsheet As Object
         Dim xlbook As Microsoft.Office.Interop.Excel.Workbook
         Dim desktop As String
@@ -657,18 +680,18 @@ Public Class Import_From_Excel_daywise
             xlsheet.Worksheets(1).Select()
 
             desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-            filename = desktop & "\Employee_Master_Format_ " + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".xls"
+            filename = desktop & "\Employee_Master_Format_ " + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".xls"
             xlsheet.ActiveCell.Worksheet.SaveAs(filename)
 
             xlapp.Visible = True
             xlbook.Activate()
             xlsheet = Nothing
         Catch ex As Exception
-            Dim expros() As Process = System.Diagnostics.Process.GetProcessesByName("EXCEL")
-            Dim expro As Process
-            For Each expro In expros
-                expro.Kill()
-            Next
+            Try
+                xlapp.DisplayAlerts = False
+                xlapp.Quit()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Sub
 
@@ -677,7 +700,7 @@ Public Class Import_From_Excel_daywise
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
-            File.Copy(System.Windows.Forms.Application.StartupPath + "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".xls")
+            File.Copy(System.Windows.Forms.Application.StartupPath + "/x2.xls", Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".xls")
             MsgBox("Excel Has Been Saved To Your Desktop", MsgBoxStyle.Information)
         Catch ex As Exception
 
