@@ -28,7 +28,11 @@ Public Class Import_From_Excel_sgrd
     Dim tds_edu_cess As Double = 0
     Public Sub import_from_excel()
         Dim excel_obj As New Object
-        excel_obj = CreateObject("Excel.Application")
+        Try
+            excel_obj = CreateObject("Excel.Application")
+        Catch ex As Exception
+            excel_obj = Nothing
+        End Try
         If excel_obj Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This" & _
                             " operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
@@ -37,10 +41,15 @@ Public Class Import_From_Excel_sgrd
         Dim objExcel = excel_obj
         ds = New DataSet()
         ds.Clear()
-        Dim objBook As Microsoft.Office.Interop.Excel.Workbook = excel_obj.Workbooks.Open(opd.FileName)
+        Dim objBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim pform As ProgressWaitForm = Nothing
+        Dim trans As MySqlTransaction = Nothing
+        Try
+        objBook = excel_obj.Workbooks.Open(opd.FileName)
         objBook.Activate()
         objExcel.Worksheets(1).Select()
         Dim r As Integer = 2
+        row = 0
         Try
             ' Reading column 3 of an empty row throws, because its Value is Nothing, and the Catch
             ' is what ends this loop. Afterwards row holds the last sheet row that had an employee
@@ -53,6 +62,7 @@ Public Class Import_From_Excel_sgrd
             End While
         Catch ex As Exception
         End Try
+        If row < 2 Then Exit Sub
         ' emp_tmp is cleared and refilled from column 6 only to detect repeated PF numbers.
         ' Answering No exits before anything for the month is deleted, so the stored salary stays
         ' untouched.
@@ -85,6 +95,7 @@ Public Class Import_From_Excel_sgrd
         Next
         ' Re-importing a month replaces it. The month is matched by combo index alone, so the same
         ' month of any year is removed.
+        trans = conn.BeginTransaction()
         cmd = New MySqlCommand("delete from sal_gen where mon=@mon ", conn)
         cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
         cmd.ExecuteNonQuery()
@@ -113,7 +124,7 @@ Public Class Import_From_Excel_sgrd
         cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
         cmd.ExecuteNonQuery()
 
-        Dim pform As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
+        pform = ProgressWaitForm.ShowProgress(Me)
         Dim pvalue As Double = 5
         ' The bar starts at 5 and spreads the remaining 95 over the rows. For example, row = 21
         ' gives about 4.52 per row, and the result is clamped at 100.
@@ -150,8 +161,7 @@ Public Class Import_From_Excel_sgrd
             cmd.Parameters.AddWithValue("now", Convert.ToDateTime("01/04/" & get_year_using_month(cmb_month.SelectedIndex)).Date)
 
             reader = cmd.ExecuteReader
-            ' If emp_code is not found, every field stays empty. The row is still processed, and
-            ' the PF, ESI and DA checks against "Yes" all fail.
+            ' If emp_code is not found, the row is skipped and nothing is stored for it.
             If reader.Read Then
                 esi_status = Trim(reader("esi_status").ToString)
                 pf_status = Trim(reader("epf_status").ToString)
@@ -165,6 +175,7 @@ Public Class Import_From_Excel_sgrd
                 reader.Close()
             End If
             reader.Close()
+            If emp_id = "" Then Continue For
 
             Dim w_days As Double
 
@@ -356,11 +367,11 @@ Public Class Import_From_Excel_sgrd
             While reader.Read
                 Dim bas As Double = 0
 
-                ' da is divided by p_days and multiplied back, so the row gets the full da_cal
-                ' total rounded, not a prorated share.
+                ' The da_cal total is prorated like basic: divided by the month's days and
+                ' multiplied by p_days.
                 If SYS_DA_CAL = "Yes" Then
                     If reader("name").ToString = "DA" Then
-                        Dim da = Val(epf_amt) / Val(p_days)
+                        Dim da = Val(epf_amt) / m_days
                         bas = Math.Round(da * p_days)
                         dt.Rows.Add(Val(reader("id").ToString), reader("name").ToString, bas, reader("type").ToString)
                         Continue While
@@ -614,15 +625,21 @@ Public Class Import_From_Excel_sgrd
             Next
 
         Next
+        trans.Commit()
+        trans = Nothing
         pform.Close()
+        pform = Nothing
         MsgBox("Salary Imported Successfully", MsgBoxStyle.Information)
         objExcel = Nothing
-        ' Every process named EXCEL is ended, not only the one started by CreateObject.
-        Dim ps As Process() = Process.GetProcessesByName("EXCEL")
-
-        For Each PK As Process In ps
-            PK.Kill()
-        Next
+        Catch
+            If trans IsNot Nothing Then trans.Rollback()
+            Throw
+        Finally
+            ' Only the workbook and the Excel instance opened here are closed.
+            If pform IsNot Nothing Then pform.Close()
+            If objBook IsNot Nothing Then objBook.Close(False)
+            excel_obj.Quit()
+        End Try
 
     End Sub
     Function get_da(ByVal da_status As String) As Double
@@ -631,7 +648,7 @@ Public Class Import_From_Excel_sgrd
 
             cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
 
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month.SelectedIndex).ToString).Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(get_year_using_month(cmb_month.SelectedIndex), cmb_month.SelectedIndex, 1))
             reader = cmd.ExecuteReader
             If reader.Read Then
                 amt = Val(reader.Item(0).ToString)
@@ -708,6 +725,10 @@ Public Class Import_From_Excel_sgrd
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         ' With no file chosen, Save does nothing.
         If opd.FileName = "" Then
 
@@ -740,8 +761,8 @@ Public Class Import_From_Excel_sgrd
 
     Public Sub Employee_List_to_excel()
         Dim path2 As String
+        Dim excel_obj As Object = Nothing
         Try
-            Dim excel_obj As New Object
             excel_obj = CreateObject("Excel.Application")
             If excel_obj Is Nothing Then
                 MsgBox("It appears that Excel is not installed on this machine. This" & _
@@ -803,27 +824,26 @@ Public Class Import_From_Excel_sgrd
             smalldbl = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
 
 
-            ' hh is the 12-hour clock, so morning and afternoon exports at the same time would
-            ' share a name.
-            path2 = smalldbl & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            ' HH is the 24-hour clock, so morning and afternoon exports get different names.
+            path2 = smalldbl & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             objExcel.ActiveCell.Worksheet.SaveAs(path2)
             excel_obj.Visible = True
             objBook.Activate()
 
             objExcel = Nothing
         Catch ex As Exception
-            Dim ps As Process() = Process.GetProcessesByName("EXCEL")
-
-            For Each PK As Process In ps
-                PK.Kill()
-            Next
+            Try
+                excel_obj.DisplayAlerts = False
+                excel_obj.Quit()
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
-            System.IO.File.Copy(Application.StartupPath + "/x2.xls", System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls")
+            System.IO.File.Copy(Application.StartupPath + "/x2.xls", System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory) + "/Employee_Master_Format_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls")
             MsgBox("Excel Has Been Saved To Your Desktop", MsgBoxStyle.Information)
         Catch ex As Exception
 
