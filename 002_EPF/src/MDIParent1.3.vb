@@ -501,6 +501,10 @@ Partial Public Class MDIParent1
         ' File & ".zip" matches the name create_zip saved. Only the key folder was checked
         ' earlier, not this year subfolder.
         upload_data(File & ".zip", ftp_path & "/" & connect_database.txt_online_id.Text & "/" & txt_year.Text & "/")
+        If Not last_upload_ok Then
+            obj_progress.Close()
+            Exit Sub
+        End If
 
 
         obj_progress.UpdateProgress(Math.Round(100), "Uploading Data is " & Math.Round(100) & "% complete...")
@@ -537,7 +541,7 @@ Partial Public Class MDIParent1
             End Using
         Catch ex As System.Net.WebException
             Dim response As System.Net.FtpWebResponse = ex.Response
-            If response.StatusCode = System.Net.FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If response IsNot Nothing AndAlso response.StatusCode = System.Net.FtpStatusCode.ActionNotTakenFileUnavailable Then
                 Return False
             End If
         End Try
@@ -596,6 +600,7 @@ Partial Public Class MDIParent1
         myBak.Export()
 
     End Sub
+    Private last_upload_ok As Boolean
     Public Sub upload_data(ByVal from_path As String, ByVal to_path As String)
         Dim client As WebClient = New WebClient()
 
@@ -610,10 +615,12 @@ Partial Public Class MDIParent1
         ' With no proxy, the upload goes straight to the FTP host and ignores the system proxy
         ' setting.
         client.Proxy = Nothing
-        ' A failure is only shown in a message box and not rethrown, so the caller goes on to its
-        ' next step.
+        ' A failure is only shown in a message box and not rethrown; the caller learns of it
+        ' through last_upload_ok.
+        last_upload_ok = False
         Try
             client.UploadFile(New Uri(ftp_path), from_path)
+            last_upload_ok = True
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
