@@ -161,8 +161,8 @@ Partial Public Class MDIParent1
             request.Credentials = New NetworkCredential(ftp_username, ftp_password)
             request.Method = WebRequestMethods.Ftp.ListDirectory ' Command to list the file
 
-            Dim response As FtpWebResponse = DirectCast(request.GetResponse, FtpWebResponse)
-            Dim reader As New StreamReader(response.GetResponseStream)
+            Using response As FtpWebResponse = DirectCast(request.GetResponse, FtpWebResponse)
+            Using reader As New StreamReader(response.GetResponseStream)
 
             Dim strLine As String = reader.ReadLine
 
@@ -209,6 +209,8 @@ Partial Public Class MDIParent1
             Else
                 Return ""
             End If
+            End Using
+            End Using
 
         Catch ex As Exception
             Return ""
@@ -346,7 +348,7 @@ Partial Public Class MDIParent1
                 MsgBox("File Does Not Exist")
                 Exit Sub
             End If
-            Dim SW As New IO.StreamWriter(FILE_NAME)
+            Using SW As New IO.StreamWriter(FILE_NAME)
             cmd = New MySqlCommand("SELECT  e.acc_no,e.uan,if((e.phy_handicap_status='No'or e.phy_handicap_status='no'),'N','Y')as phy_handicap_status, if((e.documenttype='SA'),'',e.documenttype)as documenttype,e.documentnumber,e.bank_ifs_code,e.name, if(date_format(e.expirydate,'%d/%m/%Y')='01/01/1900','', date_format(e.expirydate,'%d/%m/%Y'))as expirydate,if((e.Edu_qual='SA'),'', e.Edu_qual)as Edu_qual,if((e.physicallyhandicap='SA'),'', e.physicallyhandicap)as physicallyhandicap,if((e.internationalworker='No'or e.internationalworker='no'),'N','Y')as internationalworker,e.sex,e.status, e.epf,e.epf_status,e.leave_date,f.epf as employerepf FROM employee_detail e left join firm_detail f on f.c_id=f.c_id where e.epf_status='Yes' and e.leave_date='1900-01-01 00:00:00' order by e.emp_id", conn)
             adp.SelectCommand = cmd
             adp.Fill(ds, "epf")
@@ -409,14 +411,15 @@ Partial Public Class MDIParent1
                 End If
             Next
             SW.Dispose()
+            End Using
             If Not System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(txt_year.Text)) Then
-                System.IO.Directory.CreateDirectory(Application.StartupPath & " \EPF" & Trim(txt_year.Text))
+                System.IO.Directory.CreateDirectory(Application.StartupPath & " \ KYC-" & Trim(txt_year.Text))
             End If
             If Not System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(txt_year.Text) & "\kyc") Then
-                System.IO.Directory.CreateDirectory(Application.StartupPath & "\ KYC-" & Trim(txt_year.Text) & "\kyc")
+                System.IO.Directory.CreateDirectory(Application.StartupPath & " \ KYC-" & Trim(txt_year.Text) & "\kyc")
             End If
             Dim oldLoc As String = Application.StartupPath & "\ESI.txt"
-            Dim newLoc As String = Application.StartupPath & " \ KYC-" & Trim(txt_year.Text) & "\kyc\" & txt_employer.Text & "_" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".txt"
+            Dim newLoc As String = Application.StartupPath & " \ KYC-" & Trim(txt_year.Text) & "\kyc\" & txt_employer.Text.Replace("/", "_") & "_" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".txt"
             IO.File.Copy(oldLoc, newLoc)
             SYS_TEXT_FILE_PATH = newLoc
             MsgBox("File has been Saved in " & newLoc, MsgBoxStyle.Information)
@@ -438,6 +441,7 @@ Partial Public Class MDIParent1
     Public Sub import_uanno()
         If connection() = False Then
             Me.Close()
+            Exit Sub
         End If
         ds = New DataSet
         ds.Clear()
@@ -460,7 +464,7 @@ Partial Public Class MDIParent1
             End If
             Dim s As String = ""
             If System.IO.File.Exists(txt_file_name) = True Then
-                Dim objReader As New System.IO.StreamReader(txt_file_name)
+                Using objReader As New System.IO.StreamReader(txt_file_name)
                 Dim sLine As String = ""
                 Dim delim As String = ","
                 Do While objReader.Peek() <> -1
@@ -468,6 +472,10 @@ Partial Public Class MDIParent1
 
                     ' split sline
                     Dim spl() As String = sLine.Split(delim)
+                    If spl.Length < 4 OrElse spl(1).Length < 15 Then
+                        sLine = ""
+                        Continue Do
+                    End If
                     Dim uan As String = spl(0)
                     Dim name As String = spl(2)
                     Dim f_name As String = spl(3)
@@ -489,6 +497,7 @@ Partial Public Class MDIParent1
                     adp.SelectCommand = cmd
                     adp.Fill(ds)
                 Loop
+                End Using
                 MsgBox("Upload Sucessfully", MsgBoxStyle.Information)
             Else
                 MsgBox("File Does Not Exist")
