@@ -267,8 +267,10 @@ Partial Public Class MDIParent1
     Private Sub LeaveRegisterEmployeeWiseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LeaveRegisterEmployeeWiseToolStripMenuItem.Click
         REPORTVAR = "leave_register"
         ' The dialog is modal and has no MdiParent, because Windows Forms refuses to show an MDI
-        ' child as a modal dialog. The menu stays blocked until all_employee closes, and REPORTVAR
+        ' child or a visible form as a modal dialog, so an open all_employee is closed first and a
+        ' new one loads. The menu stays blocked until all_employee closes, and REPORTVAR
         ' keeps this value until another menu changes it.
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -330,6 +332,7 @@ Partial Public Class MDIParent1
 
     Private Sub UANDocumentDetailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UANDocumentDetailToolStripMenuItem.Click
         REPORTVAR = "uan_detail"
+        If selection_report.Visible Then selection_report.Close()
         selection_report.ShowDialog()
 
     End Sub
@@ -466,6 +469,7 @@ Partial Public Class MDIParent1
 
     Private Sub LabourToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LabourToolStripMenuItem.Click
         REPORTVAR = "Labour_welfare"
+        If Employee_Report.Visible Then Employee_Report.Close()
         Employee_Report.ShowDialog()
     End Sub
 
@@ -517,6 +521,7 @@ Partial Public Class MDIParent1
 
     Private Sub LabourWelfareFundNewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LabourWelfareFundNewToolStripMenuItem.Click
         REPORTVAR = "Labour_welfare_n"
+        If Employee_Report.Visible Then Employee_Report.Close()
         Employee_Report.ShowDialog()
     End Sub
 
@@ -590,6 +595,7 @@ Partial Public Class MDIParent1
 
     Private Sub LWFWithCompanyDetailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LWFWithCompanyDetailToolStripMenuItem.Click
         REPORTVAR = "Labour_welfare_nn"
+        If Employee_Report.Visible Then Employee_Report.Close()
         Employee_Report.ShowDialog()
     End Sub
 
