@@ -827,7 +827,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             j = j + 1
         Next
         Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-        Dim filepath As String = desktop & "\" & filename & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim filepath As String = desktop & "\" & filename & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         obj.ActiveCell.Worksheet.SaveAs(filepath)
         obj = Nothing
         Marshal.ReleaseComObject(ex)
@@ -858,6 +858,8 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         Catch ex As Exception
             If lnk <> "C:\Program Files (x86)\MySQL\MySQL Server 5.1\bin\" Then
                 create_from_scma(scma, "C:\Program Files (x86)\MySQL\MySQL Server 5.1\bin\", file1)
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End If
         End Try
     End Sub
@@ -905,8 +907,8 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
 
     'internet connection checking .................................
     Private Declare Function InternetGetConnectedState Lib "wininet" _
-   (ByRef conn As Long, _
-   ByVal val As Long) As Boolean
+   (ByRef conn As Integer, _
+   ByVal val As Integer) As Boolean
     Public Function check_internet_connection() As Boolean
         Dim conn As Integer
         Dim ret As Boolean
@@ -1151,8 +1153,10 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         Return at & "," & IIf(SYS_TSS_BAL = "Yes", ot - ett, a)
     End Function
     Public Sub esi_ca_summary()
+        Dim xl As Object = Nothing
         Try
             Dim ex As Object = CreateObject("Excel.Application")
+            xl = ex
             If ex Is Nothing Then
                 MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
                 Exit Sub
@@ -1217,21 +1221,28 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             Next
 
             Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-            Dim filepath As String = desktop & "\" & MDIParent1.txt_employer.Text & "_Esi_ca_summary_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim filepath As String = desktop & "\" & MDIParent1.txt_employer.Text & "_Esi_ca_summary_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             obj.ActiveCell.Worksheet.SaveAs(filepath)
             ex.Visible = True
             xlwb.Activate()
             obj = Nothing
         Catch ex As Exception
-            Dim p As Process
-            For Each p In System.Diagnostics.Process.GetProcessesByName("EXCEL")
-                p.Kill()
-            Next
+            Try
+                If xl IsNot Nothing Then
+                    xl.DisplayAlerts = False
+                    xl.Quit()
+                End If
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
     Public Sub mc_template_gen()
+        If Employer_Report.cmb_month.SelectedIndex < 1 Then
+            MsgBox("Please select a month.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         
 
         Dim s As String = MDIParent1.txt_year.Text
@@ -1262,8 +1273,8 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         obj.Worksheets(1).Select()
 
         cmd = New MySqlCommand("SELECT  e.esi, e.emp_name, s.p_days, s.Esi_sal as gross_sal, " & _
-                                "convert(if (date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',if (date_format(e.leave_date,'%m')<='@mon',e.reason,'')),char) as reason , " & _
-                                "if (date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',if (date_format(e.leave_date,'%m')<='@mon',date_format(e.leave_date,'%d/%m/%Y'),'')) as leave_date , " & _
+                                "convert(if (date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',if (date_format(e.leave_date,'%m')<=@mon,e.reason,'')),char) as reason , " & _
+                                "if (date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',if (date_format(e.leave_date,'%m')<=@mon,date_format(e.leave_date,'%d/%m/%Y'),'')) as leave_date , " & _
                                 "1 as st " & _
                                 "FROM            sal_gen AS s LEFT OUTER JOIN  employee_detail AS e ON e.emp_id = s.emp_id " & _
                                 " where mon=@mon and e.esi_status='Yes'", conn)
@@ -1277,7 +1288,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
 
         For i = 0 To ds.Tables("master").Rows.Count - 1
 
-            Dim j As Integer = esi_list_new.IndexOf(ds.Tables("master").Rows(i).Item("esi"))
+            Dim j As Integer = ("," & esi_list_new & ",").IndexOf("," & ds.Tables("master").Rows(i).Item("esi") & ",")
             If j <> -1 Then
                 Continue For
             Else
@@ -1329,7 +1340,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
 
 
         Dim temp As String = Environment.GetEnvironmentVariable("Temp")
-        Dim file As String = temp & "\" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim file As String = temp & "\" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         If IO.Directory.Exists(Application.StartupPath & "\eESI-" & Trim(MDIParent1.txt_year.Text)) = False Then
             IO.Directory.CreateDirectory(Application.StartupPath & "\eESI-" & Trim(MDIParent1.txt_year.Text))
         End If
@@ -1337,7 +1348,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             IO.Directory.CreateDirectory(Application.StartupPath & "\eESI-" & Trim(MDIParent1.txt_year.Text) & "\" & Employer_Report.cmb_month.Text)
         End If
 
-        Dim filepath As String = Application.StartupPath & "\eESI-" & Trim(MDIParent1.txt_year.Text) & "\" & Employer_Report.cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim filepath As String = Application.StartupPath & "\eESI-" & Trim(MDIParent1.txt_year.Text) & "\" & Employer_Report.cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         obj.ActiveCell.Worksheet.SaveAs(filepath)
 
         obj = Nothing
