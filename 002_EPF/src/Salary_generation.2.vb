@@ -204,9 +204,9 @@ Partial Public Class Salary_generation
 
             ds = New DataSet
             ds.Clear()
-            ' This read must happen before the sal_gen_loan rows are deleted below, because the
-            ' number of rows it returns sets how many loan postings are reversed.
-            cmd = New MySqlCommand("select ins, loan_add from sal_gen_loan where emp_id=@emp_id and mon=@mon", conn)
+            ' This read must happen before the sal_gen_loan rows are deleted below, because each
+            ' saved row gives the loan, instalment and addition that are reversed.
+            cmd = New MySqlCommand("select lid, ins, loan_add from sal_gen_loan where emp_id=@emp_id and mon=@mon", conn)
             cmd.Parameters.AddWithValue("emp_id", txt_emp_id.Text)
             cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
             adp.SelectCommand = cmd
@@ -217,9 +217,9 @@ Partial Public Class Salary_generation
                 ' bal becomes (5000-2000)+1000 = 4000.
                 cmd = New MySqlCommand("update loan_assign set amt=amt-@loan_add, bal=(bal-@loan_add)+@ins where lid=@lid and emp_id=@emp_id", conn)
                 cmd.Parameters.AddWithValue("emp_id", txt_emp_id.Text)
-                cmd.Parameters.AddWithValue("lid", Val(dtg_loan.Rows(j).Cells(0).Value))
-                cmd.Parameters.AddWithValue("ins", Val(dtg_loan.Rows(j).Cells(2).Value))
-                cmd.Parameters.AddWithValue("loan_add", Val(dtg_loan.Rows(j).Cells(3).Value))
+                cmd.Parameters.AddWithValue("lid", Val(ds.Tables("loan").Rows(j).Item("lid")))
+                cmd.Parameters.AddWithValue("ins", Val(ds.Tables("loan").Rows(j).Item("ins")))
+                cmd.Parameters.AddWithValue("loan_add", Val(ds.Tables("loan").Rows(j).Item("loan_add")))
                 cmd.ExecuteNonQuery()
             Next
             cmd = New MySqlCommand("delete from sal_gen_loan where emp_id=@emp_id and mon=@mon", conn)
@@ -396,13 +396,14 @@ Partial Public Class Salary_generation
     Public Function get_holiday()
         Dim cnt As Integer = 0
 
-        cmd = New MySqlCommand("Select month(date1) from holiday_master", conn)
+        cmd = New MySqlCommand("Select month(date1) from holiday_master where year(date1)=@year", conn)
+        cmd.Parameters.AddWithValue("@year", get_year_using_month(cmb_month.SelectedIndex))
 
         reader = cmd.ExecuteReader
         While reader.Read
             ' SelectedIndex is compared directly to the month number, so the combo index must
-            ' equal the month 1 to 12. Every holiday_master row in that month counts, whatever its
-            ' year.
+            ' equal the month 1 to 12. Only holiday_master rows of the selected month's year are
+            ' read.
             If cmb_month.SelectedIndex = reader.Item(0) Then
                 cnt += 1
             End If
@@ -488,7 +489,7 @@ Partial Public Class Salary_generation
             ' DA is the total of all da_cal amounts dated on or before the first of the selected
             ' month.
             cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime(("01/" & Format(cmb_month.SelectedIndex, "00") & "/" & year).ToString()).Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(year, cmb_month.SelectedIndex, 1))
             reader = cmd.ExecuteReader()
             If reader.Read Then
                 ' SUM gives NULL when no rows match, and Val of the empty text turns that into 0.
