@@ -452,7 +452,7 @@ Partial Public Class Salary_generation
             w_age = dt_dob_2.Date - Convert.ToDateTime(txt_age.Text).Date
             If txt_age.Text <> "01/01/1900 12:00:00 AM" Then
                 ' An unknown birth date leaves age_tds at 0, which selects the under-60 slabs.
-                age_tds = w_age.TotalDays / 365
+                age_tds = Math.Floor(w_age.TotalDays / 365)
             End If
             Dim exem_1, exem_2, exem_3, exem_4, rt_1, rt_2, rt_3 As Double
             If age_tds < 60 Then
@@ -535,7 +535,8 @@ Partial Public Class Salary_generation
 
                         tds_amount_on = t_amnt
                         tds = Val(tds_amount_on) * 20 / 100
-                    ElseIf str_tds = 30 Then
+                    End If
+                ElseIf str_tds = 30 Then
                         If t_amnt > exem_3 And t_amnt <= exem_4 Then
                             tds_amount_on = t_amnt
                             tds = Val(tds_amount_on) * 30 / 100
@@ -544,7 +545,6 @@ Partial Public Class Salary_generation
                             tds = Val(tds_amount_on) * 30 / 100
 
                         End If
-                    End If
                 End If
 
             Else
