@@ -50,6 +50,14 @@ Partial Public Class Salary_generation
                 End Try
 
 
+                ' The birth date is read after the stored rows are removed below, so it is checked
+                ' here while nothing has been changed yet.
+                Dim dob_chk As Date
+                If Not Date.TryParse(txt_age.Text, dob_chk) Then
+                    MsgBox("Enter A Valid Date of Birth", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
                 ' UPDATE resaves a month already stored. Its previous rows and loan effects are
                 ' removed before being written again below.
                 If btn_status = "UPDATE" Then
@@ -112,7 +120,7 @@ Partial Public Class Salary_generation
                     ds.Clear()
                     ' The saved loan rows are read here because they are deleted at the end of
                     ' this branch. Their amounts are needed first to restore loan_assign.
-                    cmd = New MySqlClient.MySqlCommand("select ins, loan_add from sal_gen_loan where emp_id=@emp_id and mon=@mon", conn)
+                    cmd = New MySqlClient.MySqlCommand("select lid, ins, loan_add from sal_gen_loan where emp_id=@emp_id and mon=@mon", conn)
                     cmd.Parameters.AddWithValue("emp_id", txt_emp_id.Text)
                     cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
                     adp.SelectCommand = cmd
@@ -124,10 +132,9 @@ Partial Public Class Salary_generation
                         ' goes back to 4000-500+1000 = 4500.
                         cmd = New MySqlClient.MySqlCommand("update loan_assign set amt=amt-@loan_add, bal=(bal-@loan_add)+@ins where lid=@lid and emp_id=@emp_id", conn)
                         cmd.Parameters.AddWithValue("emp_id", txt_emp_id.Text)
-                        ' lid comes from grid row loa_i, while ins and loan_add come from saved
-                        ' row loa_i. The reversal pairs them by position, so it relies on the grid
-                        ' listing the loans in the same order as the saved rows.
-                        cmd.Parameters.AddWithValue("lid", Val(dtg_loan.Rows(loa_i).Cells(0).Value))
+                        ' lid, ins and loan_add all come from saved row loa_i, so the reversal
+                        ' does not depend on the grid's rows or their order.
+                        cmd.Parameters.AddWithValue("lid", Val(ds.Tables("loan").Rows(loa_i).Item("lid")))
                         cmd.Parameters.AddWithValue("ins", Val(ds.Tables("loan").Rows(loa_i).Item("ins")))
                         cmd.Parameters.AddWithValue("loan_add", Val(ds.Tables("loan").Rows(loa_i).Item("loan_add")))
                         cmd.ExecuteNonQuery()
