@@ -62,7 +62,6 @@ Public Class text_file
             Exit Sub
         End If
 
-        Dim sw As New System.IO.StreamWriter(FILE_NAME)
         ' tss_sal is capped at 15000, ot adds vpf with NULL taken as 0, and ncp is mon_days minus
         ' p_days. epf+0 sorts the epf code numerically. The epf_status test in WHERE drops salary
         ' rows with no matching employee.
@@ -71,6 +70,7 @@ Public Class text_file
 
         adp.SelectCommand = cmd
         adp.Fill(ds, "epf")
+        Dim sw As New System.IO.StreamWriter(FILE_NAME)
         Dim year As String
         ' For January to March the year comes from the digits at the end of the year text,
         ' otherwise from the digits at the start; "2023-2024" gives 2024 for February and 2023 for
@@ -121,14 +121,13 @@ Public Class text_file
                 System.IO.Directory.CreateDirectory(Application.StartupPath & " \EPF-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text)
             End If
             old = Application.StartupPath & "\ESI.txt"
-            ' The timestamp has one-second resolution on a 12-hour clock, and File.Copy does not
+            ' The timestamp has one-second resolution on a 24-hour clock, and File.Copy does not
             ' overwrite, so a repeated name throws.
-            Dim sav As String = " \EPF-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & MDIParent1.txt_emp_code.Text & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".txt"
-            ' Spaces and slashes are stripped from the whole relative path, including the space
-            ' before "\EPF-" and any in the employer name or month, so this target can differ from
-            ' the folders created above; if the copy fails, the Catch retries with the unstripped
+            Dim sav As String = MDIParent1.txt_employer.Text & "_" & MDIParent1.txt_emp_code.Text & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".txt"
+            ' Spaces and slashes are stripped from the file name only, so the target sits in the
+            ' folders created above; if the copy fails, the Catch retries with the unstripped
             ' path inside those folders.
-            save_path = Application.StartupPath & sav.Replace(" ", "").Replace("/", "_")
+            save_path = Application.StartupPath & " \EPF-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & sav.Replace(" ", "").Replace("/", "_")
             System.IO.File.Copy(old, save_path)
             SYS_TEXT_FILE_PATH = save_path
             MsgBox("File has been Saved in " & save_path, MsgBoxStyle.Information)
@@ -141,7 +140,8 @@ Public Class text_file
 
 
         Catch ex As Exception
-            save_path = Application.StartupPath & " \EPF-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".txt"
+            If old Is Nothing Then Throw
+            save_path = Application.StartupPath & " \EPF-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".txt"
             ' A second failure here is not caught.
             System.IO.File.Copy(old, save_path)
             SYS_TEXT_FILE_PATH = save_path
@@ -160,7 +160,8 @@ Public Class text_file
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        ' REPORTVAR is "EPF" after load and "EPF_LEAVE" after the leave or arrear file is written.
+        ' REPORTVAR is "EPF" after load, "EPF_LEAVE" after the leave file and "EPF_ARREAR" after
+        ' the arrear file is written.
         If REPORTVAR = "EPF" Then
             ' Opens the month folder if it exists, else the year folder if that exists, else
             ' nothing.
@@ -190,6 +191,17 @@ Public Class text_file
                 Exit Sub
             End If
 
+        ElseIf REPORTVAR = "EPF_ARREAR" Then
+            If System.IO.Directory.Exists(Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text) = False Then
+                If System.IO.Directory.Exists(Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text)) = True Then
+                    System.Diagnostics.Process.Start(Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text))
+                    Exit Sub
+                End If
+            Else
+                System.Diagnostics.Process.Start(Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text)
+                Exit Sub
+            End If
+
         End If
         Exit Sub
 
@@ -213,8 +225,6 @@ Public Class text_file
             Exit Sub
         End If
 
-        Dim sw As New System.IO.StreamWriter(FILE_NAME)
-
         Dim year As String
         If cmb_month.SelectedIndex = 1 Or cmb_month.SelectedIndex = 2 Or cmb_month.SelectedIndex = 3 Then
             year = StrReverse(Val(StrReverse(MDIParent1.txt_year.Text)))
@@ -230,6 +240,7 @@ Public Class text_file
 
         adp.SelectCommand = cmd
         adp.Fill(ds, "epf")
+        Dim sw As New System.IO.StreamWriter(FILE_NAME)
 
 
         Dim UAN, emp_name, raw1 As String
@@ -254,7 +265,7 @@ Public Class text_file
             System.IO.Directory.CreateDirectory(Application.StartupPath & " \EPF_LEAVE-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text)
         End If
         Dim old As String = Application.StartupPath & "\ESI.txt"
-        Dim save_path As String = Application.StartupPath & " \EPF_LEAVE-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".txt"
+        Dim save_path As String = Application.StartupPath & " \EPF_LEAVE-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text.Replace("/", "_") & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".txt"
         System.IO.File.Copy(old, save_path)
         SYS_TEXT_FILE_PATH = save_path
         MsgBox("File has been Saved in " & save_path, MsgBoxStyle.Information)
@@ -272,8 +283,6 @@ Public Class text_file
             Exit Sub
         End If
 
-        Dim sw As New System.IO.StreamWriter(FILE_NAME)
-
         Dim year As String
         If cmb_month.SelectedIndex = 1 Or cmb_month.SelectedIndex = 2 Or cmb_month.SelectedIndex = 3 Then
             year = StrReverse(Val(StrReverse(MDIParent1.txt_year.Text)))
@@ -289,6 +298,7 @@ Public Class text_file
 
         adp.SelectCommand = cmd
         adp.Fill(ds, "epf")
+        Dim sw As New System.IO.StreamWriter(FILE_NAME)
 
 
         Dim uan, emp_name, epf_wage, epss_wage, edli_wage, ee_share, er_share, eps_share As String
@@ -317,11 +327,11 @@ Public Class text_file
             System.IO.Directory.CreateDirectory(Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text)
         End If
         Dim old As String = Application.StartupPath & "\ESI.txt"
-        Dim save_path As String = Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & MDIParent1.txt_emp_code.Text & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".txt"
+        Dim save_path As String = Application.StartupPath & " \EPF_ARREAR-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text.Replace("/", "_") & "_" & MDIParent1.txt_emp_code.Text & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".txt"
         System.IO.File.Copy(old, save_path)
         SYS_TEXT_FILE_PATH = save_path
         MsgBox("File has been Saved in " & save_path, MsgBoxStyle.Information)
-        REPORTVAR = "EPF_LEAVE"
+        REPORTVAR = "EPF_ARREAR"
 
     End Sub
 End Class
