@@ -15,8 +15,9 @@ Public Class Upload_claim_approve
         AddHandler WebBrowser1.DocumentComplete, AddressOf WebBrowser1_DocumentComplete
     End Sub
 
+    Dim conn_failed As Boolean = False
     Private Sub Upload_kyc_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        btn_logout_Click(sender, e)
+        If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
 
     Private Sub Upload_kyc_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -24,6 +25,7 @@ Public Class Upload_claim_approve
 
 
         If connection() = False Then
+            conn_failed = True
             Me.Close()
             Exit Sub
         End If
@@ -101,11 +103,13 @@ Public Class Upload_claim_approve
                 cmd.ExecuteNonQuery()
 
             Else
-
+                cmd = New MySqlCommand("delete from login where type=@type  ", conn)
+                cmd.Parameters.AddWithValue("@type", "PF")
+                cmd.ExecuteNonQuery()
             End If
 
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/")
-            Label6.Text = WebBrowser1.LocationURL
+            Label6.Text = "https://employerclaims.epfoservices.in/"
 
         End If
 
@@ -151,7 +155,7 @@ Public Class Upload_claim_approve
 
 
     Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        cmd = New MySqlCommand("select password from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
         If reader.Read = True Then
@@ -162,6 +166,12 @@ Public Class Upload_claim_approve
                 reader.Close()
                 Exit Sub
             End If
+        Else
+            MsgBox("Invalid Password", MsgBoxStyle.Critical)
+            txt_pre_pass.Focus()
+            TextBox2.UseSystemPasswordChar = True
+            reader.Close()
+            Exit Sub
         End If
         reader.Close()
 
@@ -209,7 +219,10 @@ Public Class Upload_claim_approve
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                CType(GetCurrentWebDoc(), mshtml.HTMLDocument).parentWindow.execScript("https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t", "javascript")
+                Do While WebBrowser1.Busy
+                    Application.DoEvents()
+                Loop
+                CType(GetCurrentWebDoc(), mshtml.HTMLDocument).parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
                 Me.Size = New Size(1100, 700)
                 Exit Sub
             End If
