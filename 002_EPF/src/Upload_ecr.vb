@@ -19,12 +19,14 @@ Public Class Upload_ecr
         set_theme_in_forms(Panel2)
     End Sub
 
+    Dim conn_failed As Boolean = False
     Private Sub Upload_ecr_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        btn_logout_Click(sender, e)
+        If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
     Private Sub Upload_ecr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
         If connection() = False Then
+            conn_failed = True
             Me.Close()
         Else
             nud_year.Maximum = Today.Date.Year
@@ -64,6 +66,7 @@ Public Class Upload_ecr
                 TextBox3.Text = WebBrowser1.Document.GetElementById("ecr").GetAttribute("Value")
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
         
     End Sub
@@ -115,9 +118,13 @@ Public Class Upload_ecr
                     cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
                     cmd.Parameters.AddWithValue("@type", "PF")
                     cmd.ExecuteNonQuery()
+                Else
+                    cmd = New MySqlCommand("delete from login where type=@type", conn)
+                    cmd.Parameters.AddWithValue("@type", "PF")
+                    cmd.ExecuteNonQuery()
                 End If
                 WebBrowser1.Navigate("http://esewa.epfoservices.in/")
-                Label6.Text = WebBrowser1.LocationURL
+                Label6.Text = "http://esewa.epfoservices.in/"
             ElseIf btn_show.Text = "Upload" Then
                 If WebBrowser1.LocationURL = "http://esewa.epfoservices.in/upload_ecr_latest.php" Then
                     WebBrowser1.Document.GetElementById("upload").click()
@@ -192,7 +199,7 @@ Public Class Upload_ecr
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        cmd = New MySqlCommand("select password from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
         If reader.Read = True Then
@@ -203,6 +210,12 @@ Public Class Upload_ecr
                 reader.Close()
                 Exit Sub
             End If
+        Else
+            MsgBox("Invalid Password", MsgBoxStyle.Critical)
+            txt_pre_pass.Focus()
+            TextBox2.UseSystemPasswordChar = True
+            reader.Close()
+            Exit Sub
         End If
         reader.Close()
         pnl_pass.Visible = False
@@ -213,7 +226,7 @@ Public Class Upload_ecr
 
     Private Sub WebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles WebBrowser1.ProgressChange
         pbar.Maximum = e.progressMax
-        pbar.Value = e.progress
+        pbar.Value = Math.Max(pbar.Minimum, Math.Min(e.progress, pbar.Maximum))
     End Sub
 
     ' Set when the portal's login form has been sent, until the next page shows the outcome.
