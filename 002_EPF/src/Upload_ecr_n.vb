@@ -18,8 +18,9 @@ Partial Public Class Upload_ecr_n
     Dim tick As Integer = 0
 
 
+    Dim conn_failed As Boolean = False
     Private Sub Upload_ecr_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        btn_logout_Click(sender, e)
+        If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
 
     Public Sub New()
@@ -37,6 +38,7 @@ Partial Public Class Upload_ecr_n
     Private Sub Upload_ecr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
         If Not connection() Then
+            conn_failed = True
             Me.Close()
             Exit Sub
         End If
@@ -73,7 +75,7 @@ Partial Public Class Upload_ecr_n
                 TextBox3.Text = WebBrowser1.Document.GetElementById("ecr").GetAttribute("Value")
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub open_dialog1()
@@ -121,13 +123,18 @@ Partial Public Class Upload_ecr_n
                     cmd.Parameters.AddWithValue("@type", "PF")
                     cmd.ExecuteNonQuery()
                 Else
+                    cmd = New MySqlCommand("delete from login where type=@type", conn)
+                    cmd.Parameters.AddWithValue("@type", "PF")
+                    cmd.ExecuteNonQuery()
 
                 End If
                 Try
                     Dim chromeOptions As New OpenQA.Selenium.Chrome.ChromeOptions()
                     chromeOptions.AddExcludedArgument("ignore-certifcate-errors")
                     chromeOptions.AddArgument("test-type")
+                    service = OpenQA.Selenium.Chrome.ChromeDriverService.CreateDefaultService()
                     service.HideCommandPromptWindow = True
+                    quit_driver()
                     driver1 = New OpenQA.Selenium.Chrome.ChromeDriver(service, chromeOptions)
                     driver = New OpenQA.Selenium.Support.Events.EventFiringWebDriver(driver1)
                     AddHandler driver.Navigated, AddressOf OnNavigated
@@ -199,7 +206,18 @@ Partial Public Class Upload_ecr_n
     Private Sub btn_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_exit.Click
         Me.Close()
     End Sub
+    Private Sub quit_driver()
+        If driver1 IsNot Nothing Then
+            Try
+                driver1.Quit()
+            Catch ex As Exception
+            End Try
+            driver1 = Nothing
+            driver = Nothing
+        End If
+    End Sub
     Private Sub btn_logout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_logout.Click
+        quit_driver()
         WebBrowser1.Navigate("about:blank")
         Label6.Text = "about:blank"
         Panel2.Visible = False
@@ -251,7 +269,7 @@ Partial Public Class Upload_ecr_n
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        cmd = New MySqlCommand("select password from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
         If reader.Read Then
@@ -262,6 +280,12 @@ Partial Public Class Upload_ecr_n
                 reader.Close()
                 Exit Sub
             End If
+        Else
+            MsgBox("Invalid Password", MsgBoxStyle.Critical)
+            txt_pre_pass.Focus()
+            TextBox2.UseSystemPasswordChar = True
+            reader.Close()
+            Exit Sub
         End If
         reader.Close()
         pnl_pass.Visible = False
@@ -272,7 +296,7 @@ Partial Public Class Upload_ecr_n
 
     Private Sub WebBrowser1_ProgressChange(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles WebBrowser1.ProgressChange
         pbar.Maximum = e.progressMax
-        pbar.Value = e.progress
+        pbar.Value = Math.Max(pbar.Minimum, Math.Min(e.progress, pbar.Maximum))
     End Sub
 
     ''' <summary>
