@@ -69,12 +69,16 @@ Public Class Upload_epf_e_pay
         End If
         If CheckBox1.Checked = True Then
             cmd = New MySql.Data.MySqlClient.MySqlCommand("delete from login where type=@type ", conn)
-            cmd.Parameters.AddWithValue("@type", "ESIC")
+            cmd.Parameters.AddWithValue("@type", "EPF")
             cmd.ExecuteNonQuery()
             cmd = New MySql.Data.MySqlClient.MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
             cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
-            cmd.Parameters.AddWithValue("@type", "ESIC")
+            cmd.Parameters.AddWithValue("@type", "EPF")
+            cmd.ExecuteNonQuery()
+        Else
+            cmd = New MySql.Data.MySqlClient.MySqlCommand("delete from login where type=@type ", conn)
+            cmd.Parameters.AddWithValue("@type", "EPF")
             cmd.ExecuteNonQuery()
         End If
     End Sub
