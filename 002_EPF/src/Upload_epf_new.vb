@@ -11,6 +11,7 @@ Public Class Upload_epf_new
     Dim reader As MySqlDataReader
     Dim FILE_NAME As String = Application.StartupPath + "\ESI.txt"
     Dim rich As New RichTextBox
+    Dim conn_failed As Boolean = False
 
     Public Sub New()
         InitializeComponent()
@@ -18,12 +19,16 @@ Public Class Upload_epf_new
     End Sub
 
     Private Sub Upload_kyc_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If (conn_failed = True) Then
+            Exit Sub
+        End If
         btn_logout_Click(sender, e)
     End Sub
     
     Private Sub Upload_kyc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
         If (connection() = False) Then
+            conn_failed = True
             Me.Close()
             Exit Sub
         End If
@@ -31,7 +36,7 @@ Public Class Upload_epf_new
             Me.Text = "Listing The Emoployees's UAN Number"
 
             cmd = New MySqlCommand("select * from login where type=@type", conn)
-            cmd.Parameters.AddWithValue("type", "KYC")
+            cmd.Parameters.AddWithValue("type", "PF")
             reader = cmd.ExecuteReader
             If (reader.Read() = True) Then
                 TextBox1.Text = reader("name")
@@ -55,7 +60,7 @@ Public Class Upload_epf_new
             Me.Text = "Upload KYC"
 
             cmd = New MySqlCommand("select * from login where type=@type  ", conn)
-            cmd.Parameters.AddWithValue("@type", "KYC")
+            cmd.Parameters.AddWithValue("@type", "PF")
             reader = cmd.ExecuteReader
             If (reader.Read() = True) Then
                 TextBox1.Text = reader("name")
@@ -88,7 +93,7 @@ Public Class Upload_epf_new
                 End If
             End If
         Catch ex As Exception
-         
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
       
     End Sub
@@ -149,9 +154,13 @@ Public Class Upload_epf_new
                 cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
                 cmd.Parameters.AddWithValue("@type", "PF")
                 cmd.ExecuteNonQuery()
+            Else
+                cmd = New MySqlCommand("delete from login where type=@type  ", conn)
+                cmd.Parameters.AddWithValue("@type", "PF")
+                cmd.ExecuteNonQuery()
             End If
             WebBrowser1.Navigate("http://esewa.epfoservices.in/")
-            Label6.Text = WebBrowser1.LocationURL
+            Label6.Text = "http://esewa.epfoservices.in/"
         End If
 
     End Sub
@@ -164,11 +173,13 @@ Public Class Upload_epf_new
         If (REPORTVAR = "employee's_uan_no") Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
+            wait_for_browser()
             WebBrowser1.Navigate("about:blank")
         End If
         If (REPORTVAR = "Upload_kyc") Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
+            wait_for_browser()
             WebBrowser1.Navigate("about:blank")
         End If
         Panel2.Visible = False
@@ -176,7 +187,7 @@ Public Class Upload_epf_new
         btn_show.Text = "Login"
         btn_logout.Visible = False
         cmd = New MySqlCommand("select * from login where type=@type  ", conn)
-        cmd.Parameters.AddWithValue("@type", "KYC")
+        cmd.Parameters.AddWithValue("@type", "PF")
         reader = cmd.ExecuteReader
         If (reader.Read() = True) Then
             TextBox1.Text = reader("name")
@@ -207,17 +218,15 @@ Public Class Upload_epf_new
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        cmd = New MySqlCommand("select password from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader()
-        If (reader.Read()) Then
-            If (Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text))) Then
-                MsgBox("Invalid Password", MsgBoxStyle.Critical)
-                txt_pre_pass.Focus()
-                TextBox2.UseSystemPasswordChar = True
-                reader.Close()
-                Exit Sub
-            End If
+        If (Not reader.Read()) OrElse (Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text))) Then
+            MsgBox("Invalid Password", MsgBoxStyle.Critical)
+            txt_pre_pass.Focus()
+            TextBox2.UseSystemPasswordChar = True
+            reader.Close()
+            Exit Sub
         End If
         reader.Close()
         pnl_pass.Visible = False
@@ -228,8 +237,10 @@ Public Class Upload_epf_new
 
 
     Private Sub WebBrowser1_ProgressChange(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles WebBrowser1.ProgressChange
-        pbar.Maximum = e.progressMax
-        pbar.Value = e.progress
+        If (e.progressMax >= 0 AndAlso e.progress >= 0 AndAlso e.progress <= e.progressMax) Then
+            pbar.Maximum = e.progressMax
+            pbar.Value = e.progress
+        End If
     End Sub
 
     ' Set when the portal's login form has been sent, until the next page shows the outcome.
@@ -261,7 +272,8 @@ Public Class Upload_epf_new
         If (REPORTVAR = "employee's_uan_no") Then
             If (WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php") Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                GetCurrentWebDoc().parentWindow.execScript("https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t", "javascript")
+                wait_for_browser()
+                GetCurrentWebDoc().parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
 
                 Me.Size = New System.Drawing.Size(1100, 700)
                 Exit Sub
@@ -269,6 +281,12 @@ Public Class Upload_epf_new
         End If
     End Sub
 
+
+    Private Sub wait_for_browser()
+        Do While WebBrowser1.Busy
+            Application.DoEvents()
+        Loop
+    End Sub
 
     Private Sub WebBrowser1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles WebBrowser1.Enter
 

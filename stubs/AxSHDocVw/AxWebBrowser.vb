@@ -55,6 +55,13 @@ Namespace AxSHDocVw
             End Get
         End Property
 
+        ''' <summary>True while a navigation has not yet completed.</summary>
+        Public ReadOnly Property Busy As Boolean
+            Get
+                Return loadTimer.Enabled
+            End Get
+        End Property
+
         ' A later Navigate replaces one that has not finished, so only the last address completes.
         Public Sub Navigate(ByVal URL As String)
             currentUrl = URL
