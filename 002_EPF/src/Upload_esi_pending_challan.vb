@@ -74,8 +74,7 @@ Public Class Upload_esi_pending_challan
             WebBrowser1.Document.GetElementById("div1_close").InvokeMember("click")
             WebBrowser1.Navigate("https://www.esic.in/ESICInsurance1/RevenueOne/Monthly%20Contribution/MonthlyContributionPayment.aspx?EmployeeCode=EMPLOYER_CODE_PLACEHOLDER")
             stp += 1
-        End If
-        If stp = 2 Then
+        ElseIf stp = 2 Then
 
             WebBrowser1.Document.GetElementById("ctl00_HomePageContent_btnView").InvokeMember("click")
             stp += 1
@@ -102,6 +101,10 @@ Public Class Upload_esi_pending_challan
             cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
             cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@type", "ESIC")
+            cmd.ExecuteNonQuery()
+        Else
+            cmd = New MySqlCommand("delete from login where type=@type ", conn)
             cmd.Parameters.AddWithValue("@type", "ESIC")
             cmd.ExecuteNonQuery()
         End If
