@@ -15,13 +15,15 @@ Partial Public Class Upload_kyc
         AddHandler WebBrowser1.DocumentComplete, AddressOf WebBrowser1_DocumentComplete
     End Sub
 
+    Dim conn_failed As Boolean = False
     Private Sub Upload_kyc_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        btn_logout_Click(sender, e)
+        If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
 
     Private Sub Upload_kyc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
         If connection() = False Then
+            conn_failed = True
             Me.Close()
         Else
 
@@ -85,6 +87,7 @@ Partial Public Class Upload_kyc
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -144,9 +147,13 @@ Partial Public Class Upload_kyc
                     cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
                     cmd.Parameters.AddWithValue("@type", "KYC")
                     cmd.ExecuteNonQuery()
+                Else
+                    cmd = New MySqlCommand("delete from login where type=@type  ", conn)
+                    cmd.Parameters.AddWithValue("@type", "KYC")
+                    cmd.ExecuteNonQuery()
                 End If
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/")
-                Label6.Text = WebBrowser1.LocationURL
+                Label6.Text = "https://employerclaims.epfoservices.in/"
             End If
         End If
 
@@ -167,9 +174,13 @@ Partial Public Class Upload_kyc
                     cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
                     cmd.Parameters.AddWithValue("@type", "KYC")
                     cmd.ExecuteNonQuery()
+                Else
+                    cmd = New MySqlCommand("delete from login where type=@type ", conn)
+                    cmd.Parameters.AddWithValue("@type", "KYC")
+                    cmd.ExecuteNonQuery()
                 End If
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/")
-                Label6.Text = WebBrowser1.LocationURL
+                Label6.Text = "https://employerclaims.epfoservices.in/"
 
             Else
                 If btn_show.Text = "Upload" Then
@@ -189,11 +200,17 @@ Partial Public Class Upload_kyc
         If REPORTVAR = "employee's_uan_no" Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
+            Do While WebBrowser1.Busy
+                Application.DoEvents()
+            Loop
             WebBrowser1.Navigate("about:blank")
         End If
         If REPORTVAR = "Upload_kyc" Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
+            Do While WebBrowser1.Busy
+                Application.DoEvents()
+            Loop
             WebBrowser1.Navigate("about:blank")
         End If
         Panel2.Visible = False
@@ -233,7 +250,7 @@ Partial Public Class Upload_kyc
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        cmd = New MySqlCommand("select password from create_user where name=@name", conn)
+        cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
         If reader.Read Then
@@ -245,6 +262,12 @@ Partial Public Class Upload_kyc
                 Exit Sub
 
             End If
+        Else
+            MsgBox("Invalid Password", MsgBoxStyle.Critical)
+            txt_pre_pass.Focus()
+            TextBox2.UseSystemPasswordChar = True
+            reader.Close()
+            Exit Sub
         End If
         reader.Close()
         pnl_pass.Visible = False
@@ -253,8 +276,10 @@ Partial Public Class Upload_kyc
     End Sub
 
     Private Sub WebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles WebBrowser1.ProgressChange
-        pbar.Maximum = e.progressMax
-        pbar.Value = e.progress
+        If e.progress >= 0 AndAlso e.progressMax >= e.progress Then
+            pbar.Maximum = e.progressMax
+            pbar.Value = e.progress
+        End If
     End Sub
 
     ' Set when the portal's login form has been sent, until the next page shows the outcome.
@@ -296,7 +321,10 @@ Partial Public Class Upload_kyc
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                CType(GetCurrentWebDoc(), DispHTMLDocument).parentWindow.execScript("https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t", "javascript")
+                Do While WebBrowser1.Busy
+                    Application.DoEvents()
+                Loop
+                CType(GetCurrentWebDoc(), DispHTMLDocument).parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
                 Me.Size = New System.Drawing.Size(1100, 700)
             End If
         End If
