@@ -11,6 +11,16 @@ Public Class all_branch
     Dim email_id As New Regex("\S+@\S+\.\S+")
     Dim website As New Regex("www+.\S+\.\S+")
     Dim a As Integer
+    Private ticked_ids As New HashSet(Of String)
+    Private Sub save_ticks()
+        For r As Integer = 0 To dtg_cash.Rows.Count - 1
+            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
+                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            Else
+                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            End If
+        Next
+    End Sub
     ''' <summary>
     ''' KeyPreview lets the form see keys before the grid does.
     ''' </summary>
@@ -86,7 +96,8 @@ Public Class all_branch
         Call dis_header(dtg_cash)
     End Sub
     Public Sub fill_grid()
-        ' Refilling resets every tick to 0, so typing in the search box loses earlier choices.
+        ' Refilling keeps earlier ticks, so typing in the search box does not lose earlier choices.
+        save_ticks()
         dtg_cash.Rows.Clear()
         ds = New DataSet
         ds.Clear()
@@ -100,6 +111,7 @@ Public Class all_branch
             dtg_cash.Rows.Add()
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(0).Value = reader(0)
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = 0
+            If ticked_ids.Contains(CStr(reader(0))) Then dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = True
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(2).Value = reader(1)
 
         Loop
@@ -139,6 +151,12 @@ Public Class all_branch
             ' value is -1 or 1.
             If dtg_cash.Rows(i).Cells(1).Value = -1 Or dtg_cash.Rows(i).Cells(1).Value = 1 Then
                 Branch_Id_Report_new = Branch_Id_Report_new & "," & dtg_cash.Rows(i).Cells(0).Value
+            End If
+        Next
+        save_ticks()
+        For Each id As String In ticked_ids
+            If Not ("," & Branch_Id_Report_new & ",").Contains("," & id & ",") Then
+                Branch_Id_Report_new = Branch_Id_Report_new & "," & id
             End If
         Next
         If Branch_Id_Report_new = "" Then
