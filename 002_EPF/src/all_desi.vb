@@ -20,6 +20,16 @@ Public Class all_desi
     Dim a As Integer
     Dim btn_status As String
     Public bMgr As BindingManagerBase
+    Private ticked_ids As New HashSet(Of String)
+    Private Sub save_ticks()
+        For r As Integer = 0 To dtg_cash.Rows.Count - 1
+            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
+                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            Else
+                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            End If
+        Next
+    End Sub
     Public tb As New DataTable
     Public dd As New DataTable
 
@@ -79,6 +89,7 @@ Public Class all_desi
     Private Sub term_type_group_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The connection is opened first because fill_grid uses conn.
         Call connection()
+        ticked_ids.Clear()
         Call fill_grid()
         Call dis_header(dtg_cash)
     End Sub
@@ -114,6 +125,7 @@ Public Class all_desi
             dtg_cash.Rows.Add()
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(0).Value = reader.Item(0)
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = 0
+            If ticked_ids.Contains(CStr(reader.Item(0))) Then dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = True
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(2).Value = reader.Item(1)
         Loop
         reader.Close()
@@ -142,6 +154,12 @@ Public Class all_desi
             ' Accepts 1 as well as -1 as ticked.
             If dtg_cash.Rows(i).Cells(1).Value = -1 Or dtg_cash.Rows(i).Cells(1).Value = 1 Then
                 Desi_Id_Report_new = Desi_Id_Report_new & "," & dtg_cash.Rows(i).Cells(0).Value
+            End If
+        Next
+        save_ticks()
+        For Each id As String In ticked_ids
+            If Not ("," & Desi_Id_Report_new & ",").Contains("," & id & ",") Then
+                Desi_Id_Report_new = Desi_Id_Report_new & "," & id
             End If
         Next
         If Desi_Id_Report_new = "" Then
@@ -173,7 +191,7 @@ Public Class all_desi
         wb.Activate()
         xlApp2.Worksheets(1).Select()
         cmd = New MySqlCommand("", conn)
-        cmd.CommandText = "SELECT    ' ' as sno,   e.emp_name, e.f_name, d.designation,        s.d1, s.d2, s.d3, s.d4, s.d5, s.d6, s.d7, s.d8, s.d9, s.d10, s.d11, s.d12, s.d13, s.d14, s.d15, s.d16, s.d17, s.d18, s.d19, s.d20, s.d21, s.d22, s.d23, s.d24, s.d25, s.d26, s.d27, s.d28, s.d29, s.d30, s.d31, s.tot_t as tt FROM day_wise s left join employee_detail e on e.emp_id=s.emp_id left join designation_master d on d.id=e.designation where s.month=@month and s.emp_id in (" & add_list_params(cmd, "desi", Desi_Id_Report_new) & ") order by  d.designation,e.emp_name"
+        cmd.CommandText = "SELECT    ' ' as sno,   e.emp_name, e.f_name, d.designation,        s.d1, s.d2, s.d3, s.d4, s.d5, s.d6, s.d7, s.d8, s.d9, s.d10, s.d11, s.d12, s.d13, s.d14, s.d15, s.d16, s.d17, s.d18, s.d19, s.d20, s.d21, s.d22, s.d23, s.d24, s.d25, s.d26, s.d27, s.d28, s.d29, s.d30, s.d31, s.tot_t as tt FROM day_wise s left join employee_detail e on e.emp_id=s.emp_id left join designation_master d on d.id=e.designation where s.month=@month and e.designation in (" & add_list_params(cmd, "desi", Desi_Id_Report_new) & ") order by  d.designation,e.emp_name"
         ' The month is passed as the combo box index, not its text.
         cmd.Parameters.AddWithValue("@month", Employee_Report.cmb_month.SelectedIndex)
         adp.SelectCommand = cmd
@@ -212,8 +230,8 @@ Public Class all_desi
         Dim File As String
         r = Environment.GetEnvironmentVariable("Temp")
         ' The file name carries a timestamp, for example
-        ' Attendance_Register_05-03-2024_02-15-09.xls. hh is the 12-hour clock.
-        File = r & "\Attendance_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        ' Attendance_Register_05-03-2024_14-15-09.xls. HH is the 24-hour clock.
+        File = r & "\Attendance_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         xlApp2.ActiveCell.Worksheet.SaveAs(File)
         obj.Visible = True
         wb.Activate()
@@ -232,6 +250,7 @@ Public Class all_desi
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
+        save_ticks()
         Call fill_grid()
     End Sub
 End Class
