@@ -17,6 +17,16 @@ Public Class all_employee
     Public tb As New DataTable
     Public dd As New DataTable
     Dim tb1 As New DataTable
+    Private ticked_ids As New HashSet(Of String)
+    Private Sub save_ticks()
+        For r As Integer = 0 To dtg_cash.Rows.Count - 1
+            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
+                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            Else
+                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            End If
+        Next
+    End Sub
     Private Sub m_from_party_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
@@ -71,6 +81,7 @@ Public Class all_employee
     Private Sub term_type_group_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         connection()
+        ticked_ids.Clear()
         ' The connection must be open before the grid is filled.
         fill_grid()
         dis_header(Me.dtg_cash)
@@ -115,6 +126,7 @@ Public Class all_employee
             Me.dtg_cash.Rows.Add()
             Me.dtg_cash.Rows(Me.dtg_cash.Rows.Count - 1).Cells(0).Value = reader.Item(0)
             Me.dtg_cash.Rows(Me.dtg_cash.Rows.Count - 1).Cells(1).Value = 0
+            If ticked_ids.Contains(CStr(reader.Item(0))) Then Me.dtg_cash.Rows(Me.dtg_cash.Rows.Count - 1).Cells(1).Value = True
             Me.dtg_cash.Rows(Me.dtg_cash.Rows.Count - 1).Cells(2).Value = reader.Item(1)
             Me.dtg_cash.Rows(Me.dtg_cash.Rows.Count - 1).Cells(3).Value = reader.Item(2)
         End While
@@ -124,6 +136,7 @@ Public Class all_employee
     End Sub
     Sub Employee_List_to_excel()
 
+        Dim oExcel As Object = Nothing
 
         Try
 
@@ -132,8 +145,6 @@ Public Class all_employee
             Dim i, J As Integer
 
             i = 27 'first row.
-
-            Dim oExcel As Object
 
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
 
@@ -174,7 +185,7 @@ Public Class all_employee
             Next
 
             filepath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory)
-            Dim file As String = filepath & "\Employee_List_ " & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim file As String = filepath & "\Employee_List_ " & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls"
 
             ' Saving under a new name leaves the template file in the startup folder unchanged.
             oSheet.ActiveCell.Worksheet.SaveAs(file)
@@ -186,10 +197,14 @@ Public Class all_employee
 
             oBook.Activate()
         Catch ex As Exception
-            ' This ends every process named EXCEL, not only the instance started here.
-            For Each excelprocess As Process In Process.GetProcessesByName("EXCEL")
-                excelprocess.Kill()
-            Next
+            ' This closes only the Excel instance started here.
+            Try
+                If oExcel IsNot Nothing Then
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                End If
+            Catch
+            End Try
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -226,6 +241,12 @@ Public Class all_employee
             If Me.dtg_cash.Rows(i).Cells(1).Value() = -1 Or Me.dtg_cash.Rows(i).Cells(1).Value() = 1 Then
                 Employee_Id_Report_new = Employee_Id_Report_new & "," & Me.dtg_cash.Rows(i).Cells(0).Value()
 
+            End If
+        Next
+        save_ticks()
+        For Each id As String In ticked_ids
+            If Not ("," & Employee_Id_Report_new & ",").Contains("," & id & ",") Then
+                Employee_Id_Report_new = Employee_Id_Report_new & "," & id
             End If
         Next
         If Employee_Id_Report_new = "" Then
@@ -316,7 +337,8 @@ Public Class all_employee
 
         oSheet = oExcel
 
-
+        Dim p As ProgressWaitForm = Nothing
+        Try
         ds = New DataSet
         ds.Clear()
 
@@ -354,7 +376,6 @@ Public Class all_employee
         i = 7
         j = 1
 
-        Dim p As ProgressWaitForm
         p = ProgressWaitForm.ShowProgress(Me)
 
         Dim progress As Double = 5
@@ -383,10 +404,11 @@ Public Class all_employee
         Next
 
         p.Close()
+        p = Nothing
 
 
         Dim filepath As String = System.Environment.GetEnvironmentVariable("Temp")
-        Dim file As String = filepath & "\Attendance_Register_" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        Dim file As String = filepath & "\Attendance_Register_" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls"
         oSheet.ActiveCell.Worksheet.SaveAs(file)
 
         'Make visible the instance of Excel we created
@@ -397,6 +419,15 @@ Public Class all_employee
         oBook.Activate()
 
         oSheet = Nothing
+        Catch ex As Exception
+            If p IsNot Nothing Then p.Close()
+            Try
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            Catch
+            End Try
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
 
     End Sub
 
@@ -414,6 +445,7 @@ Public Class all_employee
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
+        save_ticks()
         Call fill_grid()
 
     End Sub
