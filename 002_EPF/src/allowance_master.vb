@@ -156,6 +156,10 @@ Public Class allowance_master
         btn_cancel.Enabled = True
         btn_add.Enabled = False
         btn_find.Enabled = False
+        btn_next.Enabled = False
+        btn_pre.Enabled = False
+        btn_last.Enabled = False
+        btn_first.Enabled = False
     End Sub
 
     Private Sub btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancel.Click
@@ -240,6 +244,10 @@ Public Class allowance_master
                 btn_edit.Enabled = True
                 btn_cancel.Enabled = False
                 btn_save.Enabled = False
+                btn_pre.Enabled = bMgr.Position > 0
+                btn_first.Enabled = bMgr.Position > 0
+                btn_next.Enabled = bMgr.Position < bMgr.Count - 1
+                btn_last.Enabled = bMgr.Position < bMgr.Count - 1
                 enbl(True)
                 btn_add.Focus()
             End If
