@@ -18,11 +18,12 @@ Public Class bank_detail
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
 
-        cmd = New MySqlCommand("Delete From bank_detail", conn)
+        Using tr As MySqlTransaction = conn.BeginTransaction()
+        cmd = New MySqlCommand("Delete From bank_detail", conn, tr)
         cmd.ExecuteNonQuery()
         ' Dates go in as the masked text in 00/00/0000 form, not as parsed dates; Load writes that
         ' same text back into the masked boxes.
-        cmd = New MySqlCommand("Insert into bank_detail (bank_name,address,re_date,paid_by,che_no,che_date,d_bank_name,d_name,d_date,mob_no) values(@bank_name,@address,@re_date,@paid_by,@che_no,@che_date,@d_bank_name,@d_name,@d_date,@mob_no)", conn)
+        cmd = New MySqlCommand("Insert into bank_detail (bank_name,address,re_date,paid_by,che_no,che_date,d_bank_name,d_name,d_date,mob_no) values(@bank_name,@address,@re_date,@paid_by,@che_no,@che_date,@d_bank_name,@d_name,@d_date,@mob_no)", conn, tr)
         cmd.Parameters.AddWithValue("bank_name", Trim(txt_bank_name.Text))
         cmd.Parameters.AddWithValue("address", Trim(txt_address.Text))
         cmd.Parameters.AddWithValue("re_date", Trim(txt_re_date.Text))
@@ -34,6 +35,8 @@ Public Class bank_detail
         cmd.Parameters.AddWithValue("d_date", Trim(txt_d_date.Text))
         cmd.Parameters.AddWithValue("mob_no", Trim(txt_mob_no.Text))
         cmd.ExecuteNonQuery()
+        tr.Commit()
+        End Using
         ' The report selection opens modally only once both commands have run; an exception from
         ' either one stops before it.
         My.Forms.selection_report.ShowDialog()
