@@ -71,8 +71,8 @@ Public Class da_calculation
                 cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
                 ' Val turns empty or non-numeric text into 0, which is saved as the amount.
                 cmd.Parameters.AddWithValue("amt", Val(txt_amt.Text))
-                ' Builds "01/MM/year", parsed in the current culture's date order.
-                cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime("01" & "/" & Format(cmb_month.SelectedIndex, "00") & "/" & a & "").Date)
+                ' Builds the first day of the chosen month and year.
+                cmd.Parameters.AddWithValue("@date1", New Date(a, cmb_month.SelectedIndex, 1))
                 cmd.ExecuteNonQuery()
             Else
                 reader.Close()
@@ -84,7 +84,7 @@ Public Class da_calculation
             cmd = New MySqlCommand("insert into da_cal(mon, amt, date1) values(@mon, @amt, @date1)", conn)
             cmd.Parameters.AddWithValue("mon", cmb_month.SelectedIndex)
             cmd.Parameters.AddWithValue("amt", Val(txt_amt.Text))
-            cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime("01" & "/" & Format(cmb_month.SelectedIndex, "00") & "/" & a & "").Date)
+            cmd.Parameters.AddWithValue("@date1", New Date(a, cmb_month.SelectedIndex, 1))
             cmd.ExecuteNonQuery()
         End If
         reader.Close()
