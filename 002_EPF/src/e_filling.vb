@@ -21,6 +21,7 @@ Public Class e_filling
         ' This call is required by the Windows Form Designer. 
         InitializeComponent()
         set_theme_in_forms(Me)
+        Me.KeyPreview = True
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
