@@ -90,7 +90,7 @@ Public Class email_outbox
     Private Sub dtg_cash_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtg_cash.KeyDown
         If e.KeyData = Keys.Up Then
             ' Up on the first row returns focus to the filter box with no row shown selected.
-            If dtg_cash.CurrentRow.Index = 0 Then
+            If dtg_cash.CurrentRow Is Nothing OrElse dtg_cash.CurrentRow.Index = 0 Then
                 dtg_cash.ClearSelection()
                 txt_from.Focus()
             End If
