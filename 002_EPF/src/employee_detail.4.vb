@@ -22,6 +22,7 @@ Partial Public Class employee_detail
         adp.SelectCommand = cmd
         adp.Fill(ds)
         reader = cmd.ExecuteReader
+        Try
         If reader.Read Then
             id = reader("id")
             txt_emp_id.Text = Trim(reader("emp_id").ToString)
@@ -102,7 +103,9 @@ Partial Public Class employee_detail
 
             ' The old photo is released first so it is not left in place if loading the new one
             ' fails.
+            Dim oldImg As Image = PIC.Image
             PIC.Image = Nothing
+            If oldImg IsNot Nothing Then oldImg.Dispose()
 
             If Not IsDBNull(reader("picture")) Then
                 Dim img As Byte() = CType(reader("picture"), Byte())
@@ -312,7 +315,9 @@ Partial Public Class employee_detail
 
 
         End If
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         ds = New DataSet
         ds.Clear()
@@ -453,8 +458,8 @@ Partial Public Class employee_detail
             ' Math.Floor converts the input to
             ' nearest lesser value
             Dim dt = dt_dob.Text
-            Dim year_age = CInt(Math.Floor(DateDiff(DateInterval.Month, DateValue(dt),
-               Now) / 12))
+            Dim year_age = CInt(Math.Floor((DateDiff(DateInterval.Month, DateValue(dt),
+               Now) - If(Now.Day < DateValue(dt).Day, 1, 0)) / 12))
 
             ' storing the final age value
             Age = year_age
