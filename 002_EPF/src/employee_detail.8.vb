@@ -10,12 +10,12 @@ Partial Public Class employee_detail
     ''' message box.
     ''' </summary>
     Public Sub Employee_List_to_excel()
+        Dim xlapp As Object = Nothing
         Try
             Dim i As Integer
             Dim row As Integer
             ' Columns 1 to 20 hold the fixed employee fields, so allowance columns start at 21.
             i = 21
-            Dim xlapp As Object
             xlapp = CreateObject("Excel.Application")
             If xlapp Is Nothing Then
                 MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
@@ -114,7 +114,7 @@ Partial Public Class employee_detail
                 strfolder = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
                 Dim FileToSave As String
                 ' The timestamp in the name keeps repeated exports from overwriting each other.
-                FileToSave = strfolder & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                FileToSave = strfolder & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
                 .ActiveCell.Worksheet.SaveAs(FileToSave)
             End With
             ' Excel is shown only after the copy is saved.
@@ -123,6 +123,11 @@ Partial Public Class employee_detail
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            ' A hidden Excel left by a failed export is closed without prompting.
+            If xlapp IsNot Nothing AndAlso Not CBool(xlapp.Visible) Then
+                xlapp.DisplayAlerts = False
+                xlapp.Quit()
+            End If
         End Try
     End Sub
 
@@ -139,15 +144,15 @@ Partial Public Class employee_detail
     Private Sub txt_doc_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_doc.Leave, txt_promotion1.Leave, txt_promotion2.Leave
         Try
             ' An empty masked date box trims to just its literals, so blank dates are not checked.
-            If (Trim(txt_doc.Text) <> "/  /") Then
+            If (Trim(CType(sender, Control).Text) <> "/  /") Then
                 Dim dob As String
                 ' The conversion is only a validity check; a failure lands in the Catch and shows
                 ' "Invalid Date".
-                dob = Convert.ToDateTime(txt_doc.Text).Date
+                dob = Convert.ToDateTime(CType(sender, Control).Text).Date
             End If
         Catch ex As Exception
             MsgBox("Invalid Date", MsgBoxStyle.Critical)
-            dt_dob.Focus()
+            CType(sender, Control).Focus()
         End Try
     End Sub
     Private Sub txt_doc_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txt_doc.MaskInputRejected, txt_promotion1.MaskInputRejected, txt_promotion2.MaskInputRejected
