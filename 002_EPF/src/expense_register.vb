@@ -129,6 +129,7 @@ Public Class expense_register
     ''' </summary>
     Private Sub dtg_cash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellClick
 
+        If dtg_cash.CurrentRow Is Nothing Then Exit Sub
         ' Rows shown in red cannot be edited.
         If dtg_cash.CurrentRow.DefaultCellStyle.ForeColor = Color.Red Then
             TextBox1.Visible = False
@@ -213,7 +214,7 @@ Public Class expense_register
             lst_emp.Location = New Point(x, y + TextBox1.Height)
             TextBox1.Visible = True
             TextBox1.Text = ("")
-            TextBox1.Text = dtg_all.Rows(r).Cells(c).Value
+            TextBox1.Text = Convert.ToString(dtg_all.Rows(r).Cells(c).Value)
             TextBox1.Focus()
             p = TextBox1.Text.Length
             TextBox1.Select(p, p)
@@ -561,10 +562,16 @@ Public Class expense_register
             ' The typed name must match an employee_detail name exactly after trimming. A row with
             ' no match is neither inserted nor applied to sal_gen.
             cmd = New MySqlCommand("select epf from employee_detail where  emp_name=@emp_name", conn)
-            cmd.Parameters.AddWithValue("@emp_name", Trim(dtg_cash.Rows(i).Cells(1).Value))
+            cmd.Parameters.AddWithValue("@emp_name", Trim(Convert.ToString(dtg_cash.Rows(i).Cells(1).Value)))
             reader = cmd.ExecuteReader
             If reader.Read = True Then
                 epf = reader(0)
+                ' A picked key that belongs to an employee of this name stays; otherwise the first match's epf is taken.
+                Dim picked As Boolean = False
+                Do
+                    If reader(0).ToString = Convert.ToString(dtg_cash.Rows(i).Cells(10).Value) Then picked = True
+                Loop While reader.Read
+                If Not picked Then dtg_cash.Rows(i).Cells(10).Value = epf
                 reader.Close()
 
             Else
@@ -576,8 +583,8 @@ Public Class expense_register
             ' The serial in column 0 becomes the id, and fill_expense_detail orders by id, so
             ' reloading keeps the grid order.
             cmd.Parameters.AddWithValue("@id", dtg_cash.Rows(i).Cells(0).Value)
-            ' The employee key comes from hidden column 10, which is filled by the employee load
-            ' or by picking from lst_emp.
+            ' The employee key comes from hidden column 10, which is filled by the employee load,
+            ' by picking from lst_emp, or from the name lookup above.
             cmd.Parameters.AddWithValue("@epf", dtg_cash.Rows(i).Cells(10).Value)
             cmd.Parameters.AddWithValue("@state", dtg_cash.Rows(i).Cells(2).Value)
             cmd.Parameters.AddWithValue("@amt_cl", Val(dtg_cash.Rows(i).Cells(3).Value))
