@@ -150,8 +150,9 @@ Public Class find_record
             Dim emp_nme As String = ""
             ' Only the first row is read, so if a code is shared, the employee with the lowest id
             ' is taken.
-            cmd = New MySqlCommand("select emp_id,emp_name from employee_detail where emp_code =@emp_code order by id", conn)
+            cmd = New MySqlCommand("select emp_id,emp_name from employee_detail where emp_code =@emp_code" & If(FINDVAR = "Sal_Gen", " and leave_date=@leave_date", "") & " order by id", conn)
             cmd.Parameters.AddWithValue("@emp_code", Trim(txt_code.Text))
+            cmd.Parameters.AddWithValue("@leave_date", Convert.ToDateTime("01/01/1900").Date)
             ' The reader is closed on both paths before any other command runs on conn, because a
             ' MySqlConnection allows only one open reader at a time.
             reader = cmd.ExecuteReader
@@ -198,8 +199,8 @@ Public Class find_record
                 If N = 0 And ds.Tables("a").Rows.Count > 0 Then
                     employee_detail.btn_first.Enabled = False
                     employee_detail.btn_pre.Enabled = False
-                    employee_detail.btn_next.Enabled = True
-                    employee_detail.btn_last.Enabled = True
+                    employee_detail.btn_next.Enabled = ds.Tables("a").Rows.Count > 1
+                    employee_detail.btn_last.Enabled = ds.Tables("a").Rows.Count > 1
                 ElseIf N = ds.Tables("a").Rows.Count - 1 Then
                     employee_detail.btn_first.Enabled = True
                     employee_detail.btn_pre.Enabled = True
@@ -241,8 +242,8 @@ Public Class find_record
                 If N = 0 And ds.Tables("a").Rows.Count > 0 Then
                     Salary_generation.btn_first.Enabled = False
                     Salary_generation.btn_pre.Enabled = False
-                    Salary_generation.btn_next.Enabled = True
-                    Salary_generation.btn_last.Enabled = True
+                    Salary_generation.btn_next.Enabled = ds.Tables("a").Rows.Count > 1
+                    Salary_generation.btn_last.Enabled = ds.Tables("a").Rows.Count > 1
                 ElseIf N = ds.Tables("a").Rows.Count - 1 Then
                     Salary_generation.btn_first.Enabled = True
                     Salary_generation.btn_pre.Enabled = True
@@ -278,8 +279,8 @@ Public Class find_record
                 If N = 0 And ds.Tables("a").Rows.Count > 0 Then
                     nominee_master.btn_first.Enabled = False
                     nominee_master.btn_pre.Enabled = False
-                    nominee_master.btn_next.Enabled = True
-                    nominee_master.btn_last.Enabled = True
+                    nominee_master.btn_next.Enabled = ds.Tables("a").Rows.Count > 1
+                    nominee_master.btn_last.Enabled = ds.Tables("a").Rows.Count > 1
                 ElseIf N = ds.Tables("a").Rows.Count - 1 Then
                     nominee_master.btn_first.Enabled = True
                     nominee_master.btn_pre.Enabled = True
@@ -315,8 +316,8 @@ Public Class find_record
                 If N = 0 And ds.Tables("a").Rows.Count > 0 Then
                     overtime.btn_first.Enabled = False
                     overtime.btn_pre.Enabled = False
-                    overtime.btn_next.Enabled = True
-                    overtime.btn_last.Enabled = True
+                    overtime.btn_next.Enabled = ds.Tables("a").Rows.Count > 1
+                    overtime.btn_last.Enabled = ds.Tables("a").Rows.Count > 1
                 ElseIf N = ds.Tables("a").Rows.Count - 1 Then
                     overtime.btn_first.Enabled = True
                     overtime.btn_pre.Enabled = True
