@@ -335,7 +335,7 @@ Public Class grid_computation
         reader = cmd.ExecuteReader
         Dim picture As Byte() = Nothing
         If reader.Read Then
-            picture = reader("logo")
+            If Not IsDBNull(reader("logo")) Then picture = reader("logo")
 
 
         End If
@@ -405,7 +405,7 @@ Public Class grid_computation
 
             Dim CurrentWorkbookFileNm As String
             ' A timestamp in the name keeps each saved file separate in the Temp folder.
-            CurrentWorkbookFileNm = mytempfolder & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            CurrentWorkbookFileNm = mytempfolder & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             xl_application.ActiveCell.Worksheet.SaveAs(CurrentWorkbookFileNm)
 
             'Show the file in Excel and clean up
