@@ -115,12 +115,11 @@ Public Class grid_computation_annual
         adp.Fill(ds, "emp")
 
         Dim i, tot_mon As Integer
-        ' tot_mon is read once from the first employee row and used as the divisor for every
-        ' employee below. With no employee rows, Rows(0) throws before the loop starts. Each
+        ' tot_mon is read from each employee row and used as the divisor for that employee. Each
         ' projection is amount / tot_mon * 12. For example, gross_sal 60000 over 5 months gives
         ' 144000.
-        tot_mon = ds.Tables("emp").Rows(0).Item("tot_mon")
         For i = 0 To ds.Tables("emp").Rows.Count - 1
+            tot_mon = ds.Tables("emp").Rows(i).Item("tot_mon")
             d = add_row(dtg_Cash, d, r, "D", ds.Tables("emp").Rows(i).Item("emp_id"), "")
             dtg_Cash.Rows(d).Cells(0).Value = "Employee Name"
             dtg_Cash.Rows(d).Cells(1).Value = ds.Tables("emp").Rows(i).Item("emp_name")
@@ -209,13 +208,12 @@ Public Class grid_computation_annual
             dtg_Cash.Rows(d).Cells(2).Value = "-------------------------------------------------------------------"
             dtg_Cash.Rows(d).Cells(3).Value = "-------------------------------------------------------------------"
 
-            ' CopyToDataTable throws on an empty row array. An employee with no Deduction rows
-            ' therefore drops into the empty Catch, and the rest of the block is skipped:
-            ' deductions, Total Deduction, Net Pay and the blank separator row.
+            ' CopyToDataTable throws on an empty row array, so it is called only when the employee
+            ' has Deduction rows.
             Try
                 ds_ = tb_a.Select("[emp_id]=" & ds.Tables("emp").Rows(i).Item("emp_id") & " and [type]='Deduction'")
                 Dim tb2 As New DataTable, tb3 As DataTable
-                tb2 = ds_.CopyToDataTable
+                If ds_.Count <> 0 Then tb2 = ds_.CopyToDataTable
                 Dim sum_ded As Double = 0
 
                 Dim rr As Integer = -1
@@ -370,8 +368,9 @@ Public Class grid_computation_annual
         cmd = New MySql.Data.MySqlClient.MySqlCommand("select  logo  from firm_detail", conn)
         reader = cmd.ExecuteReader
         Dim pix() As Byte = Nothing
-        If reader.Read Then
-            ' The logo comes from the first firm_detail row and stays Nothing when there is none.
+        If reader.Read AndAlso Not IsDBNull(reader!logo) Then
+            ' The logo comes from the first firm_detail row and stays Nothing when there is none
+            ' or it is empty.
             pix = DirectCast(reader!logo, Byte())
         End If
         reader.Close()
@@ -400,9 +399,9 @@ Public Class grid_computation_annual
     Public Sub Report_IN_EXCEL()
 
         Dim savepath As String
+        Dim xlApp As Object = Nothing
         Try
             Dim tmp_excel_file As String = SYS_START_PATH & "\xls\clip_board.xls"
-            Dim xlApp As Object
 
             Dim xlbook As Microsoft.Office.Interop.Excel.Workbook
 
@@ -433,7 +432,7 @@ Public Class grid_computation_annual
                 Dim UserTemppath As String = System.Environment.GetEnvironmentVariable("Temp")
                 ' The file name is timestamped so each export gets its own copy in the user's Temp
                 ' folder.
-                savepath = UserTemppath & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                savepath = UserTemppath & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
                 .ActiveCell.Worksheet.SaveAs(savepath)
 
                 ' Excel is made visible only after the save, so the user sees the saved copy.
@@ -443,6 +442,11 @@ Public Class grid_computation_annual
             End With
 
         Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+                xlApp = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
