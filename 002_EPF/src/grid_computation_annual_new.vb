@@ -97,18 +97,19 @@ Public Class grid_computation_annual_new
     s = 0
     j = 0
     If ds.Tables("emp").Rows.Count > 0 Then
-      ' Every employee's figures are divided by the month count of the first row in name order,
-      ' not by that employee's own tot_mon.
+      ' Month count of the first row in name order. Each employee's own tot_mon replaces it in
+      ' the loop below.
       j = Val(ds.Tables("emp").Rows(0)("tot_mon").ToString)
     End If
     Dim y As Integer
     For s = 0 To ds.Tables("emp").Rows.Count - 1
+      j = Val(ds.Tables("emp").Rows(s)("tot_mon").ToString)
       If ds.Tables("emp").Rows(s)("doj").ToString() <> "" Then
         p = Format(Convert.ToDateTime(ds.Tables("emp").Rows(s)("doj")).Year, "")
       End If
       ' And evaluates both sides. When doj is empty, p may still hold the previous employee's
       ' year, which has no effect because the first test is already False.
-      If ds.Tables("emp").Rows(s)("doj") <> "" And p >= yr(0) Then
+      If ds.Tables("emp").Rows(s)("doj").ToString() <> "" And p >= yr(0) Then
         y = Format(Convert.ToDateTime(ds.Tables("emp").Rows(s)("doj")).Month, "")
         ' mon_div is the number of months to project. The session text must split on "-" into two
         ' parts, or yr(1) throws here, outside the Try. With session "2016-2017" and mon_index 3,
@@ -214,8 +215,8 @@ Public Class grid_computation_annual_new
       dtg_Cash.Rows(d).Cells(2).Value = "-------------------------------------------------------------------"
       dtg_Cash.Rows(d).Cells(3).Value = "-------------------------------------------------------------------"
 
-      ' Any exception from here on ends this employee's block silently. Rows already added stay,
-      ' and the loop moves on to the next employee.
+      ' Any exception from here on ends this employee's block and is shown in a message. Rows
+      ' already added stay, and the loop moves on to the next employee.
       Try
 
         Dim empDeduction() As DataRow = allow.Select("[emp_id]=" & ds.Tables("emp").Rows(s)("emp_id") & " and [type]='Deduction'")
@@ -328,14 +329,13 @@ Public Class grid_computation_annual_new
             age_mon = 0
             dob = ds.Tables("emp").Rows(s)("dob").ToString()
             If dob <> "" Then
-              ' The reference date is the first of the session's last month in my_year. The string
-              ' is built as dd/MM/yyyy and parsed with the current culture.
-              Dim dt1 As Date = Convert.ToDateTime(("01/" & Format(mon_index, "00") & "/" & my_year).ToString())
-              Dim dt2 As Date = Convert.ToDateTime(dob)
+              ' The reference date is the first of the session's last month in my_year. It is
+              ' built directly from the year, month and day.
+              Dim dt1 As Date = New Date(my_year, mon_index, 1)
+              Dim dt2 As Date = Date.ParseExact(dob, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
               Dim span As TimeSpan = dt1.Date - dt2.Date
-              ' Assigning the Double to an Integer rounds to nearest with ties to even, so 59.6
-              ' years counts as 60. The value is in years.
-              age_mon = span.TotalDays / 365
+              ' Whole years, rounded down, so 59.6 years counts as 59.
+              age_mon = Math.Floor(span.TotalDays / 365)
             End If
 
             ' Bounds for each age band. group_3_start and group_3_end are fixed amounts added in
@@ -349,7 +349,7 @@ Public Class grid_computation_annual_new
               group_3_start = 25000
               group_3_end = 125000
               exceed_amt = 2825000
-            ElseIf age_mon > 60 And age_mon <= 80 Then
+            ElseIf age_mon >= 60 And age_mon <= 80 Then
               group_1_start = 300000
               group_1_end = 500000
               group_2_start = 1000000
@@ -414,14 +414,14 @@ Public Class grid_computation_annual_new
                 ElseIf taxable_income > group_1_end And taxable_income <= group_2_start Then
                   exceed = taxable_income
                   IT_MALE_tax_pr = Val(exceed) * 20 / 100
-                ElseIf template_rate = 30 Then
-                  If taxable_income > group_2_start And taxable_income <= group_2_end Then
-                    exceed = taxable_income
-                    IT_MALE_tax_pr = Val(exceed) * 30 / 100
-                  Else
-                    exceed = taxable_income
-                    IT_MALE_tax_pr = Val(exceed) * 30 / 100
-                  End If
+                End If
+              ElseIf template_rate = 30 Then
+                If taxable_income > group_2_start And taxable_income <= group_2_end Then
+                  exceed = taxable_income
+                  IT_MALE_tax_pr = Val(exceed) * 30 / 100
+                Else
+                  exceed = taxable_income
+                  IT_MALE_tax_pr = Val(exceed) * 30 / 100
                 End If
               End If
             Else
@@ -552,7 +552,7 @@ Public Class grid_computation_annual_new
 
 
       Catch ex As Exception
-
+        MsgBox(ds.Tables("emp").Rows(s)("emp_name").ToString() & ": " & ex.Message, MsgBoxStyle.Critical)
       End Try
 
     Next
@@ -620,7 +620,7 @@ Public Class grid_computation_annual_new
     cmd = New MySqlCommand("select  logo  from firm_detail", conn)
     reader = cmd.ExecuteReader
     Dim b() As Byte = Nothing
-    If reader.Read Then
+    If reader.Read AndAlso Not IsDBNull(reader.Item("logo")) Then
       ' The logo bytes are read once and repeated on every report row.
       b = reader.Item("logo")
     End If
@@ -691,7 +691,7 @@ Public Class grid_computation_annual_new
 
         Dim PathUser As String = System.Environment.GetEnvironmentVariable("Temp")
         ' Save the new workbook
-        fileName = PathUser + "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        fileName = PathUser + "\Salary_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         xlApp.ActiveCell.Worksheet.SaveAs(fileName)
 
         ' Show Excel
