@@ -262,8 +262,8 @@ Public Class grid_epf_register
             ' Val gives 0 for an empty or non-numeric mon. That maps to block 10, which is
             ' December.
             idx = get_mon_in_dtg(Val(reader("mon").ToString))
-            ' In Half Year mode, records for September to February (blocks 7 to 12) are skipped.
-            If Employee_Report.cmb_type.Text = "Half Year" And idx >= 7 And idx <= 12 Then
+            ' In Half Year mode, records for October to February (blocks 8 to 12) are skipped.
+            If Employee_Report.cmb_type.Text = "Half Year" And idx >= 8 And idx <= 12 Then
 
             Else
                 ' Block number times four gives the first cell of the month. For example, June is
@@ -311,7 +311,7 @@ Public Class grid_epf_register
         Dim sum_colwise As Double
         dtg_Cash.Rows.Add()
 
-        Dim cnt_clm_st As Integer = 3
+        Dim cnt_clm_st As Integer = 4
         Dim cnt_clm_ed As Integer = dtg_Cash.Columns.Count - 1
         For col As Integer = cnt_clm_st To cnt_clm_ed
             sum_colwise = 0
@@ -319,7 +319,7 @@ Public Class grid_epf_register
             For row As Integer = 0 To dtg_Cash.Rows.Count - 1
                 sum_colwise = sum_colwise + Val(dtg_Cash.Rows(row).Cells(col).Value)
             Next
-            ' Columns 3 to 11 are rounded to 2 decimals and later columns to whole numbers. For
+            ' Columns 4 to 11 are rounded to 2 decimals and later columns to whole numbers. For
             ' example, 1234.567 shows as 1234.57 in column 10 and 1235 in column 12.
             If col <= 11 Then
                 dtg_Cash.Rows(dtg_Cash.RowCount - 1).Cells(col).Value = Math.Round(Val(sum_colwise), 2)
@@ -360,14 +360,14 @@ jmp:
             dtg_Cash.Rows(rowIdxOfFirstCell).Selected = True
             Call Report_IN_EXCEL()
         Catch ex As System.Runtime.InteropServices.ExternalException
-            Exit Sub
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
        
     End Sub
     Public Sub Report_IN_EXCEL()
+        Dim xlsht As Object = Nothing
         Try
             Dim savefilename As String
-            Dim xlsht As Object
             Dim excelfilepath As String
             Dim xlWb As Excel.Workbook 'Microsoft.Office.Interop.Excel.Workbook
             ' The workbook at this path is opened as a template and saved under a different name,
@@ -400,7 +400,7 @@ jmp:
                 tempFolder = Environment.GetEnvironmentVariable("Temp")
 
                 ' The timestamp in the name keeps each export separate in the Temp folder.
-                savefilename = tempFolder & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                savefilename = tempFolder & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
                 .ActiveCell.Worksheet.SaveAs(savefilename)
                 ' Excel is made visible and left running, so the user takes over the saved
                 ' workbook.
@@ -409,6 +409,11 @@ jmp:
 
             End With
         Catch ex As Exception
+            If xlsht IsNot Nothing Then
+                xlsht.DisplayAlerts = False
+                xlsht.Quit()
+                xlsht = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
