@@ -258,14 +258,15 @@ Public Class grid_total_summ
         sql = ""
 
         If Employee_Report.cmb_status.SelectedIndex = 0 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND find_in_set(s.emp_id, @emp_ids) AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
         ElseIf Employee_Report.cmb_status.SelectedIndex = 1 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' and  (e.leave_date>@to_date2 or e.leave_date=@leave_date) group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & " e.cate=@cate " & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' and  (e.leave_date>@to_date2 or e.leave_date=@leave_date) group by " & " e.cate " & ", a.id  "
         ElseIf Employee_Report.cmb_status.SelectedIndex = 2 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' and  e.leave_date>=@from_date2 and e.leave_date<=@to_date2  group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & " e.cate=@cate " & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Allowance' and  e.leave_date>=@from_date2 and e.leave_date<=@to_date2  group by " & " e.cate " & ", a.id  "
         End If
         cmd = New MySqlCommand(sql, conn)
         cmd.Parameters.AddWithValue("@cate", cate)
+        cmd.Parameters.AddWithValue("@emp_ids", Employee_Id_Report_new)
         cmd.Parameters.AddWithValue("mon", Employee_Report.cmb_month.SelectedIndex)
         cmd.Parameters.AddWithValue("@leave_date", Convert.ToDateTime("01/01/1900").Date)
         cmd.Parameters.AddWithValue("@from_date2", Convert.ToDateTime(from_date2).Date)
@@ -290,14 +291,15 @@ Public Class grid_total_summ
         ds = New DataSet
         ds.Clear()
         If Employee_Report.cmb_status.SelectedIndex = 0 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department  where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon  and s.status='Deduction' group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department  where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND find_in_set(s.emp_id, @emp_ids) AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon  and s.status='Deduction' group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
         ElseIf Employee_Report.cmb_status.SelectedIndex = 1 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and  (e.leave_date>@to_date2 or e.leave_date=@leave_date)  and s.status='Deduction' group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & " e.cate=@cate " & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and  (e.leave_date>@to_date2 or e.leave_date=@leave_date)  and s.status='Deduction' group by " & " e.cate " & ", a.id  "
         ElseIf Employee_Report.cmb_status.SelectedIndex = 2 Then
-            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Deduction'  and  e.leave_date>=@from_date2 and e.leave_date<=@to_date2   group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", a.id  "
+            sql = "select a.name, sum(s.amt) as amt from sal_gen_dtg s left join allowance_master a on a.id=s.a_id left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & " e.cate=@cate " & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon and s.status='Deduction'  and  e.leave_date>=@from_date2 and e.leave_date<=@to_date2   group by " & " e.cate " & ", a.id  "
         End If
         cmd = New MySqlCommand(sql, conn)
         cmd.Parameters.AddWithValue("@cate", cate)
+        cmd.Parameters.AddWithValue("@emp_ids", Employee_Id_Report_new)
         cmd.Parameters.AddWithValue("mon", Employee_Report.cmb_month.SelectedIndex)
         cmd.Parameters.AddWithValue("@leave_date", Convert.ToDateTime("01/01/1900").Date)
         cmd.Parameters.AddWithValue("@from_date2", Convert.ToDateTime(from_date2).Date)
@@ -319,9 +321,13 @@ Public Class grid_total_summ
 
         ' The loan amounts are summed per loan id and then matched to the loan columns by loan
         ' name.
-        cmd = New MySqlCommand("SELECT s.lid, sum(s.ins) as ins, s.loan_add, l.name FROM sal_gen_loan s left join loan_master l on l.id=s.lid left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon" & " group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0, " e.cate ", " d.department ") & ", s.lid", conn)
+        cmd = New MySqlCommand("SELECT s.lid, sum(s.ins) as ins, s.loan_add, l.name FROM sal_gen_loan s left join loan_master l on l.id=s.lid left join employee_detail e on e.emp_id=s.emp_id left join department_master d on d.id=e.department where " & IIf(Employee_Report.cmb_type.SelectedIndex = 0 OrElse Employee_Report.cmb_status.SelectedIndex <> 0, " e.cate=@cate ", " d.department=@cate ") & " AND e.department in (" & Department_Id_Report_new & ") and s.mon=@mon" & IIf(Employee_Report.cmb_status.SelectedIndex = 0, " and find_in_set(s.emp_id, @emp_ids)", IIf(Employee_Report.cmb_status.SelectedIndex = 1, " and  (e.leave_date>@to_date2 or e.leave_date=@leave_date)", " and  e.leave_date>=@from_date2 and e.leave_date<=@to_date2")) & " group by " & IIf(Employee_Report.cmb_type.SelectedIndex = 0 OrElse Employee_Report.cmb_status.SelectedIndex <> 0, " e.cate ", " d.department ") & ", s.lid", conn)
         cmd.Parameters.AddWithValue("@mon", Employee_Report.cmb_month.SelectedIndex)
         cmd.Parameters.AddWithValue("@cate", cate)
+        cmd.Parameters.AddWithValue("@emp_ids", Employee_Id_Report_new)
+        cmd.Parameters.AddWithValue("@leave_date", Convert.ToDateTime("01/01/1900").Date)
+        cmd.Parameters.AddWithValue("@from_date2", Convert.ToDateTime(from_date2).Date)
+        cmd.Parameters.AddWithValue("@to_date2", Convert.ToDateTime(to_date2).Date)
         adp.SelectCommand = cmd
         adp.Fill(ds, "sal")
         Dim dt As New DataTable
@@ -395,16 +401,17 @@ Public Class grid_total_summ
 
             Call Report_IN_EXCEL()
         Catch ex As System.Runtime.InteropServices.ExternalException
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Sub Report_IN_EXCEL()
 
+        Dim oExcel As Object = Nothing
         Try
             ' The template is opened and saved under a new name in Temp, so the template file
             ' itself is not overwritten.
             Dim templatePath As String = SYS_START_PATH & "\xls\clip_board.xls"
 
-            Dim oExcel As Object
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
 
             'Start Excel and get Application object.
@@ -432,9 +439,9 @@ Public Class grid_total_summ
                 End If
                 Dim path As String = System.Environment.GetEnvironmentVariable("Temp")
 
-                ' The file name carries the export date and time to the second, using the 12-hour
-                ' hh format.
-                Dim outputPath As String = path & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                ' The file name carries the export date and time to the second, using the 24-hour
+                ' HH format.
+                Dim outputPath As String = path & "\Salary_Register_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
 
                 .ActiveCell.Worksheet.SaveAs(outputPath)
 
@@ -449,6 +456,11 @@ Public Class grid_total_summ
 
             End With
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+                oExcel = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
