@@ -149,6 +149,10 @@ Public Class holiday_master
         btn_cancel.Enabled = True
         btn_add.Enabled = False
         btn_find.Enabled = False
+        btn_next.Enabled = False
+        btn_pre.Enabled = False
+        btn_last.Enabled = False
+        btn_first.Enabled = False
 
     End Sub
 
@@ -238,6 +242,10 @@ Public Class holiday_master
                     btn_edit.Enabled = True
                     btn_cancel.Enabled = False
                     btn_save.Enabled = False
+                    btn_next.Enabled = bMgr.Position < bMgr.Count - 1
+                    btn_last.Enabled = btn_next.Enabled
+                    btn_pre.Enabled = bMgr.Position > 0
+                    btn_first.Enabled = btn_pre.Enabled
                     enbl(True)
                     btn_add.Focus()
 
