@@ -103,6 +103,7 @@ Public Class import_Active_Member
             musers.Worksheets(1).Select()
             Dim i As Integer
             i = 2
+            row = 1
             Try
                 ' Column 1 (UAN) is read down from row 2 until a cell's Value is Nothing and
                 ' ToString throws. The empty If never leaves the loop, so that exception is the
@@ -115,8 +116,11 @@ Public Class import_Active_Member
                     row = i
                     i = i + 1
                 Loop
-            Catch ex As Exception
+            Catch ex As NullReferenceException
 
+            Catch ex As Exception
+                row = 1
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
             For i = 2 To row
                 Dim empid As String = ""
@@ -137,10 +141,9 @@ Public Class import_Active_Member
                 cmd = New MySqlCommand("select emp_id,date_format(dob,'%d/%m/%Y') as dob, date_format(doj,'%d/%m/%Y') as doj, f_name, rel1, status, contact,email from employee_detail where date_format(dob,'%d/%m/%Y')=@dob and emp_name=@emp_name", conn)
 
                 Try
-                    ' Assigning the Date to a String gives text in the current culture's short
-                    ' date format. A row matches only when that text equals the dd/mm/yyyy form
-                    ' that date_format produces in the query.
-                    dobv = Convert.ToDateTime(Trim(musers.Cells(i, 5).Value.ToString)).Date
+                    ' The Date is written as dd/MM/yyyy text so that it can equal the dd/mm/yyyy
+                    ' form that date_format produces in the query.
+                    dobv = Convert.ToDateTime(Trim(musers.Cells(i, 5).Value.ToString)).Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
                     ' An empty or unparsable birth date sends "" as the parameter, which equals no
                     ' formatted date, so the row is skipped.
@@ -188,16 +191,16 @@ Public Class import_Active_Member
                     End Try
 
                     Try
-                        ' The comparisons are case sensitive. "NOT AVAILABLE" clears the gender,
-                        ' "FEMALE" and "MALE" are mapped, and any other text, including lower
-                        ' case, becomes Transgender. An empty cell clears it.
+                        ' "NOT AVAILABLE" (case sensitive) clears the gender, "FEMALE" and "MALE"
+                        ' are mapped in any case, and any other text becomes Transgender. An
+                        ' empty cell clears it.
                         If Trim(musers.Cells(i, 4).Value.ToString) = "NOT AVAILABLE" Then
                             cmd.Parameters.AddWithValue("sex", "")
                         Else
-                            If Trim(musers.Cells(i, 4).Value.ToString) = "FEMALE" Then
+                            If UCase(Trim(musers.Cells(i, 4).Value.ToString)) = "FEMALE" Then
                                 cmd.Parameters.AddWithValue("sex", "Female")
                             Else
-                                If Trim(musers.Cells(i, 4).Value.ToString) = "MALE" Then
+                                If UCase(Trim(musers.Cells(i, 4).Value.ToString)) = "MALE" Then
                                     cmd.Parameters.AddWithValue("sex", "MALE")
                                 Else
                                     cmd.Parameters.AddWithValue("sex", "Transgender")
@@ -211,16 +214,16 @@ Public Class import_Active_Member
 
                     Try
                         ' If the cell can't be parsed, the stored dd/mm/yyyy value is kept by
-                        ' parsing it again with the current culture.
+                        ' parsing it again as dd/MM/yyyy, and a stored null stays null.
                         cmd.Parameters.AddWithValue("dob", Convert.ToDateTime(Trim(musers.Cells(i, 5).Value.ToString)).Date)
                     Catch ex As Exception
-                        cmd.Parameters.AddWithValue("dob", Convert.ToDateTime(dob).Date)
+                        cmd.Parameters.AddWithValue("dob", If(dob = "", CObj(DBNull.Value), DateTime.ParseExact(dob, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)))
                     End Try
 
                     Try
                         cmd.Parameters.AddWithValue("doj", Convert.ToDateTime(Trim(musers.Cells(i, 6).Value.ToString)).Date)
                     Catch ex As Exception
-                        cmd.Parameters.AddWithValue("doj", Convert.ToDateTime(doj).Date)
+                        cmd.Parameters.AddWithValue("doj", If(doj = "", CObj(DBNull.Value), DateTime.ParseExact(doj, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)))
                     End Try
 
 
@@ -296,10 +299,8 @@ Public Class import_Active_Member
             Next
 
             musers = Nothing
-            Dim proc As Process
-            For Each proc In Process.GetProcessesByName("EXCEL")
-                proc.Kill()
-            Next
+            theWorkbook.Close(False)
+            appXL.Quit()
 
         End If
 
@@ -344,6 +345,7 @@ Public Class import_Active_Member
 
 
         If appXL Is Nothing Then
+            progress.Close()
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
         Else
 
@@ -419,7 +421,7 @@ Public Class import_Active_Member
 
                 musers.Cells(j, 24).Value = ds.Tables("emp").Rows(i).Item("epf_basic").ToString()
                 musers.Cells(j, 25).Value = ds.Tables("emp").Rows(i).Item("esi").ToString()
-                musers.Cells(j, 26).Value = ds.Tables("emp").Rows(i).Item("epf_basic").ToString()
+                musers.Cells(j, 26).Value = ds.Tables("emp").Rows(i).Item("ESI_GROSS").ToString()
 
                 musers.Cells(j, 27).Value = ds.Tables("emp").Rows(i).Item("pan").ToString()
                 musers.Cells(j, 28).Value = ds.Tables("emp").Rows(i).Item("designation").ToString()
@@ -429,7 +431,7 @@ Public Class import_Active_Member
                 musers.Cells(j, 31).Value = ds.Tables("emp").Rows(i).Item("ctc").ToString()
                 musers.Cells(j, 32).Value = ds.Tables("emp").Rows(i).Item("cate").ToString()
                 musers.Cells(j, 33).Value = ds.Tables("emp").Rows(i).Item("bank").ToString()
-                musers.Cells(j, 34).Value = ds.Tables("emp").Rows(i).Item("branch").ToString()
+                musers.Cells(j, 34).Value = ds.Tables("emp").Rows(i).Item("branch1").ToString()
                 musers.Cells(j, 35).Value = ds.Tables("emp").Rows(i).Item("acc_no").ToString()
                 musers.Cells(j, 36).Value = ds.Tables("emp").Rows(i).Item("email").ToString()
                 musers.Cells(j, 37).Value = ds.Tables("emp").Rows(i).Item("contact").ToString()
@@ -465,9 +467,9 @@ Public Class import_Active_Member
             progress.Close()
             folder = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
 
-            ' The name uses a 12-hour clock with no AM/PM. Example: "ABC_Employee_List_
-            ' 03-04-2024_02-15-09.xls".
-            Dim sfdia As String = folder & "\" & MDIParent1.txt_employer.Text & "_Employee_List_ " & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            ' The name uses a 24-hour clock. Example: "ABC_Employee_List_
+            ' 03-04-2024_14-15-09.xls".
+            Dim sfdia As String = folder & "\" & MDIParent1.txt_employer.Text & "_Employee_List_ " & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             musers.ActiveCell.Worksheet.SaveAs(sfdia)
             MsgBox("Employee List Saved to Desktop", MsgBoxStyle.Information)
 
