@@ -17,7 +17,7 @@ Partial Public Class import_employee_master
 
             ' DateDiff counts calendar month boundaries crossed and ignores the day of month; e.g.
             ' 419 months divided by 12 floors to 34.
-            num = Math.Floor(DateDiff(DateInterval.Month, DateValue(str), Now) / 12)
+            num = Math.Floor((DateDiff(DateInterval.Month, DateValue(str), Now) - If(Now.Day < DateValue(str).Day, 1, 0)) / 12)
 
             output = num
 
