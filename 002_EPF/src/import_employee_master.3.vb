@@ -23,6 +23,7 @@ Partial Public Class import_employee_master
         xlsApp = CreateObject("Excel.Application")
         Dim i, k As Integer
         If xlsApp Is Nothing Then
+            pb.Close()
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
         Else
             ' xlsSheet holds the Excel application itself, so Cells and Worksheets act on
@@ -104,7 +105,7 @@ Partial Public Class import_employee_master
                 xlsSheet.Cells(iRow, 24).Value = ds.Tables("emp").Rows(i).Item("epf").ToString
                 xlsSheet.Cells(iRow, 25).Value = ds.Tables("emp").Rows(i).Item("epf_basic").ToString
                 xlsSheet.Cells(iRow, 26).Value = ds.Tables("emp").Rows(i).Item("esi").ToString
-                xlsSheet.Cells(iRow, 27).Value = ds.Tables("emp").Rows(i).Item("epf_basic").ToString
+                xlsSheet.Cells(iRow, 27).Value = ds.Tables("emp").Rows(i).Item("ESI_GROSS").ToString
                 xlsSheet.Cells(iRow, 28).Value = ds.Tables("emp").Rows(i).Item("pan").ToString
                 xlsSheet.Cells(iRow, 29).Value = ds.Tables("emp").Rows(i).Item("designation").ToString
                 xlsSheet.Cells(iRow, 30).Value = ds.Tables("emp").Rows(i).Item("department").ToString
@@ -112,7 +113,7 @@ Partial Public Class import_employee_master
                 xlsSheet.Cells(iRow, 32).Value = ds.Tables("emp").Rows(i).Item("ctc").ToString
                 xlsSheet.Cells(iRow, 33).Value = ds.Tables("emp").Rows(i).Item("cate").ToString
                 xlsSheet.Cells(iRow, 34).Value = ds.Tables("emp").Rows(i).Item("bank").ToString
-                xlsSheet.Cells(iRow, 35).Value = ds.Tables("emp").Rows(i).Item("branch").ToString
+                xlsSheet.Cells(iRow, 35).Value = ds.Tables("emp").Rows(i).Item("branch1").ToString
                 xlsSheet.Cells(iRow, 36).Value = ds.Tables("emp").Rows(i).Item("acc_no").ToString
                 xlsSheet.Cells(iRow, 37).Value = ds.Tables("emp").Rows(i).Item("email").ToString
                 xlsSheet.Cells(iRow, 38).Value = ds.Tables("emp").Rows(i).Item("contact").ToString
@@ -153,7 +154,7 @@ Partial Public Class import_employee_master
             Next
             pb.Close()
             o = System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory)
-            str_file = o & "\" & MDIParent1.txt_employer.Text & "_Employee_List_ " & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            str_file = o & "\" & MDIParent1.txt_employer.Text & "_Employee_List_ " & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             ' Saving under a new name leaves the emp_master.xls template on disk unchanged.
             xlsSheet.ActiveCell.Worksheet.SaveAs(str_file)
             MsgBox("Employee List Saved to Desktop", MsgBoxStyle.Information)
