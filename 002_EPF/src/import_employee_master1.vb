@@ -52,8 +52,12 @@ Public Class import_employee_master1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If (opd1.FileName = "") Then Exit Sub
-        import_from_excel_employee_record()
-        MsgBox("Employee Records Imported Successfully", MsgBoxStyle.Information)
+        Try
+            import_from_excel_employee_record()
+            MsgBox("Employee Records Imported Successfully", MsgBoxStyle.Information)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
     ''' <summary>
     ''' Sets mycode to one more than the largest numeric emp_id, or to 1 when the table is empty.
@@ -107,6 +111,7 @@ Public Class import_employee_master1
         ' Finds the last data row. The scan stops at the first row whose column 1 is empty. An
         ' empty cell's Value is Nothing, so ToString throws and the Catch also ends the scan. Rows
         ' after a gap are never imported.
+        row = 1
         Try
             While 1
                 If my_app.Cells(k, 1).Value.ToString = String.Empty Then Exit While
@@ -137,6 +142,7 @@ Public Class import_employee_master1
         Dim pgs As Double = 5
         Dim pgs1 As Double = 95 / Val(row - 1)
 
+        Try
         For j = 2 To row
             pgs = pgs + pgs1
             ' Rounding can push the running total slightly past 100, so it is capped.
@@ -153,8 +159,8 @@ Public Class import_employee_master1
                 ' connection.
                 reader.Close()
                 emp_id()
-                ' email and contact do not appear in this column list.
-                cmd = New MySqlCommand("insert into employee_detail(emp_id,emp_name,f_name,address,dob,doj,epf,designation,department,basic_pay,emp_code,age,leave_date,esi_status,epf_status,leave_reason, nomi, pan, esi, bank, acc_no, ctc, m_name, city, state, sex, cate, branch, esi_gross) values(@emp_id,@emp_name,@f_name,@address,@dob,@doj,@epf,@designation,@department,@basic_pay,@emp_code,@age,@leave_date,@esi_status,@epf_status,@leave_reason, @nomi, @pan, @esi, @bank, @acc_no, @ctc, @m_name, @city, @state, @sex, @cate, @branch, @esi_gross)", conn)
+                ' email and contact are the last two columns in this list.
+                cmd = New MySqlCommand("insert into employee_detail(emp_id,emp_name,f_name,address,dob,doj,epf,designation,department,basic_pay,emp_code,age,leave_date,esi_status,epf_status,leave_reason, nomi, pan, esi, bank, acc_no, ctc, m_name, city, state, sex, cate, branch, esi_gross, email, contact) values(@emp_id,@emp_name,@f_name,@address,@dob,@doj,@epf,@designation,@department,@basic_pay,@emp_code,@age,@leave_date,@esi_status,@epf_status,@leave_reason, @nomi, @pan, @esi, @bank, @acc_no, @ctc, @m_name, @city, @state, @sex, @cate, @branch, @esi_gross, @email, @contact)", conn)
                 cmd.Parameters.AddWithValue("emp_id", mycode)
                 ' Code and name have no Try fallback. An empty cell in column 1 or 2 throws out of
                 ' the whole import, and rows already written stay written.
@@ -413,7 +419,7 @@ Public Class import_employee_master1
                     cc = reader(0)
                 End If
                 reader.Close()
-                cmd = New MySqlCommand("Update employee_detail set pan=@pan, epf=@epf, emp_name=@emp_name,f_name=@f_name,address=@address,dob=@dob,doj=@doj,designation=@designation,department=@department,basic_pay=@basic_pay,emp_code=@emp_code,age=@age,leave_date=@leave_date,esi_status=@esi_status,epf_status=@epf_status, leave_reason=@leave_reason, nomi=@nomi, esi=@esi, bank=@bank, acc_no=@acc_no, ctc=@ctc, m_name=@m_name, city=@city, state=@state, sex=@sex, cate=@cate, branch=@branch, esi_gross=@esi_gross where emp_id=@emp_id ", conn)
+                cmd = New MySqlCommand("Update employee_detail set pan=@pan, epf=@epf, emp_name=@emp_name,f_name=@f_name,address=@address,dob=@dob,doj=@doj,designation=@designation,department=@department,basic_pay=@basic_pay,emp_code=@emp_code,age=@age,leave_date=@leave_date,esi_status=@esi_status,epf_status=@epf_status, leave_reason=@leave_reason, nomi=@nomi, esi=@esi, bank=@bank, acc_no=@acc_no, ctc=@ctc, m_name=@m_name, city=@city, state=@state, sex=@sex, cate=@cate, branch=@branch, esi_gross=@esi_gross, email=@email, contact=@contact where emp_id=@emp_id ", conn)
                 ' The update is keyed on emp_id, not emp_code.
                 cmd.Parameters.AddWithValue("emp_id", cc)
                 cmd.Parameters.AddWithValue("emp_code", Trim(my_app.Cells(j, 1).Value.ToString))
@@ -635,14 +641,15 @@ Public Class import_employee_master1
             End If
 
         Next
+        Finally
         pg.Close()
         ' The workbook is never saved here, so the headers written at column 26 stay out of the
-        ' file. Every process named EXCEL is then ended, including Excel windows the user opened
-        ' separately.
+        ' file. The Excel instance started by this method is then closed.
         my_app = Nothing
-        For Each p In Process.GetProcessesByName("EXCEL")
-            p.Kill()
-        Next
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+        my_workbook.Close(False)
+        excel_app.Quit()
+        End Try
     End Sub
     ''' <summary>
     ''' Returns whole years from the number of calendar-month boundaries, or 0 if dob cannot be
@@ -681,6 +688,7 @@ Public Class import_employee_master1
 
         excel_app = CreateObject("Excel.Application")
         If excel_app Is Nothing Then
+            pg.Close()
             MsgBox("It appears that Excel is not installed on this " & _
                   "machine. This operation requires MS Excel to be " & _
                   "installed on this machine.",
@@ -742,21 +750,20 @@ Public Class import_employee_master1
             my_app.Cells(k, 9).Value = ds.Tables("emp").Rows(s).Item("sex").ToString
             my_app.Cells(k, 10).Value = ds.Tables("emp").Rows(s).Item("dob").ToString
             my_app.Cells(k, 11).Value = ds.Tables("emp").Rows(s).Item("doj").ToString
-            my_app.Cells(k, 12).Value = ds.Tables("emp").Rows(s).Item("doc").ToString
-            my_app.Cells(k, 13).Value = ds.Tables("emp").Rows(s).Item("leave_date").ToString
-            my_app.Cells(k, 14).Value = ds.Tables("emp").Rows(s).Item("epf").ToString
-            my_app.Cells(k, 15).Value = ds.Tables("emp").Rows(s).Item("esi").ToString
-            my_app.Cells(k, 16).Value = ds.Tables("emp").Rows(s).Item("pan").ToString
-            my_app.Cells(k, 17).Value = ds.Tables("emp").Rows(s).Item("designation").ToString
-            my_app.Cells(k, 18).Value = ds.Tables("emp").Rows(s).Item("department").ToString
-            my_app.Cells(k, 19).Value = ds.Tables("emp").Rows(s).Item("basic_pay").ToString
-            my_app.Cells(k, 20).Value = ds.Tables("emp").Rows(s).Item("ctc").ToString
-            my_app.Cells(k, 21).Value = ds.Tables("emp").Rows(s).Item("cate").ToString
-            my_app.Cells(k, 22).Value = ds.Tables("emp").Rows(s).Item("bank").ToString
-            my_app.Cells(k, 23).Value = ds.Tables("emp").Rows(s).Item("branch").ToString
-            my_app.Cells(k, 24).Value = ds.Tables("emp").Rows(s).Item("acc_no").ToString
-            my_app.Cells(k, 25).Value = ds.Tables("emp").Rows(s).Item("email").ToString
-            my_app.Cells(k, 26).Value = ds.Tables("emp").Rows(s).Item("contact").ToString
+            my_app.Cells(k, 12).Value = ds.Tables("emp").Rows(s).Item("leave_date").ToString
+            my_app.Cells(k, 13).Value = ds.Tables("emp").Rows(s).Item("epf").ToString
+            my_app.Cells(k, 14).Value = ds.Tables("emp").Rows(s).Item("esi").ToString
+            my_app.Cells(k, 15).Value = ds.Tables("emp").Rows(s).Item("pan").ToString
+            my_app.Cells(k, 16).Value = ds.Tables("emp").Rows(s).Item("designation").ToString
+            my_app.Cells(k, 17).Value = ds.Tables("emp").Rows(s).Item("department").ToString
+            my_app.Cells(k, 18).Value = ds.Tables("emp").Rows(s).Item("basic_pay").ToString
+            my_app.Cells(k, 19).Value = ds.Tables("emp").Rows(s).Item("ctc").ToString
+            my_app.Cells(k, 20).Value = ds.Tables("emp").Rows(s).Item("cate").ToString
+            my_app.Cells(k, 21).Value = ds.Tables("emp").Rows(s).Item("bank").ToString
+            my_app.Cells(k, 22).Value = ds.Tables("emp").Rows(s).Item("branch").ToString
+            my_app.Cells(k, 23).Value = ds.Tables("emp").Rows(s).Item("acc_no").ToString
+            my_app.Cells(k, 24).Value = ds.Tables("emp").Rows(s).Item("email").ToString
+            my_app.Cells(k, 25).Value = ds.Tables("emp").Rows(s).Item("contact").ToString
 
             'allowance
             cmd = New MySqlCommand("select a.id, a.name, f.amt as amt, a.type from allowance_fix f left join allowance_master a on a.id=f.a_id where f.emp_id=@emp_id order by a.type, a.name ", conn)
@@ -778,8 +785,8 @@ Public Class import_employee_master1
         pg.Close()
 
         Dim o = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-        ' hh is the 12-hour hour, so 21:15:00 gives 09-15-00 in the file name.
-        Dim c As String = o & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+        ' HH is the 24-hour hour, so 21:15:00 gives 21-15-00 in the file name.
+        Dim c As String = o & "\Employee_List_ " & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         my_app.ActiveCell.Worksheet.SaveAs(c)
         MsgBox("Employee List Saved to Desktop", MsgBoxStyle.Information)
         my_app = Nothing
