@@ -6,9 +6,11 @@ Partial Public Class import_employee_master_text
         Try
             Dim dob1 As String, d As Integer
             dob1 = dob
-            ' Counts month boundaries, ignoring the day, then floors: born 20 Mar 2000, on 5 Mar
-            ' 2024 gives Int(288/12) = 24.
-            d = Int(DateDiff(DateInterval.Month, DateValue(dob1), Now) / 12)
+            ' Counts month boundaries, less one if the birth day of the month is not yet reached,
+            ' then floors: born 20 Mar 2000, on 5 Mar 2024 gives Int(287/12) = 23.
+            Dim m As Long = DateDiff(DateInterval.Month, DateValue(dob1), Now)
+            If Now.Day < DateValue(dob1).Day Then m = m - 1
+            d = Int(m / 12)
             cal_age = d
         Catch ex As Exception
             ' Null or unparseable dates return 0.
