@@ -139,7 +139,7 @@ Partial Public Class import_employee_master_text
             Exit Sub
         Else
             Call import_data_from_txt()
-            MsgBox("Employee Records Imported Successfully", MsgBoxStyle.Information)
+            If File.Exists(FILE_NAME) Then MsgBox("Employee Records Imported Successfully", MsgBoxStyle.Information)
         End If
 
     End Sub
@@ -156,7 +156,7 @@ Partial Public Class import_employee_master_text
         Dim data As String
         data = ""
         If File.Exists(FILE_NAME) = True Then
-            Dim objReader As New IO.StreamReader(FILE_NAME)
+            Using objReader As New IO.StreamReader(FILE_NAME)
             Dim separator As String = "#~#"
             Dim line As String()
 
@@ -193,7 +193,7 @@ Partial Public Class import_employee_master_text
                 If line_counter <> 1 Then
                     data1 = line(records + 0)
                     split_data1 = data1.Split(deli)
-                    ss = split_data1(1)
+                    ss = split_data1(1).TrimStart(ControlChars.Lf)
                 Else
                     ss = line(records + 0)
                 End If
@@ -305,7 +305,7 @@ Partial Public Class import_employee_master_text
                     cmd.Parameters.AddWithValue("city", "")
                     ' The leave date comes from field 24 and uses the same 1900-01-01 placeholder
                     ' when the field is empty or "0".
-                    If lives <> "" And lives <> "0" Then
+                    If Trim(lives) <> "" And Trim(lives) <> "0" Then
                         cmd.Parameters.AddWithValue("leave_date", Convert.ToDateTime(Trim(lives)).Date)
                     Else
 
@@ -344,12 +344,16 @@ Partial Public Class import_employee_master_text
                     cmd.Parameters.AddWithValue("promotion2", "1900-01-01 00:00:00")
                     cmd.Parameters.AddWithValue("@bank_ifs_code", "")
                 Catch ex As Exception
-
+                    If id = 0 Then
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Continue While
+                    End If
                 End Try
                 ' There is no transaction, so rows written before a failing line stay in the
                 ' table.
                 cmd.ExecuteNonQuery()
             End While
+            End Using
             MsgBox("Upload Sucessfully", MsgBoxStyle.Information)
         Else
             MsgBox("File Does Not Exist")
