@@ -93,6 +93,7 @@ Public Class kyc_text_file
         ' The writer replaces whatever ESI.txt held; it serves as the staging copy for the
         ' timestamped file.
         file = New System.IO.StreamWriter(FILE_NAME)
+        Try
         ' The All query has no documenttype condition, so the parameter added below is not used by
         ' it.
         If cmb_type.Text = "All" Then
@@ -154,9 +155,9 @@ Public Class kyc_text_file
 
             Dim nm As String = ds.Tables("epf").Rows(i)("employerepf").ToString
             Dim chra As String = ds.Tables("epf").Rows(i)("phy_handicap_status").ToString
-            ' This tests the chosen filter, not each row's type, so with All selected every row,
-            ' bank rows included, is written without the IFSC code.
-            If cmb_type.SelectedValue = "B" Then
+            ' This tests each row's document type, so only bank rows are written with the IFSC
+            ' code.
+            If dt = "B" Then
                 file.Write(un & "#~#" & dt & "#~#" & dn & "#~#" & name & "#~#" & bc & "#~#" & ed)
             Else
 
@@ -168,18 +169,20 @@ Public Class kyc_text_file
         Next
         ' The writer must be disposed here so its buffer is flushed and ESI.txt released before
         ' File.Copy reads it below.
-        file.Dispose()
+        Finally
+            file.Dispose()
+        End Try
         If System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text)) = False Then
-            IO.Directory.CreateDirectory(Application.StartupPath & " \EPF" & Trim(MDIParent1.txt_year.Text))
+            IO.Directory.CreateDirectory(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text))
         End If
         If System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\kyc") = False Then
-            IO.Directory.CreateDirectory(Application.StartupPath & "\ KYC-" & Trim(MDIParent1.txt_year.Text) & "\kyc")
+            IO.Directory.CreateDirectory(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\kyc")
         End If
         Dim sourceName As String = Application.StartupPath & "\ESI.txt"
-        Dim destName As String = Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\kyc\" & MDIParent1.txt_employer.Text.Replace(" ", "") & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".txt"
+        Dim destName As String = Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\kyc\" & MDIParent1.txt_employer.Text.Replace(" ", "").Replace("/", "_") & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".txt"
 
         ' File.Copy without overwrite throws if destName already exists, so two exports for the
-        ' same employer within one second fail; hh is the 12-hour clock.
+        ' same employer within one second fail; HH is the 24-hour clock.
         IO.File.Copy(sourceName, destName)
         SYS_TEXT_FILE_PATH = destName
         MsgBox("File has been Saved in " & destName, MsgBoxStyle.Information)
@@ -199,12 +202,12 @@ Public Class kyc_text_file
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        If System.IO.Directory.Exists(Application.StartupPath & " \KYC-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_type.Text) = False Then
-            If System.IO.Directory.Exists(Application.StartupPath & " \KYC-" & Trim(MDIParent1.txt_year.Text)) = False Then
-                System.Diagnostics.Process.Start(Application.StartupPath & " \KYC-" & Trim(MDIParent1.txt_year.Text))
+        If System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_type.Text) = False Then
+            If System.IO.Directory.Exists(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text)) = True Then
+                System.Diagnostics.Process.Start(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text))
             End If
         Else
-            System.Diagnostics.Process.Start(Application.StartupPath & " \KYC-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_type.Text)
+            System.Diagnostics.Process.Start(Application.StartupPath & " \ KYC-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_type.Text)
         End If
     End Sub
 
