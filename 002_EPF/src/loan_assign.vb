@@ -191,6 +191,10 @@ Public Class loan_assign
         Me.btn_save.Enabled = True
         Me.btn_cancel.Enabled = True
         Me.btn_add.Enabled = False
+        Me.btn_next.Enabled = False
+        Me.btn_pre.Enabled = False
+        Me.btn_last.Enabled = False
+        Me.btn_first.Enabled = False
 
     End Sub
 
@@ -215,6 +219,14 @@ Public Class loan_assign
                     MsgBox("Please Enter Name", MsgBoxStyle.Critical)
 
                     txt_amt.Focus()
+                ElseIf Val(Convert.ToString(cmb_emp.SelectedValue)) = 0 Then
+                    MsgBox("Please Select Employee", MsgBoxStyle.Critical)
+
+                    cmb_emp.Focus()
+                ElseIf Val(Convert.ToString(cmb_loan.SelectedValue)) = 0 Then
+                    MsgBox("Please Select Loan", MsgBoxStyle.Critical)
+
+                    cmb_loan.Focus()
                 Else
                     ' The same employee and loan pair may exist only once. The reader is closed on
                     ' both branches before the next command, because the connection cannot run
@@ -291,6 +303,10 @@ Public Class loan_assign
                         Me.btn_cancel.Enabled = False
 
                         Me.btn_save.Enabled = False
+                        Me.btn_pre.Enabled = bMgr.Position > 0
+                        Me.btn_first.Enabled = bMgr.Position > 0
+                        Me.btn_next.Enabled = bMgr.Position < bMgr.Count - 1
+                        Me.btn_last.Enabled = bMgr.Position < bMgr.Count - 1
                         Call enbl(True)
                         btn_add.Focus()
                     End If
