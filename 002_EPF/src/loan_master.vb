@@ -131,6 +131,7 @@ Public Class loan_master
     ''' save resets it.
     ''' </summary>
     Private Sub dtg_desi_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_desi.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         btn_add.Enabled = False
         btn_delete.Enabled = True
         btn_edit.Enabled = True
