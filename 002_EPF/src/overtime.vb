@@ -34,9 +34,8 @@ Public Class overtime
         End If
         Dim total As Double = 0
         cmd = New MySqlCommand("select sum(amt) from da_cal where date1<=@date1 ", conn)
-        ' The month number is the combo index, since index 0 is the placeholder. For example,
-        ' March gives "03". The day-first string relies on the current culture reading dd/MM/yyyy.
-        cmd.Parameters.AddWithValue("@date1", Convert.ToDateTime("01/" & Format(mon.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month.SelectedIndex)).Date)
+        ' The month number is the combo index, since index 0 is the placeholder; March is 3.
+        cmd.Parameters.AddWithValue("@date1", New Date(get_year_using_month(cmb_month.SelectedIndex), mon.SelectedIndex, 1))
         reader = cmd.ExecuteReader
         If reader.Read = True Then
             ' A SUM over no rows still returns one row holding NULL. Val of its empty text gives
@@ -170,8 +169,8 @@ Public Class overtime
             'moving first
             btn_first.Enabled = False
             btn_pre.Enabled = False
-            btn_next.Enabled = True
-            btn_last.Enabled = True
+            btn_next.Enabled = ds12.Tables("a").Rows.Count > 1
+            btn_last.Enabled = ds12.Tables("a").Rows.Count > 1
         ElseIf c = ds12.Tables("a").Rows.Count - 1 Then
             btn_first.Enabled = True
             btn_pre.Enabled = True
@@ -191,7 +190,7 @@ Public Class overtime
         ' Storing the shown id lets fill_sel_emp_data return to this employee the next time the
         ' form opens.
         E_ID = txt_id.Text
-        MDIParent1.txt_date.Text = "                              " & Format("dd/mmmm/yyyy", Date.Now.Date)
+        MDIParent1.txt_date.Text = "                              " & Format(Date.Now.Date, "dd/MMMM/yyyy")
     End Sub
     ''' <summary>
     ''' Each assignment fires the matching TextChanged handler, which reruns cal.
