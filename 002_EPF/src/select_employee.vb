@@ -53,6 +53,7 @@ Public Class select_employee
             ' not rows added to earlier results.
             ds = New DataSet
             ds.Clear()
+            Button1.Enabled = False
             ' The PF number is matched exactly, and only when the box is not blank. Otherwise it
             ' adds no filter.
             If Trim(txt_pfno.Text) = "" Then
@@ -88,6 +89,7 @@ Public Class select_employee
             dtg_emp.AutoResizeColumns()
             dtg_emp.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -162,7 +164,7 @@ Public Class select_employee
     Private Sub dtg_emp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtg_emp.KeyDown
         If e.KeyData = Keys.Up Then
             ' Pressing Up on the top row returns focus to the name box.
-            If dtg_emp.CurrentRow.Index = 0 Then
+            If dtg_emp.CurrentRow Is Nothing OrElse dtg_emp.CurrentRow.Index = 0 Then
                 txt_name.Focus()
             End If
         End If
