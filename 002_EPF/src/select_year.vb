@@ -690,7 +690,7 @@ Public Class select_year
             e.Handled = True
             cell_click()
         Else
-            MyBase.OnKeyUp(e)
+            MyBase.OnKeyDown(e)
         End If
 
     End Sub
