@@ -47,9 +47,9 @@ Public Class selectemployee
         adp.Fill(ds, "std")
         ' Binding and setting ValueMember can raise SelectedValueChanged, which runs textfill and
         ' fills the code and EPF boxes.
-        ComboBox1.DataSource = ds.Tables("std")
         ComboBox1.DisplayMember = "emp_name"
         ComboBox1.ValueMember = "emp_id"
+        ComboBox1.DataSource = ds.Tables("std")
     End Sub
     ''' <summary>
     ''' This catches Escape from any control because KeyPreview is set on the form.
@@ -297,7 +297,7 @@ Public Class selectemployee
         ' Clear removes the rows but keeps the "data" table and its columns. The next Fill adds
         ' the salary columns to that same table.
         ds.Clear()
-        cmd = New MySqlCommand("SELECT e.pincode as p_aadress,e.bank_ifs_code as p_aadress,e.uan as status,e.email as comp_state,e.emp_code,s.epf_sal as wages , cal_basic, ot as pf,tss as firm_pf, ett as firm_fp,mon FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id  where e.epf_status='Yes' and   e.emp_id in (@emp_id) or e.emp_code in (@emp_code ) ", conn)
+        cmd = New MySqlCommand("SELECT e.pincode as p_aadress,e.bank_ifs_code as p_aadress,e.uan as status,e.email as comp_state,e.emp_code,s.epf_sal as wages , cal_basic, ot as pf,tss as firm_pf, ett as firm_fp,mon FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id  where e.epf_status='Yes' and   (e.emp_id in (@emp_id) or e.emp_code in (@emp_code )) ", conn)
         cmd.Parameters.AddWithValue("@emp_id", ComboBox1.SelectedValue)
         cmd.Parameters.AddWithValue("@emp_code", Trim(txt_empcode.Text))
         adp.SelectCommand = cmd
@@ -315,13 +315,14 @@ Public Class selectemployee
         ' Each of the six output rows pairs two months. The left half uses m1 and runs March to
         ' August. The right half uses m_10_m and runs September to February. For example, k=0
         ' gives March with September, and k=4 gives July with January.
+        dd.Rows.Clear()
         For k = 0 To 5
             Try
-                ' Only the first six salary rows are scanned for month m1. On a match the values
-                ' are taken and control jumps to ly. With fewer than six rows, the index error is
-                ' caught and the left side is zeroed. The month name is still filled in either
-                ' way.
-                For j2 = 0 To 5
+                month_10_1 = month_form19(m1)
+                ' All salary rows are scanned for month m1. On a match the values are taken and
+                ' control jumps to ly. With no match, the left side is zeroed. The month name is
+                ' still filled in either way.
+                For j2 = 0 To tb.Rows.Count - 1
                     If Val(tb.Rows(j2).Item("mon")) = m1 Then
                         firm_pf = tb.Rows(j2).Item("pf")
                         firmt_f = tb.Rows(j2).Item("firm_pf")
@@ -353,19 +354,20 @@ Public Class selectemployee
 ly:
 
             m1 = m1 + 1
+            ' The month counter wraps from 13 back to 1, so September to December are followed by
+            ' January and February.
+            If m_10_m > 12 Then
+                m_10_m = 1
+            End If
+            month1 = month_form19(m_10_m)
             Try
-                For j2 = 0 To 5
-                    ' The month counter wraps from 13 back to 1, so September to December are
-                    ' followed by January and February.
-                    If m_10_m > 12 Then
-                        m_10_m = 1
-                    End If
-                    If Val(tb.Rows(k).Item("mon")) = m_10_m Then
-                        fp1 = tb.Rows(k).Item("pf")
-                        firm_pf1 = tb.Rows(k).Item("firm_pf")
-                        wages1 = tb.Rows(k).Item("wages")
+                For j2 = 0 To tb.Rows.Count - 1
+                    If Val(tb.Rows(j2).Item("mon")) = m_10_m Then
+                        fp1 = tb.Rows(j2).Item("pf")
+                        firm_pf1 = tb.Rows(j2).Item("firm_pf")
+                        wages1 = tb.Rows(j2).Item("wages")
                         month1 = month_form19(m_10_m)
-                        firm_fp1 = tb.Rows(k).Item("firm_fp")
+                        firm_fp1 = tb.Rows(j2).Item("firm_fp")
                         e_p_f = Nothing
                         GoTo aq
                     Else
@@ -401,8 +403,8 @@ aq:
             dd.Rows.Add(firm_pf, firmt_f, t_f, firm_fp, m_10_p, month_10_1, fp1, firm_pf1, e_p_f, wages1, month1, firm_fp1, name, emp_name1, e, esi_no1, acn, contact, g, leave_reson, o, l, f, emp_ifs, ba, d, leave_type, bd, t_p, t_f1, t_pf, t_fp1, p, r, s, status, epf_no, i)
         Next k
         dd = dd
-        ' dd is emptied only in Load, so every Next press on this form appends six more rows
-        ' before the viewer opens.
+        ' dd is emptied before the loop, so every Next press on this form holds only these six
+        ' rows when the viewer opens.
         selection_report.ShowDialog()
     End Sub
     ''' <summary>
@@ -503,13 +505,14 @@ aq:
 
         ' Rows with a null emp_name are the claimant rows appended by the second query, so only
         ' employee rows reach tb1.
+        tb1.Rows.Clear()
         For i = 0 To dd.Rows.Count - 1
             If IsDBNull(dd.Rows(i).Item("emp_name")) = True Then
 
             Else
                 ' Values are placed by position, so this argument list must stay in the same order
-                ' as the tb1 columns built in Load. tb1 is emptied only in Load, so each Next
-                ' press appends again.
+                ' as the tb1 columns built in Load. tb1 is emptied before this loop, so each Next
+                ' press starts afresh.
                 tb1.Rows.Add(dd.Rows(i).Item("emp_name"), dd.Rows(i).Item("f_name"), dd.Rows(i).Item("address"), dd.Rows(i).Item("nomine1"), dd.Rows(i).Item("employer_address"), dd.Rows(i).Item("acc_no"), dd.Rows(i).Item("contact_no"), dd.Rows(i).Item("esi_no"), dd.Rows(i).Item("reason"), dd.Rows(i).Item("branch_address"), dd.Rows(i).Item("bank_name"), dd.Rows(i).Item("bank1"), dd.Rows(i).Item("bank_ifs"), dd.Rows(i).Item("doj"), dd.Rows(i).Item("dol"), dd.Rows(i).Item("leave_reason"), dd.Rows(i).Item("dob"), dd.Rows(i).Item("nominee_name"), dd.Rows(i).Item("nominee_address"), dd.Rows(i).Item("nominee_reltion"), dd.Rows(i).Item("nominee_dob"), dd.Rows(i).Item("age"), name, da, rel, r, r3, age, dd.Rows(i).Item("epf_no"), dd.Rows(i).Item("sex"), dd.Rows(i).Item("status"))
 
             End If
@@ -567,12 +570,13 @@ aq:
             End If
         Next
 
+        tb.Rows.Clear()
         For i = 0 To dd.Rows.Count - 1
             If IsDBNull(dd.Rows(i).Item("emp_name")) = True Then
             Else
                 dd = dd
                 ' Values are placed by position, so this must follow the tb column order built in
-                ' Load. tb is emptied only in Load.
+                ' Load.
                 tb.Rows.Add(dd.Rows(i).Item("emp_name"), dd.Rows(i).Item("f_name"), dd.Rows(i).Item("address"), dd.Rows(i).Item("nomine1"), dd.Rows(i).Item("employer_address"), dd.Rows(i).Item("acc_no"), dd.Rows(i).Item("contact_no"), dd.Rows(i).Item("esi_no"), dd.Rows(i).Item("reason"), dd.Rows(i).Item("branch_address"), dd.Rows(i).Item("bank_name"), dd.Rows(i).Item("bank1"), dd.Rows(i).Item("bank_ifs"), dd.Rows(i).Item("doj"), dd.Rows(i).Item("dol"), dd.Rows(i).Item("leave_reason"), dd.Rows(i).Item("dob"), dd.Rows(i).Item("nominee_name"), dd.Rows(i).Item("nominee_address"), dd.Rows(i).Item("nominee_reltion"), dd.Rows(i).Item("nominee_dob"), dd.Rows(i).Item("age"), name, dob, rel, add, s, age, dd.Rows(i).Item("epf_no"), dd.Rows(i).Item("sex"), dd.Rows(i).Item("status"))
             End If
         Next
@@ -628,17 +632,19 @@ aq:
             e.Handled = True
             cmd = New MySqlCommand("select emp_id,emp_code,epf,emp_name from employee_detail where  emp_code=@emp_code   order by id", conn)
             cmd.Parameters.AddWithValue("@emp_code", Trim(txt_empcode.Text))
+            Dim found As Boolean = False
             reader = cmd.ExecuteReader()
             If reader.Read() Then
                 id = Val(reader.Item("emp_id").ToString)
 
                 txt_epfno.Text = reader.Item("epf").ToString
+                found = True
             End If
 
             reader.Close()
             ' When this changes the selection, SelectedValueChanged runs textfill, which rewrites
             ' both boxes from the database.
-            ComboBox1.SelectedValue = id
+            If found Then ComboBox1.SelectedValue = id
             ' Moving focus away also raises txt_empcode_Leave, which repeats the same lookup.
             ComboBox1.Focus()
         End If
@@ -647,16 +653,17 @@ aq:
     Private Sub txt_empcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_empcode.Leave
         cmd = New MySqlCommand("select emp_id,emp_code,epf,emp_name from employee_detail where  emp_code=@emp_code   order by id", conn)
         cmd.Parameters.AddWithValue("@emp_code", Trim(txt_empcode.Text))
-
+        Dim found As Boolean = False
         reader = cmd.ExecuteReader()
         If reader.Read() Then
             id = Val(reader.Item("emp_id").ToString)
 
             txt_epfno.Text = reader.Item("epf").ToString
+            found = True
         End If
 
         reader.Close()
-        ComboBox1.SelectedValue = id
+        If found Then ComboBox1.SelectedValue = id
     End Sub
 
     Private Sub txt_empcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_empcode.TextChanged
@@ -672,29 +679,32 @@ aq:
             e.Handled = True
             cmd = New MySqlCommand("select emp_id,emp_code,epf,emp_name from employee_detail where  epf=@epf   order by id", conn)
             cmd.Parameters.AddWithValue("@epf", Trim(txt_epfno.Text))
+            Dim found As Boolean = False
             reader = cmd.ExecuteReader()
             If reader.Read() Then
                 id = Val(reader.Item("emp_id").ToString)
                 txt_empcode.Text = reader.Item("emp_code").ToString
+                found = True
             End If
 
             reader.Close()
-            ComboBox1.SelectedValue = id
+            If found Then ComboBox1.SelectedValue = id
         End If
     End Sub
 
     Private Sub txt_epfno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_epfno.Leave
         cmd = New MySqlCommand("select emp_id,emp_code,epf,emp_name from employee_detail where  epf=@epf   order by id", conn)
         cmd.Parameters.AddWithValue("@epf", Trim(txt_epfno.Text))
-
+        Dim found As Boolean = False
         reader = cmd.ExecuteReader()
         If reader.Read() Then
             id = Val(reader.Item("emp_id").ToString)
             txt_empcode.Text = reader.Item("emp_code").ToString
+            found = True
         End If
 
         reader.Close()
-        ComboBox1.SelectedValue = id
+        If found Then ComboBox1.SelectedValue = id
     End Sub
 
     Private Sub txt_epfno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_epfno.TextChanged
