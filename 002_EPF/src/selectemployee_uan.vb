@@ -55,10 +55,10 @@ Public Class selectemployee_uan
 
         ' Binding the data source and setting ValueMember can raise SelectedValueChanged. That
         ' runs textfill, so the text boxes may be filled during load.
-        ComboBox1.DataSource = ds.Tables("std")
         ComboBox1.DisplayMember = "emp_name"
         ' With emp_id as the value, SelectedValue is the key that textfill and the lookups use.
         ComboBox1.ValueMember = "emp_id"
+        ComboBox1.DataSource = ds.Tables("std")
 
     End Sub
 
@@ -232,11 +232,18 @@ Public Class selectemployee_uan
         Else
             cmd = New MySqlCommand("select * from employee_detail where emp_code=@emp_code", conn)
             cmd.Parameters.AddWithValue("emp_code", txt_empcode.Text)
+            Dim found As Boolean = False
             Using reader As MySqlDataReader = cmd.ExecuteReader()
                 If reader.Read() Then
                     emp_id = reader("emp_id")
+                    found = True
                 End If
             End Using
+            If Not found Then
+                MsgBox("Employee Code not found", MsgBoxStyle.Critical)
+                txt_empcode.Focus()
+                Exit Sub
+            End If
             ' This is modal, so the picker waits here until the report chooser closes.
             selection_report.ShowDialog()
         End If
@@ -287,17 +294,19 @@ Public Class selectemployee_uan
             e.Handled = True ' howler sound avoid
             cmd = New MySqlCommand("select emp_id,emp_code,uan,emp_name from employee_detail where  emp_code=@emp_code   order by id", conn)
             cmd.Parameters.AddWithValue("@emp_code", Trim(Me.txt_empcode.Text))
+            Dim found As Boolean = False
             reader = cmd.ExecuteReader()
             If reader.Read() Then
                 ' The field id is shared by the code lookups and the UAN lookups. It is only
                 ' updated when a row is found.
                 id = Val(reader("emp_id").ToString)
                 txt_uanno.Text = reader("uan").ToString
+                found = True
             End If
             reader.Close()
             ' Setting SelectedValue raises SelectedValueChanged, which runs textfill. That
             ' rewrites both boxes from the employee record.
-            ComboBox1.SelectedValue = id
+            If found Then ComboBox1.SelectedValue = id
             ' Moving focus also fires txt_empcode_Leave, which runs the same lookup once more.
             ComboBox1.Focus()
         End If
@@ -306,13 +315,15 @@ Public Class selectemployee_uan
     Private Sub txt_empcode_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_empcode.Leave
         cmd = New MySqlCommand("select emp_id,emp_code,uan,emp_name from employee_detail where  emp_code=@emp_code   order by id", conn)
         cmd.Parameters.AddWithValue("@emp_code", Trim(Me.txt_empcode.Text))
+        Dim found As Boolean = False
         reader = cmd.ExecuteReader()
         If reader.Read() Then
             id = Val(reader("emp_id").ToString)
             txt_uanno.Text = reader("uan").ToString
+            found = True
         End If
         reader.Close()
-        ComboBox1.SelectedValue = id
+        If found Then ComboBox1.SelectedValue = id
     End Sub
 
     Private Sub txt_empcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_empcode.TextChanged
@@ -326,14 +337,15 @@ Public Class selectemployee_uan
             ' the UAN box.
             cmd = New MySqlCommand("select emp_id,emp_code,uan,emp_name from employee_detail where  uan=@uan   order by id", conn)
             cmd.Parameters.AddWithValue("@uan", Trim(Me.txt_uanno.Text))
+            Dim found As Boolean = False
             reader = cmd.ExecuteReader()
             If reader.Read() Then
                 id = Val(reader("emp_id").ToString)
                 txt_empcode.Text = reader("emp_code").ToString
-
+                found = True
             End If
             reader.Close()
-            ComboBox1.SelectedValue = id
+            If found Then ComboBox1.SelectedValue = id
 
         End If
     End Sub
@@ -341,14 +353,15 @@ Public Class selectemployee_uan
     Private Sub txt_epfno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_uanno.Leave
         cmd = New MySqlCommand("select emp_id,emp_code,uan,emp_name from employee_detail where  uan=@uan   order by id", conn)
         cmd.Parameters.AddWithValue("@uan", Trim(Me.txt_uanno.Text))
+        Dim found As Boolean = False
         reader = cmd.ExecuteReader()
         If reader.Read() Then
             id = Val(reader("emp_id").ToString)
             txt_empcode.Text = reader("emp_code").ToString
-
+            found = True
         End If
         reader.Close()
-        ComboBox1.SelectedValue = id
+        If found Then ComboBox1.SelectedValue = id
 
     End Sub
 
