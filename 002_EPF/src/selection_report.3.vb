@@ -179,7 +179,7 @@ Partial Public Class selection_report
         ' esi_paid adds 4.75% of the esi wage to the employee contribution and rounds up. For
         ' example, a wage of 10000 and a contribution of 175 give ceil(475 + 175) = 650.
         cmd = New MySqlCommand("select c.c_name as comp_name,c.address as comp_add,MONTHNAME(STR_TO_DATE(mon, '%m'))as month,sum(if ((e.esi<>''),1,0)) as ex_count, sum(if ((e.esi=''  or e.esi is null),1,0)) as un_ex_count,sum(1) as tot_emp, " & _
-                               "sum(if ((e.esi<>'' ),gross_sal,0)) as ex_sal, sum(if ((e.esi=''),gross_sal,0)) as un_ex_sal, sum(gross_sal) as tot_sal,sum(s.esi) as esi_contrib,ceil((sum(esi_sal)*4.75)/100+sum(s.esi)) as esi_paid, " & _
+                               "sum(if ((e.esi<>'' ),gross_sal,0)) as ex_sal, sum(if ((e.esi=''  or e.esi is null),gross_sal,0)) as un_ex_sal, sum(gross_sal) as tot_sal,sum(s.esi) as esi_contrib,ceil((sum(esi_sal)*4.75)/100+sum(s.esi)) as esi_paid, " & _
                                "sum(esi_sal) as esi_wage from sal_gen s " & _
                                "left join employee_detail e on e.emp_id=s.emp_id  " & _
                                "left join firm_detail c on c.id " & _
