@@ -49,7 +49,7 @@ Partial Public Class selection_report
                                "sum(tss_sal) as tss_sal,concat('01/',if(LENGTH (s.mon)>1,s.mon ,concat(0,s.mon)),'/',year1) as date1" & _
                                " FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id " & _
                                "left join firm_detail f on f.id=f.id" & _
-                               " GROUP BY s.year1,s.mon) aa)bb GROUP BY year1,mon ORDER BY DATE_FORMAT(DATE1,'%d/%m/%Y')", conn)
+                               " GROUP BY s.year1,s.mon) aa)bb GROUP BY year1,mon ORDER BY STR_TO_DATE(date1, '%d/%m/%Y')", conn)
         adp.SelectCommand = cmd
 
         ' Fill and SetDataSource must use the same table name. Under any other name, Tables(...)
