@@ -90,7 +90,7 @@ Partial Public Class selection_report
         Call connection_for_session(tbl1)
         rpt = New rpt_leave_with_wage_employee
         ' Regroups by emp_id so the rows from both databases merge into one line per employee.
-        cmd = New MySqlCommand("SELECT emp_id, emp_code, emp_name, f_name, sum(w_days) as w_days, sum(el) as el, sum(if(w_days<15,0,cl)) as cl, basic_pay, leave_date, doj, convert(year,char) as year, MONTHNAME(STR_TO_DATE(mon, '%m')) as  mon,  comp_name, comp_phone,  comp_address, comp_city, comp_state, comp_email, logo from sal_gen_tmp_leave where emp_id in (" & Employee_Id_Report_new & ") group by emp_id order by emp_name, emp_id", conn)
+        cmd = New MySqlCommand("SELECT emp_id, emp_code, emp_name, f_name, sum(w_days) as w_days, sum(el) as el, sum(if(w_days<15,0,cl)) as cl, basic_pay, leave_date, doj, convert(year,char) as year, mon,  comp_name, comp_phone,  comp_address, comp_city, comp_state, comp_email, logo from sal_gen_tmp_leave where emp_id in (" & Employee_Id_Report_new & ") group by emp_id order by emp_name, emp_id", conn)
         adp.SelectCommand = cmd
         adp.Fill(ds, "challanECR")
         rpt.SetDataSource(ds.Tables("challanECR"))
