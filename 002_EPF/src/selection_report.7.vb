@@ -19,7 +19,7 @@ Partial Public Class selection_report
         ' comma-separated id list. An empty value leaves "in ()", which MySQL rejects. The result
         ' has one row per employee over the date range. Example: twelve months at basic 10000,
         ' with an arrear of 500 in one month, give ot = 12 and basic_pay = 120500.
-        cmd = New MySqlCommand("SELECT count(mon) as ot,sum(s.cal_basic+s.arrear) as basic_pay,sum(s.gross_sal) as gross_sal , f.logo, e.emp_id, e.emp_code, e.emp_name, e.f_name, d.designation, sum(w_days) as p_days, sum(cal_basic) as cal_basic, sum(s.adv_bonus) as adv_bonus, e.leave_date, remarks,convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.c_name as comp_name, f.phone as comp_phone,  f.address as comp_address, f.city as comp_city, f.state as comp_state, f.email_id as comp_state FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join designation_master d on d.id=e.designation left join firm_detail f on f.id=f.id  where s.emp_id in (" & Employee_Id_Report_new & ") and date1>=@from_date and date1<=@to_date group by e.emp_id", conn)
+        cmd = New MySqlCommand("SELECT count(mon) as ot,sum(s.cal_basic+s.arrear) as basic_pay,sum(s.gross_sal) as gross_sal , f.logo, e.emp_id, e.emp_code, e.emp_name, e.f_name, d.designation, sum(w_days) as p_days, sum(cal_basic) as cal_basic, sum(s.adv_bonus) as adv_bonus, e.leave_date, remarks,convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.c_name as comp_name, f.phone as comp_phone,  f.address as comp_address, f.city as comp_city, f.state as comp_state, f.email_id as comp_email FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join designation_master d on d.id=e.designation left join firm_detail f on f.id=f.id  where s.emp_id in (" & Employee_Id_Report_new & ") and date1>=@from_date and date1<=@to_date group by e.emp_id", conn)
         ' Both bounds are inclusive, and the time of day is dropped from each.
         cmd.Parameters.AddWithValue("@from_date", Convert.ToDateTime(Employee_Report_bonus.from_date).Date)
         cmd.Parameters.AddWithValue("@to_date", Convert.ToDateTime(Employee_Report_bonus.to_date).Date)
@@ -156,10 +156,11 @@ Partial Public Class selection_report
         ds = New DataSet
         ds.Clear()
         rpt = New rpt_esi_challan
-        cmd = New MySqlCommand("SELECT    f.logo, sum(s.esi) as esi, sum(s.esi_sal) as esi_sal, f.c_name as comp_name, f.epf as comp_epf, f.esi as comp_esi, f.phone as comp_phone, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where s.mon=@mon GROUP BY s.mon", conn)
+        cmd = New MySqlCommand("SELECT    f.logo, sum(s.esi) as esi, sum(s.esi_sal) as esi_sal, f.c_name as comp_name, f.epf as comp_epf, f.esi as comp_esi, f.phone as comp_phone, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where s.mon=@mon and s.year1=@year GROUP BY s.mon", conn)
         ' The month filter uses the combo's index alone, so index 1 must be January. Rows match on
-        ' month only, not year, and an index of 0 matches no rows.
+        ' that month and on the year after the hyphen in the combo text, and an index of 0 matches no rows.
         cmd.Parameters.AddWithValue("@mon", Employer_Report.cmb_month.SelectedIndex)
+        cmd.Parameters.AddWithValue("@year", Employer_Report.cmb_month.Text.Split("-")(1).Trim())
         adp.SelectCommand = cmd
         adp.Fill(ds, "challanECR")
         rpt.SetDataSource(ds.Tables("challanECR"))
@@ -230,8 +231,9 @@ Partial Public Class selection_report
         rpt = New rpt_challan_esi
         ' cal_basic_not_pf totals basic pay only for employees whose epf_status is 'No'. Example:
         ' two such employees at 8000 and 9000 give 17000, while cal_basic includes every employee.
-        cmd = New MySqlCommand("SELECT   sum(if(e.epf_status='No',s.cal_basic,0)) as cal_basic_not_pf, f.logo, sum(s.esi) as esi, sum(s.esi_sal) as esi_sal, sum(s.cal_basic) as cal_basic, sum(s.epf_sal) as pf_wage, sum(s.ett_sal) as pen_wage, sum(s.tss_sal) as edli_wage, sum(s.ot) as ot, sum(s.ett) as ett, sum(s.tss) as tss, f.c_name as comp_name, f.epf as comp_epf, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where s.mon=@mon GROUP BY s.mon", conn)
+        cmd = New MySqlCommand("SELECT   sum(if(e.epf_status='No',s.cal_basic,0)) as cal_basic_not_pf, f.logo, sum(s.esi) as esi, sum(s.esi_sal) as esi_sal, sum(s.cal_basic) as cal_basic, sum(s.epf_sal) as pf_wage, sum(s.ett_sal) as pen_wage, sum(s.tss_sal) as edli_wage, sum(s.ot) as ot, sum(s.ett) as ett, sum(s.tss) as tss, f.c_name as comp_name, f.epf as comp_epf, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where s.mon=@mon and s.year1=@year GROUP BY s.mon", conn)
         cmd.Parameters.AddWithValue("@mon", Employer_Report.cmb_month.SelectedIndex)
+        cmd.Parameters.AddWithValue("@year", Employer_Report.cmb_month.Text.Split("-")(1).Trim())
         adp.SelectCommand = cmd
         adp.Fill(ds, "challanECR")
         rpt.SetDataSource(ds.Tables("challanECR"))
@@ -389,8 +391,9 @@ Partial Public Class selection_report
         ds.Clear()
         rpt = New rpt_challan_ecr
         ' Only employees with epf_status 'Yes' count toward the ECR totals and tot_emp.
-        cmd = New MySqlCommand("SELECT f.logo, sum(s.cal_basic) as cal_basic, sum(s.epf_sal) as pf_wage, sum(s.ett_sal) as pen_wage, sum(s.tss_sal) as edli_wage, sum(s.ot) as ot, sum(s.ett) as ett, sum(s.tss) as tss, f.c_name as comp_name, f.epf as comp_epf, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where e.epf_status='Yes' and s.mon=@mon GROUP BY s.mon", conn)
+        cmd = New MySqlCommand("SELECT f.logo, sum(s.cal_basic) as cal_basic, sum(s.epf_sal) as pf_wage, sum(s.ett_sal) as pen_wage, sum(s.tss_sal) as edli_wage, sum(s.ot) as ot, sum(s.ett) as ett, sum(s.tss) as tss, f.c_name as comp_name, f.epf as comp_epf, convert(s.year1,char) as year, MONTHNAME(STR_TO_DATE(s.mon, '%m')) as  mon, f.address as comp_address, f.city as comp_city, f.state as comp_state, count(s.emp_id) as tot_emp FROM sal_gen s left join employee_detail e on e.emp_id=s.emp_id left join firm_detail f on f.id=f.id where e.epf_status='Yes' and s.mon=@mon and s.year1=@year GROUP BY s.mon", conn)
         cmd.Parameters.AddWithValue("@mon", Employer_Report.cmb_month.SelectedIndex)
+        cmd.Parameters.AddWithValue("@year", Employer_Report.cmb_month.Text.Split("-")(1).Trim())
         adp.SelectCommand = cmd
         adp.Fill(ds, "challanECR")
         rpt.SetDataSource(ds.Tables("challanECR"))
