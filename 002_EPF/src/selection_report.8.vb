@@ -26,10 +26,8 @@ Partial Public Class selection_report
             ' the second argument, the others pass "". The direct open and print buttons pass
             ' "Open", while mail and save pass "Close".
             If marge_all(CrystalReportViewer1, "Excel", "Open") Then
-                ' The name is unique only to the second, and "hh" is the 12-hour clock with no
-                ' AM/PM marker, so 15:07:09 and 03:07:09 on the same day both give "_03-07-09". A
-                ' second export in the same second targets the same path.
-                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                ' The name uses the 24-hour clock and is unique to the millisecond.
+                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_HH-mm-ss-fff") & ".xls"
                 Try
                     rpt.ExportToDisk(ExportFormatType.ExcelRecord, filepath)
                     ' This opens the file with whatever program Windows associates with the
@@ -69,7 +67,7 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Open") Then
-                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".pdf"
+                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".pdf"
                 Try
                     rpt.ExportToDisk(ExportFormatType.PortableDocFormat, filepath)
                     Process.Start(filepath)
@@ -85,7 +83,7 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Open") Then
-                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".doc"
+                Dim filepath As String = path & "\" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".doc"
                 Try
                     rpt.ExportToDisk(ExportFormatType.WordForWindows, filepath)
                     Process.Start(filepath)
@@ -121,14 +119,14 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".rpt"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".rpt"
                 Try
                     rpt.ExportToDisk(ExportFormatType.CrystalReport, filepath)
-                    ' If ExportToDisk throws, email_file_Selection keeps its previous value and
-                    ' the e-mail form still opens with it.
+                    ' If ExportToDisk throws, the error is shown and no e-mail form opens.
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 ' When marge_all returns False, the attachment path is taken from
@@ -148,12 +146,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".doc"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".doc"
                 Try
                     rpt.ExportToDisk(ExportFormatType.WordForWindows, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -169,12 +168,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "Excel", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".xls"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".xls"
                 Try
                     rpt.ExportToDisk(ExportFormatType.ExcelRecord, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -190,12 +190,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".pdf"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".pdf"
                 Try
                     rpt.ExportToDisk(ExportFormatType.PortableDocFormat, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -227,12 +228,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".rpt"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".rpt"
                 Try
                     rpt.ExportToDisk(ExportFormatType.CrystalReport, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -260,12 +262,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".doc"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".doc"
                 Try
                     rpt.ExportToDisk(ExportFormatType.WordForWindows, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -288,12 +291,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "Excel", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".xls"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".xls"
                 Try
                     rpt.ExportToDisk(ExportFormatType.ExcelRecord, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
@@ -316,12 +320,13 @@ Partial Public Class selection_report
             Me.Close()
         Else
             If marge_all(CrystalReportViewer1, "", "Close") Then
-                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_hh-mm-ss") + ".pdf"
+                Dim filepath As String = path + "\" + Format(Now(), "dd-MM-yyyy_HH-mm-ss") + ".pdf"
                 Try
                     rpt.ExportToDisk(ExportFormatType.PortableDocFormat, filepath)
                     email_file_Selection = filepath
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
             Else
                 email_file_Selection = Excel_File_Path_Mail_Save
