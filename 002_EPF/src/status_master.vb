@@ -148,6 +148,9 @@ Public Class status_master
         End If
     End Sub
     Private Sub dtg_desi_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_desi.CellClick
+        If e.RowIndex < 0 Then
+            Exit Sub
+        End If
         ''enabled and disabled buttons
         btn_add.Enabled = False
         btn_delete.Enabled = True
