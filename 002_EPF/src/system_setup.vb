@@ -257,11 +257,13 @@ Public Class system_setup
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' All rows are deleted and one is inserted, so system_setup always holds a single settings
         ' row after a successful save.
-        cmd = New MySqlCommand("Delete from system_setup", conn)
+        Dim tr As MySqlTransaction = conn.BeginTransaction()
+        Try
+        cmd = New MySqlCommand("Delete from system_setup", conn, tr)
         cmd.ExecuteNonQuery()
         ' Parameters are bound by name, so the order of the AddWithValue calls below does not have
         ' to follow the column list.
-        cmd = New MySqlCommand("insert into system_setup (tds, clr1, clr2, lwi, allow, tss, cl, sl, fl, arrear, da, ovt, exp, tss_bal,ctc,pay_slip,auto_hra,basic,esi_on_basic,sgrd,esi_cut,el,biometric,bouns,lic,basic_excel,epf_10_per,ot_esi,day_wise_option) values(@tds, @clr1, @clr2, @lwi, @allow, @tss, @cl, @sl, @fl, @arrear, @da, @ovt, @exp, @tss_bal,@ctc,@pay_slip,@auto_hra,@basic,@esi_on_basic,@sgrd,@esi_cut,@el,@biometric,@bouns,@lic,@basic_excel,@epf_10_per,@ot_esi,@day_wise_option)", conn)
+        cmd = New MySqlCommand("insert into system_setup (tds, clr1, clr2, lwi, allow, tss, cl, sl, fl, arrear, da, ovt, exp, tss_bal,ctc,pay_slip,auto_hra,basic,esi_on_basic,sgrd,esi_cut,el,biometric,bouns,lic,basic_excel,epf_10_per,ot_esi,day_wise_option) values(@tds, @clr1, @clr2, @lwi, @allow, @tss, @cl, @sl, @fl, @arrear, @da, @ovt, @exp, @tss_bal,@ctc,@pay_slip,@auto_hra,@basic,@esi_on_basic,@sgrd,@esi_cut,@el,@biometric,@bouns,@lic,@basic_excel,@epf_10_per,@ot_esi,@day_wise_option)", conn, tr)
         ' "Yes"/"No" must match the exact strings compared in system_setup_Load.
         If chk_tds.Checked = True Then
             cmd.Parameters.AddWithValue("@tds", "Yes")
@@ -389,6 +391,12 @@ Public Class system_setup
             cmd.Parameters.AddWithValue("@day_wise_option", "No")
         End If
         cmd.ExecuteNonQuery()
+        tr.Commit()
+        Catch ex As Exception
+            If conn.State = ConnectionState.Open Then tr.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
         MsgBox("Setting Saved", MsgBoxStyle.Information)
 
     End Sub
