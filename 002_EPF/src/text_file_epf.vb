@@ -64,6 +64,7 @@ Public Class text_file_epf
         ' Opening the writer truncates ESI.txt, so rows from an earlier run are never carried
         ' over. The check above means the file must already exist; it is not created here.
         Dim tmpSw As New StreamWriter(FILE_NAME)
+        Try
 
         ' Only listed employees with epf_status 'Yes' are returned. Dates come back as dd/mm/yyyy,
         ' and gender and worker type come back as single letters or empty.
@@ -99,7 +100,9 @@ Public Class text_file_epf
             tmpSw.WriteLine("")
         Next
         ' The writer must be disposed before File.Copy so the copy receives all buffered rows.
-        tmpSw.Dispose()
+        Finally
+            tmpSw.Dispose()
+        End Try
 
         If Not System.IO.Directory.Exists(Application.StartupPath & " \Anx" & Trim(MDIParent1.txt_year.Text)) Then
             System.IO.Directory.CreateDirectory(Application.StartupPath & " \Anx" & Trim(MDIParent1.txt_year.Text))
@@ -115,11 +118,11 @@ Public Class text_file_epf
 
         Dim sourceFileName As String = Application.StartupPath & "\ESI.txt"
         ' The name uses a 12-hour clock with AM/PM, to the minute. For example, 5 March 2024 at
-        ' 2:30 PM gives "Anx050320240230PM.txt". A second run in the same minute makes File.Copy
-        ' throw because the target already exists.
+        ' 2:30 PM gives "Anx050320240230PM.txt". A second run in the same minute overwrites the
+        ' file from the earlier run.
         newFileName = Application.StartupPath & " \Anx" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "\Anx" & (Format((Now), "ddMMyyyyhhmmtt")) + ".txt"
         ' Copy the file.
-        File.Copy(sourceFileName, newFileName)
+        File.Copy(sourceFileName, newFileName, True)
         SYS_TEXT_FILE_PATH = newFileName
 
         MsgBox("File has been Saved in " & newFileName, MsgBoxStyle.Information)
