@@ -75,6 +75,7 @@ Public Class tool_strip_from
         adp.SelectCommand = cmd
         adp.Fill(ds, "firm")
         Dim c1, c2, c3, c4, c5 As String
+        Try
         For i = 0 To ds.Tables("firm").Rows.Count - 1
             c5 = ds.Tables("firm").Rows(i)("session")
             c2 = ds.Tables("firm").Rows(i)("c_id")
@@ -136,7 +137,10 @@ Public Class tool_strip_from
             cmd.ExecuteNonQuery()
             conn.Close()
         Next
-        connection()
+        Finally
+            conn.Close()
+            connection()
+        End Try
     End Sub
     Public Sub create_from_table(ByVal session As String, ByVal c_id1 As String, ByVal tb As String, ByVal s As Integer, ByVal c As Integer, ByVal col As String)
         Dim sql As String
