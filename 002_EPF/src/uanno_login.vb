@@ -19,6 +19,7 @@ Public Class uanno_login
     End Sub
 
     Private Sub uanno_login_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
 
         ' Every query in this form runs on conn, so the form closes before showing if no
         ' connection is made.
@@ -145,7 +146,7 @@ Public Class uanno_login
     End Sub
 
     Private Sub cmb_name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmb_name.KeyPress
-        lst_firm.Focus()
+        If e.KeyChar = Chr(13) Then lst_firm.Focus()
     End Sub
 
     Private Sub cmb_name_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_name.SelectedIndexChanged
