@@ -85,6 +85,7 @@ Public Class Upload_ecr_icc_sale
                 WebBrowser1.Navigate("http://www.esic.in/ESICInsurance1/Employee/RegisteredEmployees.aspx?userPk=EMPLOYER_CODE_PLACEHOLDER")
             End If
             stp += 1
+            Exit Sub
         End If
 
         If stp = 2 Then
@@ -142,6 +143,10 @@ Public Class Upload_ecr_icc_sale
             cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
             cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@type", "ESIC")
+            cmd.ExecuteNonQuery()
+        Else
+            cmd = New MySqlCommand("delete from login where type=@type ", conn)
             cmd.Parameters.AddWithValue("@type", "ESIC")
             cmd.ExecuteNonQuery()
         End If
