@@ -17,7 +17,7 @@ Module Module1
     Private IV() As Byte = {18, 52, 86, 120, 144, 171, 205, 239}
     Private Const EncryptionKey As String = "abcdefgh"
 
-    Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef conn As Long, ByVal val As Long) As Boolean
+    Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef conn As Integer, ByVal val As Integer) As Boolean
 
     Public Function check_internet_connection() As Boolean
         Dim connState As Integer
