@@ -167,6 +167,7 @@ Public Class Department_master
     ''' Selecting a row switches from add mode to edit/delete mode; Undo or a save switches back.
     ''' </summary>
     Private Sub dtg_desi_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_desi.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         btn_add.Enabled = False
         btn_delete.Enabled = True
         btn_edit.Enabled = True
