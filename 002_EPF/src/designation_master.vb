@@ -165,6 +165,7 @@ Public Class designation_master
     ''' off until Undo, Edit or Delete resets the buttons.
     ''' </summary>
     Private Sub dtg_desi_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_desi.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         btn_add.Enabled = False
         btn_delete.Enabled = True
         btn_edit.Enabled = True
