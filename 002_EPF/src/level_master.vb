@@ -157,6 +157,7 @@ Public Class level_master
     ''' Clicking a row switches to edit or delete mode, and Undo brings back add mode.
     ''' </summary>
     Private Sub dtg_desi_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_desi.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         btn_add.Enabled = False
         btn_delete.Enabled = True
         btn_edit.Enabled = True
