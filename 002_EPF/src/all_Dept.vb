@@ -16,6 +16,16 @@ Public Class all_Dept
     Dim a As Integer
     Dim btn_status As String
     Public bMgr As BindingManagerBase
+    Private ticked_ids As New HashSet(Of String)
+    Private Sub save_ticks()
+        For r As Integer = 0 To dtg_cash.Rows.Count - 1
+            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
+                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            Else
+                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
+            End If
+        Next
+    End Sub
     Private Sub m_from_party_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
@@ -67,6 +77,7 @@ Public Class all_Dept
     End Sub
     Private Sub term_type_group_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         connection()
+        ticked_ids.Clear()
         fill_grid()
         dis_header(dtg_cash)
     End Sub
@@ -92,6 +103,7 @@ Public Class all_Dept
             dtg_cash.Rows.Add()
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(0).Value = reader.Item(0)
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = 0
+            If ticked_ids.Contains(CStr(reader.Item(0))) Then dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(1).Value = True
             dtg_cash.Rows(dtg_cash.Rows.Count - 1).Cells(2).Value = reader.Item(1)
 
         End While
@@ -124,6 +136,12 @@ Public Class all_Dept
                 Department_Id_Report_new = Department_Id_Report_new + "," & dtg_cash.Rows(i).Cells(0).Value
             End If
         Next
+        save_ticks()
+        For Each id As String In ticked_ids
+            If Not ("," & Department_Id_Report_new & ",").Contains("," & id & ",") Then
+                Department_Id_Report_new = Department_Id_Report_new & "," & id
+            End If
+        Next
         If Department_Id_Report_new = "" Then
             MsgBox("Select Any Department", MsgBoxStyle.Critical)
             dtg_cash.Focus()
@@ -152,6 +170,7 @@ Public Class all_Dept
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
+        save_ticks()
         Call fill_grid()
     End Sub
 End Class
