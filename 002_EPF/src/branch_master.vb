@@ -234,6 +234,10 @@ Public Class branch_master
         btn_save.Enabled = True
         btn_cancel.Enabled = True
         btn_add.Enabled = False
+        btn_next.Enabled = False
+        btn_pre.Enabled = False
+        btn_last.Enabled = False
+        btn_first.Enabled = False
     End Sub
 
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
@@ -323,6 +327,10 @@ Public Class branch_master
                 btn_cancel.Enabled = False
                 btn_edit.Enabled = True
                 btn_save.Enabled = False
+                btn_pre.Enabled = bMgr.Position > 0
+                btn_first.Enabled = bMgr.Position > 0
+                btn_next.Enabled = bMgr.Position < bMgr.Count - 1
+                btn_last.Enabled = bMgr.Position < bMgr.Count - 1
                 enbl(True)
 
             End If
