@@ -381,6 +381,10 @@ Public Class nominee_master
         btn_save.Enabled = True
         btn_cancel.Enabled = True
         btn_add.Enabled = False
+        btn_next.Enabled = False
+        btn_pre.Enabled = False
+        btn_last.Enabled = False
+        btn_first.Enabled = False
     End Sub
     Private Sub btn_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_delete.Click
         Dim d As Integer
