@@ -50,6 +50,10 @@ Partial Public Class employee_detail
         btn_save.Enabled = True
         btn_cancel.Enabled = True
         btn_add.Enabled = False
+        btn_next.Enabled = False
+        btn_pre.Enabled = False
+        btn_last.Enabled = False
+        btn_first.Enabled = False
     End Sub
 
     Private Sub dtg_emp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
