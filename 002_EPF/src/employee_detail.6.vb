@@ -911,6 +911,10 @@ Partial Public Class employee_detail
             btn_cancel.Enabled = False
             btn_edit.Enabled = True
             btn_save.Enabled = False
+            btn_pre.Enabled = bMgr.Position > 0
+            btn_first.Enabled = bMgr.Position > 0
+            btn_next.Enabled = bMgr.Position < bMgr.Count - 1
+            btn_last.Enabled = bMgr.Position < bMgr.Count - 1
             enbl(True)
             ' bMgr.Position counts from 0, so 1 is added for the label. Example: position 0 of 12
             ' shows "1 of 12".
