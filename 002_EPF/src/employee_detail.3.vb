@@ -114,8 +114,8 @@ Partial Public Class employee_detail
         If cur_rec = 0 And ds_sel.Tables("a").Rows.Count > 0 Then
             btn_first.Enabled = False
             btn_pre.Enabled = False
-            btn_next.Enabled = True
-            btn_last.Enabled = True
+            btn_next.Enabled = ds_sel.Tables("a").Rows.Count > 1
+            btn_last.Enabled = ds_sel.Tables("a").Rows.Count > 1
         ElseIf cur_rec = ds_sel.Tables("a").Rows.Count - 1 Then
             btn_first.Enabled = True
             btn_pre.Enabled = True
@@ -309,7 +309,9 @@ Partial Public Class employee_detail
     Sub clr()
         ' Image.FromFile throws if logo.png is missing from the startup folder. It also keeps the
         ' file locked while the image is in use.
+        Dim oldImg As Image = PIC.Image
         PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
+        If oldImg IsNot Nothing Then oldImg.Dispose()
 
         txt_basic_prev.Text = ""
         txt_tds_prev.Text = ""
