@@ -308,7 +308,7 @@ Public Class Employee_Report
             Dim appPath = Environment.GetEnvironmentVariable("Temp")
             ' The stamp to the second gives each run its own file in the temp folder, so the
             ' template under SYS_START_PATH is not overwritten.
-            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             objectExcel.ActiveCell.Worksheet.SaveAs(xlfilename)
             appExcel.Visible = True
 
@@ -387,7 +387,7 @@ Public Class Employee_Report
             reader.Close()
 
             Dim appPath = Environment.GetEnvironmentVariable("Temp")
-            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             objectExcel.ActiveCell.Worksheet.SaveAs(xlfilename)
             appExcel.Visible = True
 
@@ -458,7 +458,7 @@ Public Class Employee_Report
             reader.Close()
 
             Dim appPath = Environment.GetEnvironmentVariable("Temp")
-            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
             objectExcel.ActiveCell.Worksheet.SaveAs(xlfilename)
             appExcel.Visible = True
 
@@ -525,7 +525,7 @@ Public Class Employee_Report
             reader.Close()
 
             Dim appPath = Environment.GetEnvironmentVariable("Temp")
-            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+            Dim xlfilename = appPath & "\" & "LABOUR_WELFARE_FUND _" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
 
             objectExcel.ActiveCell.Worksheet.SaveAs(xlfilename)
             appExcel.Visible = True
