@@ -345,7 +345,7 @@ Public Class email_send
         myParameterField.ApplyCurrentValues(currentParameterValues)
 
         ' path is the Temp environment folder. The name has the form dd-MM-yyyy_hh-mm-ss.pdf.
-        Dim File_path As String = path & "\" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".pdf"
+        Dim File_path As String = path & "\" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".pdf"
         rpt.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.PortableDocFormat, File_path)
         Return File_path
     End Function
