@@ -454,7 +454,7 @@ Public Class grid_pay_slip_comb
             End If
 
             Dim windowsTemp As String = Environment.GetEnvironmentVariable("Temp")
-            strFile = windowsTemp & "\Salary_Register_" & Format(Now(), "dd-MM-yyyy_hh-mm-ss") & ".xls" ' make sure temp directory exists on machine.
+            strFile = windowsTemp & "\Salary_Register_" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls" ' make sure temp directory exists on machine.
 
             xlApp.ActiveCell.Worksheet.SaveAs(strFile)
             excel1.Visible = True
