@@ -67,7 +67,7 @@ Module grid_report
             dtg.ClearSelection()
             Call clip_board_to_excel(head, name)
         Catch ex As System.Runtime.InteropServices.ExternalException
-            Exit Sub
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -76,9 +76,9 @@ Module grid_report
     ''' name_&lt;time&gt;.xls.
     ''' </summary>
     Sub clip_board_to_excel(ByVal head As String, ByVal name As String)
+        Dim xlsht As Object = Nothing
         Try
             Dim savefilename As String
-            Dim xlsht As Object
             Dim excelfilepath As String
             Dim xlWb As Excel.Workbook
             excelfilepath = SYS_START_PATH & "\xls\clip_board.xls"
@@ -104,13 +104,18 @@ Module grid_report
                 Dim tempFolder As String
                 tempFolder = Environment.GetEnvironmentVariable("Temp")
 
-                savefilename = tempFolder & "\" & name & "_" & Format(Now, "dd-MM-yyyy_hh-mm-ss") & ".xls"
+                savefilename = tempFolder & "\" & name & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
                 .ActiveCell.Worksheet.SaveAs(savefilename)
                 .Visible = True
                 xlWb.Activate()
 
             End With
         Catch ex As Exception
+            If xlsht IsNot Nothing Then
+                xlsht.DisplayAlerts = False
+                xlsht.Quit()
+                xlsht = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
