@@ -12,6 +12,7 @@ Partial Public Class import_employee_master_text
         Dim xlBook As Microsoft.Office.Interop.Excel.Workbook
         xlApp = CreateObject("Excel.Application")
         If xlApp Is Nothing Then
+            t.Close()
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -100,7 +101,7 @@ Partial Public Class import_employee_master_text
             xlsheet.Cells(j, 30).Value = ds.Tables("emp").Rows(k).Item("ctc").ToString
             xlsheet.Cells(j, 31).Value = ds.Tables("emp").Rows(k).Item("cate").ToString
             xlsheet.Cells(j, 32).Value = ds.Tables("emp").Rows(k).Item("bank").ToString
-            xlsheet.Cells(j, 33).Value = ds.Tables("emp").Rows(k).Item("branch").ToString
+            xlsheet.Cells(j, 33).Value = ds.Tables("emp").Rows(k).Item("branch1").ToString
             xlsheet.Cells(j, 34).Value = ds.Tables("emp").Rows(k).Item("acc_no").ToString
             xlsheet.Cells(j, 35).Value = ds.Tables("emp").Rows(k).Item("email").ToString
             xlsheet.Cells(j, 36).Value = ds.Tables("emp").Rows(k).Item("contact").ToString
@@ -143,7 +144,7 @@ Partial Public Class import_employee_master_text
         Dim file_name As String
         file_name = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         ' The employer name and the date and time go into the file name as they are.
-        file_name = file_name + "\" + MDIParent1.txt_employer.Text + "_Employee_List_ " + Format(Now, "dd-MM-yyyy_hh-mm-ss") + ".xls"
+        file_name = file_name + "\" + MDIParent1.txt_employer.Text + "_Employee_List_ " + Format(Now, "dd-MM-yyyy_HH-mm-ss") + ".xls"
         xlApp.ActiveCell.Worksheet.SaveAs(file_name)
         MsgBox("Employee List Saved to Desktop", MsgBoxStyle.Information)
 
