@@ -146,6 +146,10 @@ Public Class Upload_epf_regi
             cmd.Parameters.AddWithValue("@type", "ESIC")
             cmd.ExecuteNonQuery()
 
+        Else
+            cmd = New MySqlCommand("delete from login where type=@type ", conn)
+            cmd.Parameters.AddWithValue("@type", "ESIC")
+            cmd.ExecuteNonQuery()
         End If
     End Sub
 
