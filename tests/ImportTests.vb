@@ -8,7 +8,7 @@ Public Class ImportTests
         Scalar("insert into allowance_master (name, type, cal, status, esi, epf) values ('HRA', 'Allowance', 'Monthly', 'User', 'Yes', 'Yes')")
         ' Row 4 has a birth date that is no date: the import keeps the row and stores 1900-01-01.
         Dim book = Sheet("emp_master.xls", 2,
-            {"101", "Asha Rao", "Ravi", "", "", "", "Pune", "", "Female", "12/05/1990", "01/04/2024", "", "1001", "", "", "Clerk", "Accounts", "15000", "", "", "", "", "", "", "", "2500"},
+            {"101", "Asha Rao", "Ravi", "", "", "", "Pune", "", "Female", "12/05/1990", "01/04/2024", "", "1001", "", "", "Clerk", "Accounts", "15000", "", "", "", "", "", "asha@example.com", "9800000001", "2500"},
             {"102", "Bala Das", "Hari", "", "", "", "Pune", "", "Male", "03/11/1985", "01/04/2024", "", "1002", "", "", "Clerk", "Accounts", "18000", "", "", "", "", "", "", "", "3000"},
             {"103", "Chitra", "Mohan", "", "", "", "Pune", "", "Female", "31/02/1990", "01/04/2024", "", "", "", "", "", "", "9000"})
         main.ImportEmployeeMasterToolStripMenuItem1.PerformClick()
@@ -20,6 +20,7 @@ Public Class ImportTests
         Assert.Equal(3L, Scalar("select count(*) from employee_detail"))
         Assert.Equal("Asha Rao|1001|Yes|15000.00|CLERK", Scalar("select concat_ws('|', emp_name, epf, epf_status, basic_pay, d.designation) from employee_detail e join designation_master d on d.id = e.designation where emp_code = '101'"))
         Assert.Equal("1900-01-01|No", Scalar("select concat_ws('|', dob, epf_status) from employee_detail where emp_code = '103'"))
+        Assert.Equal("asha@example.com|9800000001", Scalar("select concat_ws('|', email, contact) from employee_detail where emp_code = '101'"))
         Assert.Equal("2500.00,3000.00,0.00", Scalar("select group_concat(f.amt order by e.emp_code) from allowance_fix f join employee_detail e on e.emp_id = f.emp_id"))
     End Sub
 
@@ -37,6 +38,23 @@ Public Class ImportTests
         f.Close()
         Assert.Contains("Duplicate PF No. 101" & vbNewLine & "Do You Want To Continue", Messages)
         Assert.Equal("1:30.00:15000.00,2:26.00:15600.00,1:30.00:15000.00", Pay())
+    End Sub
+
+    <Fact>
+    Public Sub ImportSalaryFromExcel_CountsAnArrearInTheWagesOnceForPf()
+        Dim main = Company()
+        Employees()
+        Scalar("update system_setup set arrear = 'Yes'")
+        Global.EPF.Module1.system_set()
+        ' Columns 12 and 13: an arrear of 1000 with arrear status Yes, so it is part of the wages.
+        Dim book = Sheet("entry.xls", 3, {"103", "Chitra", "", "9000", "30", "", "", "", "", "", "", "1000", "Yes"})
+        main.ImportSalaryFromExcelToolStripMenuItem.PerformClick()
+        Dim f = Forms.Import_From_Excel
+        f.cmb_month.SelectedIndex = 4
+        Choose(f, "opd", book)
+        f.Button2.PerformClick()
+        f.Close()
+        Assert.Equal("10000.00", Scalar("select epf_sal from sal_gen where emp_id = '3' and mon = 4"))
     End Sub
 
     <Fact>
@@ -60,7 +78,7 @@ Public Class ImportTests
     Public Sub ImportSalaryDayWise_WritesTheMonthsSalaryByPfNumber()
         Dim main = Company()
         Employees()
-        Dim book = Sheet("Employee_Master_Format.xls", 2, {"Asha", "500", "1001", "30"}, {"Bala", "600", "1002", "26"}, {"Chitra", "400", "1001", "20"})
+        Dim book = Sheet("Employee_Master_Format.xls", 2, {"Asha", "500", "1001", "30"}, {"Bala", "600", "1002", "26"}, {"Chitra", "400", "1001", "20"}, {"Chitra", "400", "1003", "0"})
         main.ImportForExcelToolStripMenuItem.PerformClick()
         Dim f = Forms.Import_From_Excel_daywise
         f.cmb_month.SelectedIndex = 4
@@ -68,7 +86,9 @@ Public Class ImportTests
         f.Button2.PerformClick()
         f.Close()
         Assert.Contains("Duplicate PF No. 1001" & vbNewLine & "Do You Want To Continue", Messages)
-        Assert.Equal("1:30.00:500.00,2:26.00:600.00,1:20.00:400.00", Pay())
+        Assert.Equal("1:30.00:500.00,2:26.00:600.00,1:20.00:400.00,3:0.00:0.00", Pay())
+        ' No paid days give no month basic: the master keeps its own.
+        Assert.Equal("9000.00", Scalar("select basic_pay from employee_detail where epf = '1003'"))
     End Sub
 
     <Fact>
@@ -103,7 +123,7 @@ Public Class ImportTests
         Dim main = Company()
         Employees()
         Dim rows As New List(Of Object())
-        For Each e In {New Object() {"101", "Asha", "15000"}, New Object() {"102", "Bala", "18000"}, New Object() {"101", "Asha", "15000"}}
+        For Each e In {New Object() {"101", "Asha", "15000"}, New Object() {"102", "Bala", "18000"}, New Object() {"101", "Asha", "15000"}, New Object() {"999", "Nobody", "1000"}}
             Dim r As New List(Of Object)(e)
             For d = 1 To 30
                 r.Add(If(d <= 20, "P", "A"))
@@ -132,6 +152,8 @@ Public Class ImportTests
         Dim f = Forms.Import_From_Excel_biomatrix
         f.cmb_month.SelectedIndex = 4
         Choose(f, "opd", book)
+        f.Button2.PerformClick()
+        ' Importing the month again with no department chosen replaces it.
         f.Button2.PerformClick()
         f.Close()
         Assert.Contains("Duplicate PF No. 101" & vbCrLf & "Do You Want To Continue", Messages)
@@ -162,14 +184,15 @@ Public Class ImportTests
     Public Sub ImportMasterFromTextFile_AddsTheEmployeesOfTheFile()
         Dim main = Company()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "members.txt")
-        IO.File.WriteAllText(file, TextLine("2001", "Asha", "15000", "C"))
+        IO.File.WriteAllText(file, TextLine("2001", "Asha", "15000", "C") & TextLine("2002", "Bala", "18000", "C"))
         main.ImportFromTextFileToolStripMenuItem.PerformClick()
         Dim f = Forms.import_employee_master_text
         Choose(f, "opd1", file)
         f.Button2.PerformClick()
         f.Close()
         Assert.Equal("Employee Records Imported Successfully", LastMessage())
-        Assert.Equal("Asha|2001|15000.00|C|Yes", Scalar("select concat_ws('|', emp_name, epf, basic_pay, leave_reason, epf_status) from employee_detail"))
+        Assert.Equal("Asha|2001|15000.00|C|Yes", Scalar("select concat_ws('|', emp_name, epf, basic_pay, leave_reason, epf_status) from employee_detail where epf = '2001'"))
+        Assert.Equal("2001,2002", Scalar("select group_concat(epf order by emp_code) from employee_detail"))
     End Sub
 
     <Fact>
