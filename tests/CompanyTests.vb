@@ -61,9 +61,12 @@ Public Class CompanyTests
         emp.txt_name.Text = ""
         emp.dtg_emp.Refresh()
         Assert.Equal(2, emp.dtg_emp.Rows.Count)
+        ClickCell(emp.dtg_emp, 0)
         emp.txt_pfno.Text = "999"
         emp.dtg_emp.Refresh()
         Assert.Equal(0, emp.dtg_emp.Rows.Count)
+        ' With no row left, Edit Employee is off again.
+        Assert.False(emp.Button1.Enabled)
         emp.Close()
         Pump()
     End Sub

@@ -113,6 +113,27 @@ Public Class SalaryTests
         End Try
     End Sub
 
+    ' Without a PAN, a yearly income over 10 lakh is taxed at 30% of the whole.
+    <Fact>
+    Public Sub Tds_WithoutPanAboveTenLakh_DeductsThirtyPercent()
+        Dim main = EpfApp.Main()
+        EpfApp.NewCompany("Tds Works")
+        Scalar("insert into employee_detail (emp_id, emp_code, emp_name, basic_pay, esi_status, epf_status, dob) values ('1', 'T1', 'Tara', 100000, 'No', 'No', '1990-01-01')")
+        Scalar("update system_setup set tds='Yes'")
+        Global.EPF.Module1.system_set()
+        Dim f = OpenSalary(main)
+        Try
+            Generate(f, "Tara", 27)
+            ' 100000 a month is 1200000 a year: 30% is 360000, 30000 a month.
+            Assert.Equal(30000, CInt(Scalar("select tax from tds_cal where mon=5 and emp_id='1'")))
+        Finally
+            f.Close()
+            Scalar("update system_setup set tds='No'")
+            Global.EPF.Module1.system_set()
+            Pump()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DaAndOvertime_FromTheirMenus_StoreTheAmounts()
         Messages.Clear()
@@ -212,6 +233,48 @@ Public Class SalaryTests
             ClickCell(f.dtg_loan, 0)
             ' 5000 lent, May's instalment of 1000 paid.
             Assert.Equal("4000", balance)
+        Finally
+            f.Close()
+            Pump()
+        End Try
+    End Sub
+
+    ' Assign Loan's Save with the employee left on " --Select Any-- " stores no loan.
+    <Fact>
+    Public Sub AssignLoan_WithNoEmployeeChosen_SavesNoLoan()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        EpfApp.NewCompany("Loan Checks")
+        Scalar("insert into loan_master (id, name) values (1, 'Advance')")
+        main.AssignLoanToolStripMenuItem.PerformClick()
+        Pump()
+        Dim la = Forms.loan_assign
+        la.btn_add.PerformClick()
+        la.cmb_loan.SelectedIndex = la.cmb_loan.FindStringExact("Advance")
+        la.txt_amt.Text = "5000"
+        la.btn_save.PerformClick()
+        la.Close()
+        Pump()
+        Assert.Equal("Please Select Employee", LastMessage())
+        Assert.Equal(0L, Scalar("select count(*) from loan_assign"))
+    End Sub
+
+    ' Find with the code of an employee who has left says so and stays on the shown employee.
+    <Fact>
+    Public Sub Find_TheCodeOfAnEmployeeWhoHasLeft_IsRefused()
+        Dim main = NewStaff("Find Works")
+        Scalar("insert into employee_detail (emp_id, emp_code, emp_name, leave_date) values ('4', 'L4', 'Lata', '2024-04-30')")
+        Dim f = OpenSalary(main)
+        Try
+            Pick(f, "Bala")
+            WhenOpen("find_record", Sub(d)
+                                        Forms.find_record.txt_code.Text = "L4"
+                                        Forms.find_record.btn_show.PerformClick()
+                                    End Sub)
+            f.btn_find.PerformClick()
+            Pump()
+            Assert.Equal("Incorrect Employee Code", LastMessage())
+            Assert.Equal("Bala", f.txt_name.Text)
         Finally
             f.Close()
             Pump()

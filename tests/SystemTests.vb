@@ -66,6 +66,24 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ' Without the year folder the upload fails: it is not called a success and no backup is recorded.
+    <Fact>
+    Public Sub UploadToServer_WithoutTheYearFolder_NeitherSaysUploadedNorRecordsTheBackup()
+        Dim key = "K" & Now.Ticks
+        FtpMakeDirectory(key)
+        Forms.connect_database.txt_online_id.Text = key
+        Try
+            EpfApp.NewCompany("Server Misses")
+            Messages.Clear()
+            EpfApp.Main().s9.PerformClick()
+            Pump()
+            Assert.DoesNotContain("Data Uploaded Successfully", Messages)
+            Assert.Equal(0L, Scalar("select count(*) from backup_info"))
+        Finally
+            Forms.connect_database.txt_online_id.Text = ""
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Restore_WithNoFileChosen_SaysNothingAndStaysAtTheFileStep()
         EpfApp.Main().s5.PerformClick()

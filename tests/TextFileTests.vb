@@ -49,6 +49,15 @@ Public Class TextFileTests
         Assert.True(f.CheckBox1.Checked)
         f.CheckBox2.Checked = True
         Assert.Equal("admin", f.txt_name.Text)
+        ' Show Password asks the sign-in's password: a wrong one keeps the portal password hidden.
+        Messages.Clear()
+        f.txt_pre_pass.Text = "wrong"
+        f.Button1.PerformClick()
+        Assert.Equal("Invalid Password", LastMessage())
+        Assert.True(f.TextBox2.UseSystemPasswordChar)
+        f.txt_pre_pass.Text = "admin"
+        f.Button1.PerformClick()
+        Assert.False(f.TextBox2.UseSystemPasswordChar)
         f.TextBox1.Text = "kycuser2"
         f.btn_show.PerformClick()
         Pump()
