@@ -223,6 +223,40 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Computation_ShowsTheReportOfAnEmployerWithoutALogo()
+        Company()
+        Messages.Clear()
+        ' An employer saved without a logo (firm_detail.logo is NULL).
+        Scalar("update firm_detail set logo = null")
+        WhenOpen("all_employee", AddressOf PickBoth)
+        WhenOpen("grid_computation", Sub(f) CType(f, Global.EPF.grid_computation).Button3.PerformClick())
+        PreviewAndExport(Nothing)
+        EpfApp.Main().ComputationReportToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Contains("rpt_compu_new", shown)
+        Assert.Contains("Binu Das", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EstimatedComputation_ProjectsEachEmployeeOverHisOwnSalaryMonths()
+        Company()
+        Messages.Clear()
+        ' Asha Rao has April and May, Binu Das April only.
+        Scalar("insert into sal_gen(emp_id, mon, year1, gross_sal) values ('101', 5, 2024, 12000)")
+        WhenOpen("all_employee", AddressOf PickBoth)
+        ' The annual grid is named grid_computation as well.
+        WhenOpen("grid_computation", Sub(f) CType(f, Global.EPF.grid_computation_annual).Button3.PerformClick())
+        PreviewAndExport(Nothing)
+        EpfApp.Main().EstimatedComputationReportToolStripMenuItem1.PerformClick()
+        Pump()
+        Scalar("delete from sal_gen where mon = 5")
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Matches("Income From Salary as per Form 16 +144000 +101 ", shown)
+        Assert.Matches("Income From Salary as per Form 16 +204000 +102 ", shown)
+    End Sub
+
+    <Fact>
     Public Sub SalaryRegisterSingleSheet_ListsTheMonthWithAllowancesDeductionsAndATotalRow()
         Company()
         Messages.Clear()

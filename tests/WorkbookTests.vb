@@ -66,12 +66,15 @@ Public Class WorkbookTests
         f.MdiParent = main
         f.Show()
         Month(f.cmb_month, 4)
+        ' Chandra Pal leaves in June: April has no leave reason or date for him.
+        Scalar("update employee_detail set leave_date = '2024-06-15', reason = 1 where emp_id = '3'")
         f.Button3.PerformClick()
+        Scalar("update employee_detail set leave_date = '1900-01-01', reason = 0 where emp_id = '3'")
         Dim s = Sheet(Written(IO.Path.Combine(Application.StartupPath, "eESI-2024-2025", "April-2024"), "Workbook Traders_"), 5, 6)
         f.Close()
         Assert.Equal({"IP Number", "IP Name"}, s(0).Take(2))
         Assert.Equal({"1100000001", "Asha Rao", "26", "15000", "", ""}, s(1))
-        Assert.Equal({"1100000003", "Chandra Pal", "20", "9000"}, s(3).Take(4))
+        Assert.Equal({"1100000003", "Chandra Pal", "20", "9000", "", ""}, s(3))
         Assert.Equal("", s(4)(0))
     End Sub
 
@@ -101,6 +104,10 @@ Public Class WorkbookTests
         Assert.Equal({"103", "Chandra Pal"}, rows(2).Take(2))
         Assert.Equal("150", rows(2)(14))
         Assert.Equal("", s(9)(0))
+        Month(f.cmb_month, 0)
+        f.Button3.PerformClick()
+        Assert.Equal("Please select a month.", LastMessage())
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(Application.StartupPath, "PTax-2024-2025", "--Select Any--")))
         Month(f.cmb_month, 5)
         f.Button3.PerformClick()
         s = Sheet(Written(IO.Path.Combine(Application.StartupPath, "PTax-2024-2025", "May-2024"), "Workbook Traders_"), 7, 2)
@@ -115,11 +122,11 @@ Public Class WorkbookTests
         Dim temp = Environment.GetEnvironmentVariable("Temp")
         Dim run = Function(item As ToolStripMenuItem) As String()()
                       Dim since = DateTime.Now
-                      WhenShown(Forms.Employee_Report, Sub()
-                                                           Month(Forms.Employee_Report.cmb_month, 4)
-                                                           Forms.Employee_Report.Button3.PerformClick()
-                                                           Forms.Employee_Report.Close()
-                                                       End Sub)
+                      ' Found by name: an open report window is closed and a new one is the dialog.
+                      WhenOpen("Employee_Report", Sub(r)
+                                                      Month(CType(r, Global.EPF.Employee_Report).cmb_month, 4)
+                                                      CType(r, Global.EPF.Employee_Report).Button3.PerformClick()
+                                                  End Sub)
                       item.PerformClick()
                       Pump()
                       Dim file = Written(temp, "LABOUR_WELFARE_FUND _")
@@ -127,6 +134,8 @@ Public Class WorkbookTests
                       IO.File.Delete(file)
                       Return cells
                   End Function
+        ' A report window open as a child (Salary Register) gives way to the dialog.
+        main.SalaryRegistrerToolStripMenuItem.PerformClick()
         Dim s = run(main.LabourToolStripMenuItem)
         Assert.Equal({"Asha Rao", "123412341231", "Female"}, s(1).Take(3))
         Assert.Equal({"Helper", "9000000001", "1100000001", "PF/1", "501", "State Bank", "SBIN0000001"}, s(1).Skip(4).Take(7))
@@ -222,8 +231,11 @@ Public Class WorkbookTests
                          Assert.Equal("Workbook Traders", cells(0)(0).Split(ChrW(10))(0).Trim())
                          Return cells.Select(Function(r) String.Join("|", r)).ToArray()
                      End Function
+        ' September, the last month of the half year the register shows by default, counts too.
+        Scalar("insert into sal_gen (emp_id,mon,year1,epf_sal,ot,ett,tss) values ('1',9,2024,15000,1800,1250,550)")
         Dim s = export("EPF_Register", New Global.EPF.grid_epf_register)
-        Assert.Contains(s, Function(r) r Like "*Asha Rao|PF/1|*15000|1800|1250|550*")
+        Scalar("delete from sal_gen where mon = 9")
+        Assert.Contains(s, Function(r) r Like "*Asha Rao|PF/1|*15000|1800|1250|550|30000|3600|*")
         Assert.Contains(s, Function(r) r Like "*Chandra Pal|PF/3|*9000|1080|750|330*")
         s = export("Salary_Register", New Global.EPF.grid_salary_register)
         Assert.Contains(s, Function(r) r Like "*Bala Das*12000*10270*")
