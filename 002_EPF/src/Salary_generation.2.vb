@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Salary_generation
     Inherits System.Windows.Forms.Form
 
-    Public Sub commmmm()
+    Public Sub bind_records()
         Dim r_year As Integer
 
         ds_1 = New DataSet

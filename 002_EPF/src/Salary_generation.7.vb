@@ -19,7 +19,7 @@ Partial Public Class Salary_generation
         adp = New MySqlDataAdapter
         ' The day-wise option shows the daily wages that btn_add multiplies by the month's days.
         pnl7.Visible = (SYS_DAY_WISE_OPTION = "Yes")
-        commmmm()
+        bind_records()
         ' Index equals month number because of the placeholder at 0. Setting it fires
         ' SelectedIndexChanged, which loads the shown employee's month.
         cmb_month.SelectedIndex = Today.Date.Month

@@ -47,10 +47,10 @@ Public Class allowance_master
         cmb_type.SelectedIndex = 0
         cmb_link.SelectedIndex = 0
         enbl(True)
-        commmmm(sender, e)
+        bind_records(sender, e)
 
     End Sub
-    Sub commmmm(ByVal sender As Object, ByVal e As Object)
+    Sub bind_records(ByVal sender As Object, ByVal e As Object)
 
 
         ds_1 = New DataSet
@@ -172,7 +172,7 @@ Public Class allowance_master
         btn_find.Enabled = True
         btn_save.Enabled = False
         btn_cancel.Enabled = False
-        commmmm(sender, e)
+        bind_records(sender, e)
         btn_add.Focus()
 
 
@@ -208,7 +208,7 @@ Public Class allowance_master
                 enbl(True)
                 ' Reloading the list puts the new row into navigation and then jumps to the last
                 ' record.
-                commmmm(sender, e)
+                bind_records(sender, e)
                 btn_add.Focus()
 
             ElseIf btn_status = "UPDATE" Then
@@ -354,7 +354,7 @@ Public Class allowance_master
                 btn_edit.Enabled = False
                 btn_cancel.Enabled = False
                 enbl(True)
-                commmmm(sender, e)
+                bind_records(sender, e)
                 btn_add.Focus()
             End If
         Else

@@ -61,14 +61,14 @@ Public Class branch_master
 
         clr()
         enbl(True)
-        commmmm(sender, e)
+        bind_records(sender, e)
     End Sub
     ''' <summary>
     ''' Reloads every branch into table "emp" of a new ds_1 and rebinds txt_id to it, so bMgr must
     ''' be fetched again after each call. The new binding starts at the first row, which is why Prev
     ''' and First start disabled.
     ''' </summary>
-    Sub commmmm(ByVal sender As Object, ByVal e As Object)
+    Sub bind_records(ByVal sender As Object, ByVal e As Object)
         ds_1 = New DataSet
         ds_1.Clear()
         cmd = New MySql.Data.MySqlClient.MySqlCommand("select b.* FROM branch_master b", conn)
@@ -189,7 +189,7 @@ Public Class branch_master
         btn_save.Enabled = False
         btn_cancel.Enabled = False
 
-        commmmm(sender, e)
+        bind_records(sender, e)
     End Sub
     ''' <summary>
     ''' True makes the four detail boxes read-only, False opens them for typing.
@@ -255,7 +255,7 @@ Public Class branch_master
             btn_edit.Enabled = False
             btn_cancel.Enabled = False
             enbl(True)
-            commmmm(sender, e)
+            bind_records(sender, e)
         End If
 
     End Sub
@@ -292,7 +292,7 @@ Public Class branch_master
                 btn_cancel.Enabled = False
 
                 enbl(True)
-                commmmm(sender, e)
+                bind_records(sender, e)
                 ' Reloads the list and moves to its last row, so the form shows a record again
                 ' after the insert.
                 btn_last_Click(sender, e)

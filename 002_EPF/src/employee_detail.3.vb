@@ -104,13 +104,13 @@ Partial Public Class employee_detail
             End If
         Next
 
-        ' commmmm rebuilds ds_1 and bMgr, so the position has to be set after it. Both queries
+        ' bind_records rebuilds ds_1 and bMgr, so the position has to be set after it. Both queries
         ' order by id, which keeps cur_rec pointing at the same row in ds_1.
-        commmmm(sender, e)
+        bind_records(sender, e)
         bMgr.Position = cur_rec
         cell_click(txt_id.Text)
         ' With no rows none of the branches match, so the buttons keep the all-disabled state set
-        ' in commmmm.
+        ' in bind_records.
         If cur_rec = 0 And ds_sel.Tables("a").Rows.Count > 0 Then
             btn_first.Enabled = False
             btn_pre.Enabled = False
@@ -151,7 +151,7 @@ Partial Public Class employee_detail
         cmb_leave_reson.DisplayMember = "Name"
         cmb_leave_reson.ValueMember = "code"
     End Sub
-    Sub commmmm(ByVal sender As Object, ByVal e As Object)
+    Sub bind_records(ByVal sender As Object, ByVal e As Object)
 
         ds_1 = New DataSet
         ds_1.Clear()

@@ -13,7 +13,7 @@ Partial Public Class employee_detail
         btn_edit.Text = "Edit"
         btn_save.Enabled = False
         btn_cancel.Enabled = False
-        Call commmmm(sender, e)
+        Call bind_records(sender, e)
     End Sub
 
     Private Sub btn_delete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_delete.Click
@@ -35,7 +35,7 @@ Partial Public Class employee_detail
             btn_edit.Enabled = False
             btn_cancel.Enabled = False
             enbl(True)
-            Call commmmm(sender, e)
+            Call bind_records(sender, e)
         Else
             Exit Sub
         End If

@@ -481,7 +481,7 @@ Partial Public Class employee_detail
             btn_edit.Enabled = True
             btn_cancel.Enabled = False
             enbl(True)
-            commmmm(sender, e)
+            bind_records(sender, e)
             btn_last_Click(sender, e)
         ElseIf btn_status = "UPDATE" Then
             If Trim(txt_emp_name.Text) = "" Then

@@ -191,7 +191,7 @@ Public Class find_record
                 Next
 
                 Me.Close()
-                employee_detail.commmmm(sender, e)
+                employee_detail.bind_records(sender, e)
                 employee_detail.bMgr.Position = N
                 employee_detail.cell_click(employee_detail.txt_id.Text)
                 ' With an empty table no branch applies, so the navigation buttons keep their
@@ -235,7 +235,7 @@ Public Class find_record
                     End If
                 Next
                 Me.Close()
-                Salary_generation.commmmm()
+                Salary_generation.bind_records()
                 Salary_generation.bMgr.Position = N
                 Salary_generation.clr()
 
@@ -271,7 +271,7 @@ Public Class find_record
                     End If
                 Next
                 Me.Close()
-                nominee_master.commmmm(sender, e)
+                nominee_master.bind_records(sender, e)
                 nominee_master.bMgr.Position = N
                 nominee_master.clr()
                 nominee_master.cell_click(nominee_master.txt_id.Text)
@@ -308,7 +308,7 @@ Public Class find_record
                     End If
                 Next
                 Me.Close()
-                overtime.commmmm()
+                overtime.bind_records()
                 overtime.bMgr.Position = N
                 overtime.clr()
                 overtime.fill_Detail()

@@ -45,7 +45,7 @@ Public Class holiday_master
     End Sub
 
     Private Sub bill_type_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Runs before commmmm, which queries conn.
+        ' Runs before bind_records, which queries conn.
         connection()
         btn_edit.Enabled = False
         btn_delete.Enabled = False
@@ -53,14 +53,14 @@ Public Class holiday_master
         btn_cancel.Enabled = False
         clr()
         enbl(True)
-        commmmm(sender, e)
+        bind_records(sender, e)
 
     End Sub
     ''' <summary>
     ''' Reloads only the ids. The rest of the record is fetched by cell_click for whichever id the
     ''' binding currently shows in txt_code.
     ''' </summary>
-    Sub commmmm(ByVal sender As System.Object, ByVal e As System.Object)
+    Sub bind_records(ByVal sender As System.Object, ByVal e As System.Object)
         ' A new DataSet is created on every reload, so the old binding points at stale data and
         ' must be replaced below.
         ds_1 = New DataSet
@@ -166,7 +166,7 @@ Public Class holiday_master
         btn_find.Enabled = True
         btn_save.Enabled = False
         btn_cancel.Enabled = False
-        commmmm(sender, e)
+        bind_records(sender, e)
 
         btn_add.Focus()
 
@@ -206,7 +206,7 @@ Public Class holiday_master
                     btn_add.Enabled = True
                     btn_cancel.Enabled = False
                     enbl(True)
-                    commmmm(sender, e)
+                    bind_records(sender, e)
 
                     btn_add.Focus()
                 End If
@@ -305,7 +305,7 @@ Public Class holiday_master
 
             ' After a delete the list is reloaded and, with more than one row left, shows the last
             ' record.
-            commmmm(sender, e)
+            bind_records(sender, e)
 
             btn_add.Focus()
 

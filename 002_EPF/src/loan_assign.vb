@@ -52,7 +52,7 @@ Public Class loan_assign
 
         Call enbl(True)
         ' Loads the id list and, with more than one record, moves to the newest one.
-        Call commmmm(sender, e)
+        Call bind_records(sender, e)
     End Sub
     Public Sub Fill_loan()
 
@@ -99,7 +99,7 @@ Public Class loan_assign
     ''' Rebuilds the id list in ascending order and binds txt_code to it. Moving bMgr then rewrites
     ''' txt_code.Text, which cell_click uses as the key.
     ''' </summary>
-    Public Sub commmmm(ByVal sender As Object, ByVal e As Object)
+    Public Sub bind_records(ByVal sender As Object, ByVal e As Object)
         ds_1 = New DataSet
         ds_1.Clear()
         cmd = New MySqlCommand("SELECT  distinct    s.id FROM            loan_assign AS s order by s.id  ", conn)
@@ -208,7 +208,7 @@ Public Class loan_assign
         Me.btn_save.Enabled = False
         Me.btn_cancel.Enabled = False
 
-        Call commmmm(sender, e)
+        Call bind_records(sender, e)
         btn_add.Focus()
     End Sub
 
@@ -257,7 +257,7 @@ Public Class loan_assign
                         Me.btn_cancel.Enabled = False
 
                         Call enbl(True)
-                        Call commmmm(sender, e)
+                        Call bind_records(sender, e)
                         btn_add.Focus()
                     End If
                 End If
@@ -394,7 +394,7 @@ Public Class loan_assign
             Me.btn_cancel.Enabled = False
             Call enbl(True)
             ' Reloads the id list after the delete and lands on the newest remaining record.
-            Call commmmm(sender, e)
+            Call bind_records(sender, e)
             btn_add.Focus()
         Else
             btn_add.Focus()

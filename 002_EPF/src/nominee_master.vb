@@ -48,7 +48,7 @@ Public Class nominee_master
     Private Sub nominee_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         clr()
         enbl(True)
-        commmmm(sender, e)
+        bind_records(sender, e)
         btn_edit.Enabled = True
         btn_delete.Enabled = True
         btn_add.Enabled = True
@@ -61,7 +61,7 @@ Public Class nominee_master
     ''' Reloads the nominees of the employee shown in employee_detail, ordered by id. It resets
     ''' navigation and loads the first row into the fields.
     ''' </summary>
-    Public Sub commmmm(ByVal sender, ByVal e)
+    Public Sub bind_records(ByVal sender, ByVal e)
         ds_1 = New DataSet
         ds_1.Clear()
         Dim iid As String = employee_detail.txt_emp_id.Text
@@ -229,7 +229,7 @@ Public Class nominee_master
         btn_edit.Enabled = True
         btn_cancel.Enabled = False
         enbl(True)
-        commmmm(sender, e)
+        bind_records(sender, e)
         btn_last_Click(sender, e)
         ' The employee form's nominee list is refreshed before its selection is set to the current
         ' id.
@@ -332,7 +332,7 @@ Public Class nominee_master
         btn_edit.Text = "Edit"
         btn_save.Enabled = False
         btn_cancel.Enabled = False
-        commmmm(sender, e)
+        bind_records(sender, e)
     End Sub
 
     ''' <summary>
@@ -403,7 +403,7 @@ Public Class nominee_master
             btn_cancel.Enabled = False
             enbl(True)
             employee_detail.fill_nom(employee_detail.txt_emp_id.Text)
-            commmmm(sender, e)
+            bind_records(sender, e)
         Else
             Exit Sub
         End If

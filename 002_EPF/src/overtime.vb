@@ -97,7 +97,7 @@ Public Class overtime
             End If
         End If
     End Sub
-    Sub commmmm()
+    Sub bind_records()
         ds = New DataSet
         ds.Clear()
         cmd = New MySqlCommand("SELECT  e.id, e.emp_name, e.f_name, e.designation, e.department, e.emp_id, e.emp_code  FROM employee_detail e left join designation_master desi on desi.id=e.designation left join department_master dept on dept.id=e.department  order by e.department, e.id", conn)
@@ -152,7 +152,7 @@ Public Class overtime
         cmd = New MySqlCommand("SELECT * FROM employee_detail  order by department, id", conn)
         adp.SelectCommand = cmd
         adp.Fill(ds12, "a")
-        ' Both this query and commmmm order by department then id, so the row index found here is
+        ' Both this query and bind_records order by department then id, so the row index found here is
         ' also the binding position. An unmatched E_ID falls back to position 0.
         For i As Integer = 0 To ds12.Tables("a").Rows.Count - 1
             If E_ID = ds12.Tables("a").Rows(i).Item(0).ToString Then
@@ -161,7 +161,7 @@ Public Class overtime
             End If
         Next
         ' Binding must exist before Position is set.
-        commmmm()
+        bind_records()
         bMgr.Position = c
         clr()
         fill_Detail()
