@@ -485,7 +485,7 @@ Public Class firm_detail
                     cmd.ExecuteNonQuery()
                 End Try
                 cmd = New MySqlCommand("insert into firm_detail(c_id,c_name,esi,epf,address,city,district,pin_code,phone,fax,email_id,pan,tan,partner_detail,state,status,type,logo, sc_name, sign_name, sign_desi, sign_mob, from1, epf_office,to1,bank,bank_branch,acc_no) values(@c_id,@c_name,@esi,@epf,@address,@city,@district,@pin_code,@phone,@fax,@email_id,@pan,@tan,@partner_detail,@state,@status,@type, @logo, @sc_name, @sign_name, @sign_desi, @sign_mob, @from1, @epf_office,@to1,@bank,@bank_branch,@acc_no)", conn)
-                cmddd_ins()
+                add_insert_params()
                 cmd.ExecuteNonQuery()
                 drop_cols()
                 MsgBox("Record Added", MsgBoxStyle.Information)
@@ -547,7 +547,7 @@ Public Class firm_detail
                 End If
                 reader.Close()
                 cmd = New MySqlCommand("update firm_detail set c_id=@c_id,c_name=@c_name,esi=@esi,epf=@epf,address=@address,city=@city,district=@district,pin_code=@pin_code,phone=@phone,fax=@fax,email_id=@email_id,pan=@pan,tan=@tan,partner_detail=@partner_detail,state=@state,status=@status , type=@type ,logo=@logo, sign_name=@sign_name, sign_desi=@sign_desi, sign_mob=@sign_mob, from1=@from1, to1=@to1 ,epf_office=@epf_office,bank=@bank,bank_branch=@bank_branch,acc_no=@acc_no", conn)
-                cmdddd()
+                add_update_params()
                 cmd.ExecuteNonQuery()
                 MsgBox("Record has been Updated", MsgBoxStyle.Information)
                 cell_click()
@@ -558,7 +558,7 @@ Public Class firm_detail
     ''' Parameters for the insert. Type is stored as "Brick", "Exempted" or "No", with Brick winning
     ''' if both boxes were checked.
     ''' </summary>
-    Sub cmddd_ins()
+    Sub add_insert_params()
         ' The code is stored as a number. The num filter on txt_c_id limits typing to digits.
         cmd.Parameters.AddWithValue("c_id", Val(txt_c_id.Text))
         cmd.Parameters.AddWithValue("c_name", Trim(txt_c_name.Text))
@@ -611,9 +611,9 @@ Public Class firm_detail
 
     End Sub
     ''' <summary>
-    ''' Parameters for the update. It mirrors cmddd_ins, so a new column must be added to both.
+    ''' Parameters for the update. It mirrors add_insert_params, so a new column must be added to both.
     ''' </summary>
-    Sub cmdddd()
+    Sub add_update_params()
         cmd.Parameters.AddWithValue("id", id)
         cmd.Parameters.AddWithValue("sc_name", database_code)
         cmd.Parameters.AddWithValue("c_id", Val(txt_c_id.Text))
