@@ -20,7 +20,7 @@ Public Class Import_From_Excel
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub zzzzzzzz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Import_From_Excel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim c As Boolean = connection()
         If c = False Then
             Me.Close()

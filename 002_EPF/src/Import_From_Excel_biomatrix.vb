@@ -18,7 +18,7 @@ Public Class Import_From_Excel_biomatrix
     ''' <summary>
     ''' The form closes when connection() returns False.
     ''' </summary>
-    Private Sub zzzzzzzz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Import_From_Excel_biomatrix_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
             Exit Sub

@@ -7,7 +7,7 @@ Public Class Import_From_Excel_sgrd
     Dim temp_count As Integer
 
     Dim row As Integer
-    Private Sub zzzzzzzz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Import_From_Excel_sgrd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then Me.Close() : Return
         ' Index 0 is the placeholder, so the index equals the month number. That number is what
         ' every query stores as mon.
