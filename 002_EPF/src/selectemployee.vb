@@ -77,8 +77,8 @@ Public Class selectemployee
 
         If REPORTVAR = "Form_20" Then
 
-            ' These column orders must match the positional Rows.Add calls in form (tb1), form_19
-            ' (dd) and form1 (tb).
+            ' These column orders must match the positional Rows.Add calls in form_20 (tb1), form_19
+            ' (dd) and form_10d (tb).
             tb1.Columns.Clear()
             tb1.Rows.Clear()
             tb1.Columns.Add("emp_name", GetType(String))
@@ -224,7 +224,7 @@ Public Class selectemployee
 
 
         If REPORTVAR = "Form_20" Then
-            form()
+            form_20()
             Exit Sub
         End If
 
@@ -234,7 +234,7 @@ Public Class selectemployee
         End If
 
         If REPORTVAR = "Form_10D" Then
-            form1()
+            form_10d()
             Exit Sub
         End If
         selection_report.ShowDialog()
@@ -251,7 +251,7 @@ Public Class selectemployee
         ' reason letter codes become words.
         cmd = New MySqlCommand("SELECT  e.pincode as p_aadress,e.bank_ifs_code as p_aadress,concat('PN/',substring(f.epf,6,7),'/',e.epf)  as epf_no,e.uan as status,e.email as comp_state,e.acc_no as bank_acc,ucase(e.emp_name) as emp_name,ucase(e.f_name) as f_name,ucase(e.Address) as address ,f.address as employer_address,concat('PN/',substring(f.epf,6,7),'/',e.epf) as acc_no,convert(ifnull(e.contact,0),char) as contact_no ,e.esi as esi_no,e.reason as reason,e.branch_address as branch_address,e.bank as bank_name,e.branch as bank1,e.bank_ifs_code as bank_ifs,date_format(e.doj,'%d/%m/%Y') as doj,if(date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',date_format(e.leave_date,'%d/%m/%Y')) as dol ,CASE e.leave_reason    WHEN  'C' THEN  'Cessation'  WHEN  'S' THEN  'Superannuation' WHEN  'R' THEN  'Retirement' WHEN  'D' THEN  'Death in Service' WHEN  'P' THEN  'Permanent Disablement' else ''  END AS leave_reason,date_format(e.dob,'%d/%m/%Y') as dob,f.c_name as comp_name from employee_detail e  left join firm_detail f on f.c_id=f.c_id   where e.emp_id in (@emp_id) or e.emp_code in (@emp_code ) ", conn)
         ' Here the two WHERE tests are joined by OR, so a row matching either the selected name or
-        ' the typed code is returned. form and form1 use AND in their main query.
+        ' the typed code is returned. form_20 and form_10d use AND in their main query.
         cmd.Parameters.AddWithValue("@emp_id", ComboBox1.SelectedValue)
         cmd.Parameters.AddWithValue("@emp_code", Trim(txt_empcode.Text))
         adp.SelectCommand = cmd
@@ -442,7 +442,7 @@ aq:
         Return temp
     End Function
 
-    Public Sub form()
+    Public Sub form_20()
         ds = New DataSet
         ds.Clear()
         ' The employee query needs both the selected emp_id and the typed code to match. Age is
@@ -522,10 +522,10 @@ aq:
 
     End Sub
     ''' <summary>
-    ''' This is the same flow as form, but the date of birth and claimant date of birth come back as
+    ''' This is the same flow as form_20, but the date of birth and claimant date of birth come back as
     ''' '' for the 01/01/1900 value, and the result goes into tb.
     ''' </summary>
-    Public Sub form1()
+    Public Sub form_10d()
         ds = New DataSet
         ds.Clear()
         cmd = New MySqlCommand(" SELECT  e.sex as sex ,e.epf as epf_no,ucase(e.emp_name) as emp_name,ucase(e.f_name )as f_name,ucase(e.Address) as address ,e.status as status ,em.nom_sex as nomine1,f.address as employer_address,e.acc_no as acc_no,ifnull(e.contact,0) as contact_no ,e.esi as esi_no,e.reason as reason,e.branch_address as branch_address,e.bank as bank_name,e.branch as bank1,e.bank_ifs_code as bank_ifs,date_format(e.doj,'%d/%m/%Y') as doj,if(date_format(e.leave_date,'%d/%m/%Y')='01/01/1900','',date_format(e.leave_date,'%d/%m/%Y')) as dol ,CASE e.leave_reason    WHEN  'C' THEN  'Cessation'  WHEN 'S' THEN  'Superannuation' WHEN  'R' THEN  'Retirement' WHEN  'D' THEN  'Death in Service' WHEN  'P' THEN  'Permanent Disablement' else ''  END AS leave_reason,if(date_format(e.dob ,'%d/%m/%Y')='01/01/1900','',date_format(e.dob ,'%d/%m/%Y')) as dob,em.nom_name as nominee_name,em.nom_address as nominee_address, em.nom_relation as nominee_reltion,date_format(em.nom_dob,'%d/%m/%Y') as  nominee_dob, convert( if(date_format(e.dob,'%d/%m/%Y')='01/01/1900',0,DATE_FORMAT(FROM_DAYS(TO_DAYS(@now) - TO_DAYS(e.dob)), '%Y')),decimal)   as age from employee_detail e left join firm_detail f on f.c_id=f.c_id left join emp_nominee_master em   on em.emp_id=e.emp_id  where e.emp_id in (@emp_id) and e.emp_code in (@emp_code )  ", conn)
