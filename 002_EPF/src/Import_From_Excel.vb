@@ -894,13 +894,13 @@ Public Class Import_From_Excel
                 ' Both helpers return comma-separated strings whose fields 0 and 1 are bound
                 ' below. Field 1 of the first is passed into the second, so the call order
                 ' matters.
-                Dim ste() As String = get_833(Val(age), epf_sal, 0, date11).Split(",")
-                Dim st() As String = get_367(Val(age), epf_sal, 0, pf_amount, ste(1), date11).Split(",")
+                Dim ett_arr() As String = get_833(Val(age), epf_sal, 0, date11).Split(",")
+                Dim tss_arr() As String = get_367(Val(age), epf_sal, 0, pf_amount, ett_arr(1), date11).Split(",")
                 If epf_status = "Yes" Then
-                    cmd.Parameters.AddWithValue("ett_sal", ste(0))
-                    cmd.Parameters.AddWithValue("ett", ste(1))
-                    cmd.Parameters.AddWithValue("tss_sal", st(0))
-                    cmd.Parameters.AddWithValue("tss", st(1))
+                    cmd.Parameters.AddWithValue("ett_sal", ett_arr(0))
+                    cmd.Parameters.AddWithValue("ett", ett_arr(1))
+                    cmd.Parameters.AddWithValue("tss_sal", tss_arr(0))
+                    cmd.Parameters.AddWithValue("tss", tss_arr(1))
                 Else
                     cmd.Parameters.AddWithValue("ett_sal", 0)
                     cmd.Parameters.AddWithValue("ett", 0)

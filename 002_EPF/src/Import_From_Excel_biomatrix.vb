@@ -789,15 +789,15 @@ Public Class Import_From_Excel_biomatrix
                 cmd.Parameters.AddWithValue("remarks", "")
                 ' get_833 returns two comma-separated values, and its second value is passed into
                 ' get_367. That makes the order of these two calls fixed.
-                Dim bbn As String = get_833(Val(age), epf_sal, 0, start_date)
-                Dim ttt2() As String = bbn.Split(",")
-                Dim bbn1 As String = get_367(Val(age), epf_sal, 0, epf_actual_emp_contri1, ttt2(1), start_date)
-                Dim ttt As String() = bbn1.Split(",")
+                Dim ett_text As String = get_833(Val(age), epf_sal, 0, start_date)
+                Dim ett_arr() As String = ett_text.Split(",")
+                Dim tss_text As String = get_367(Val(age), epf_sal, 0, epf_actual_emp_contri1, ett_arr(1), start_date)
+                Dim tss_arr As String() = tss_text.Split(",")
                 If epf_status = "Yes" Then
-                    cmd.Parameters.AddWithValue("ett_sal", ttt2(0))
-                    cmd.Parameters.AddWithValue("ett", ttt2(1))
-                    cmd.Parameters.AddWithValue("tss_sal", ttt(0))
-                    cmd.Parameters.AddWithValue("tss", ttt(1))
+                    cmd.Parameters.AddWithValue("ett_sal", ett_arr(0))
+                    cmd.Parameters.AddWithValue("ett", ett_arr(1))
+                    cmd.Parameters.AddWithValue("tss_sal", tss_arr(0))
+                    cmd.Parameters.AddWithValue("tss", tss_arr(1))
 
                 Else
                     cmd.Parameters.AddWithValue("ett_sal", 0)

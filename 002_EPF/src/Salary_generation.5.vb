@@ -256,14 +256,14 @@ Partial Public Class Salary_generation
                 End If
                 ' get_833 returns a comma-separated pair. Part 0 goes to ett_sal, and part 1 goes
                 ' to ett and is also passed into get_367, so this call must come first.
-                Dim gst() As String = get_833(Val(days1), cal_basic_epf, 0, dat1).Split(",")
-                Dim gst2() As String = get_367(Val(days1), cal_basic_epf, 0, ot, gst(1), dat1).Split(",")
+                Dim ett_arr() As String = get_833(Val(days1), cal_basic_epf, 0, dat1).Split(",")
+                Dim tss_arr() As String = get_367(Val(days1), cal_basic_epf, 0, ot, ett_arr(1), dat1).Split(",")
 
                 If txt_chk_epf_status.Text = "Yes" Then
-                    cmd.Parameters.AddWithValue("ett_sal", gst(0))
-                    cmd.Parameters.AddWithValue("ett", gst(1))
-                    cmd.Parameters.AddWithValue("tss_sal", gst2(0))
-                    cmd.Parameters.AddWithValue("tss", gst2(1))
+                    cmd.Parameters.AddWithValue("ett_sal", ett_arr(0))
+                    cmd.Parameters.AddWithValue("ett", ett_arr(1))
+                    cmd.Parameters.AddWithValue("tss_sal", tss_arr(0))
+                    cmd.Parameters.AddWithValue("tss", tss_arr(1))
                 Else
 
                     cmd.Parameters.AddWithValue("ett_sal", 0)
