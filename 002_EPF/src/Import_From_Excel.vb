@@ -643,7 +643,7 @@ Public Class Import_From_Excel
                     Catch ex As Exception
 
                     End Try
-                    Dim masdi As Double
+                    Dim medical_exempt As Double
                     Dim medical_total As Double
                     Dim itformgs_medical_allowance As Double
                     Dim itformgs_medical_deduction As Double
@@ -668,11 +668,11 @@ Public Class Import_From_Excel
                     If itformgs_medical_allowance + itformgs_medical_deduction > 0 Then
                         medical_total = Val(itformgs_medical_deduction)
                         If itformgs_medical_allowance > 1250 Then
-                            masdi = 1250
+                            medical_exempt = 1250
                         Else
-                            masdi = itformgs_medical_allowance
+                            medical_exempt = itformgs_medical_allowance
                         End If
-                        itformgs_medical_deduction = masdi
+                        itformgs_medical_deduction = medical_exempt
                         Dim RowSelect() As DataRow = dt.Select("[link]='Medical' and [type]='Deduction'")
                         If RowSelect.Length > 0 Then
                             dt.Rows.Remove(RowSelect(0))

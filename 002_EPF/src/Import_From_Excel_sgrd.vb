@@ -711,8 +711,8 @@ Public Class Import_From_Excel_sgrd
             ' The year and mon arguments are not read. The month and year come from the combo. On
             ' error it shows the message and returns 0.
             For i As Integer = 1 To (System.DateTime.DaysInMonth(get_year_using_month(cmb_month.SelectedIndex), cmb_month.SelectedIndex))
-                Dim dianbaoDate As DateTime = DateTime.ParseExact(i.ToString & "/" & cmb_month.SelectedIndex & "/" & get_year_using_month(cmb_month.SelectedIndex), "d/M/yyyy", Nothing)
-                If dianbaoDate.DayOfWeek = DayOfWeek.Sunday Then
+                Dim day_date As DateTime = DateTime.ParseExact(i.ToString & "/" & cmb_month.SelectedIndex & "/" & get_year_using_month(cmb_month.SelectedIndex), "d/M/yyyy", Nothing)
+                If day_date.DayOfWeek = DayOfWeek.Sunday Then
                     count = count + 1
                 End If
             Next

@@ -178,11 +178,11 @@ Public Class grid_computation
             ' If anything fails in this block, the rest of this employee's sheet and the blank
             ' separator row are skipped, and the loop moves on to the next employee.
             Try
-                Dim drrr() As DataRow = dt.Select("[emp_id]=" & ds.Tables("emp").Rows(x).Item("emp_id") & " and [type]='Deduction'")
+                Dim deduction_rows() As DataRow = dt.Select("[emp_id]=" & ds.Tables("emp").Rows(x).Item("emp_id") & " and [type]='Deduction'")
                 Dim dt_deduction As New DataTable
 
-                If drrr.Count <> 0 Then
-                    dt_deduction = drrr.CopyToDataTable
+                If deduction_rows.Count <> 0 Then
+                    dt_deduction = deduction_rows.CopyToDataTable
                 End If
                 Dim sum_ded As Double = 0
                 Dim b As Integer = -1
@@ -198,7 +198,7 @@ Public Class grid_computation
                 ' Numbering continues from the deductions into the loans, so loan items follow the
                 ' last deduction number.
                 Dim count As Integer = 1
-                If drrr.Count <> 0 Then
+                If deduction_rows.Count <> 0 Then
 
                     For z = 0 To dt_deduction.Rows.Count - 1
                         d_i = add_row(dtg_Cash, d_i, c, "D", ds.Tables("emp").Rows(x).Item("emp_id"))

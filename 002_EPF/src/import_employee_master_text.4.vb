@@ -58,7 +58,7 @@ Partial Public Class import_employee_master_text
         Dim r As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim kk As Double = 5
+        Dim progress_value As Double = 5
         ' There are Rows.Count steps of 95/(Rows.Count-1), so the total overshoots by one step.
         ' For example, 20 rows give steps of 5, shown as 10, 15 … 105. With a single row the
         ' Double division gives infinity. The clamp below holds both cases at 100.
@@ -66,9 +66,9 @@ Partial Public Class import_employee_master_text
 
         j = 2
         For k = 0 To ds.Tables("emp").Rows.Count - 1
-            kk = kk + div
-            If kk > 100 Then kk = 100
-            t.UpdateProgress(Math.Round(kk), "Generating Excel " & Math.Round(kk) & "% complete...")
+            progress_value = progress_value + div
+            If progress_value > 100 Then progress_value = 100
+            t.UpdateProgress(Math.Round(progress_value), "Generating Excel " & Math.Round(progress_value) & "% complete...")
             xlsheet.Cells(j, 1).Value = ds.Tables("emp").Rows(k).Item("emp_code").ToString
             xlsheet.Cells(j, 2).Value = ds.Tables("emp").Rows(k).Item("emp_name").ToString
             xlsheet.Cells(j, 3).Value = ds.Tables("emp").Rows(k).Item("f_name").ToString

@@ -170,8 +170,8 @@ Partial Public Class import_employee_master_text
             Dim doj As String
             Dim dob1 As String
             Dim miss As String
-            Dim lives As String
-            Dim namee As String
+            Dim leave_date As String
+            Dim emp_name As String
             Dim desig As String
             Dim gend As String
             Dim data1 As String
@@ -199,13 +199,13 @@ Partial Public Class import_employee_master_text
                 End If
 
                 bas = line(records + 4)
-                namee = line(records + 1)
+                emp_name = line(records + 1)
                 dob1 = line(records + 10)
                 miss = line(records + 12)
                 dob = line(records + 14)
                 gend = line(records + 16)
                 doj = line(records + 18)
-                lives = line(records + 24)
+                leave_date = line(records + 24)
                 desig = line(records + 48)
                 temp = ""
                 temp = Mid(desig, 1, 1)
@@ -253,7 +253,7 @@ Partial Public Class import_employee_master_text
                 ' only the parameters after it, so an update still has what it needs when
                 ' ExecuteNonQuery runs.
                 Try
-                    cmd.Parameters.AddWithValue("emp_name", Trim(namee))
+                    cmd.Parameters.AddWithValue("emp_name", Trim(emp_name))
                     cmd.Parameters.AddWithValue("f_name", Trim(dob1))
                     cmd.Parameters.AddWithValue("m_name", "")
                     cmd.Parameters.AddWithValue("address", "")
@@ -305,8 +305,8 @@ Partial Public Class import_employee_master_text
                     cmd.Parameters.AddWithValue("city", "")
                     ' The leave date comes from field 24 and uses the same 1900-01-01 placeholder
                     ' when the field is empty or "0".
-                    If Trim(lives) <> "" And Trim(lives) <> "0" Then
-                        cmd.Parameters.AddWithValue("leave_date", Convert.ToDateTime(Trim(lives)).Date)
+                    If Trim(leave_date) <> "" And Trim(leave_date) <> "0" Then
+                        cmd.Parameters.AddWithValue("leave_date", Convert.ToDateTime(Trim(leave_date)).Date)
                     Else
 
                         cmd.Parameters.AddWithValue("leave_date", "1900-01-01 00:00:00")
@@ -329,7 +329,7 @@ Partial Public Class import_employee_master_text
                     cmd.Parameters.AddWithValue("uan", "")
                     cmd.Parameters.AddWithValue("documenttype", "")
                     cmd.Parameters.AddWithValue("@documentnumber", "")
-                    cmd.Parameters.AddWithValue("@name", Trim(namee))
+                    cmd.Parameters.AddWithValue("@name", Trim(emp_name))
                     cmd.Parameters.AddWithValue("@expirydate", "1900-01-01 00:00:00")
                     cmd.Parameters.AddWithValue("@Edu_qual", "")
                     cmd.Parameters.AddWithValue("phy_handicap_status", "No")

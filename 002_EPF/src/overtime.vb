@@ -78,12 +78,12 @@ Public Class overtime
     ''' </summary>
     Sub cal_days()
         Dim str As String = MDIParent1.txt_year.Text
-        Dim dddd() As String = str.Split("-")
+        Dim year_parts() As String = str.Split("-")
         Dim yr As Integer = 0
         If cmb_month.SelectedIndex >= 3 Then
-            yr = dddd(0)
+            yr = year_parts(0)
         Else
-            yr = dddd(1)
+            yr = year_parts(1)
         End If
         If cmb_month.Text = "January" Or cmb_month.Text = "March" Or cmb_month.Text = "May" Or cmb_month.Text = "July" Or cmb_month.Text = "August" Or cmb_month.Text = "October" Or cmb_month.Text = "December" Then
             lbl_days.Text = 31

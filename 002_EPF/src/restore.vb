@@ -133,12 +133,12 @@ Public Class restore
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim formProgress As ProgressWaitForm
         formProgress = ProgressWaitForm.ShowProgress(Me)
-        Dim Minimo As Double
-        Dim incremento As Double = 5
+        Dim progress_iteration As Double
+        Dim progress_value As Double = 5
         ' Progress starts at 5 and adds 95/(rows-1) per row. With 5 rows each step is 23.75, so
         ' the fifth step reaches 123.75 and is clamped. With one row the division gives Infinity,
         ' which the clamp turns into 100.
-        Minimo = 95 / (Val(dtg_cash.Rows.Count - 1))
+        progress_iteration = 95 / (Val(dtg_cash.Rows.Count - 1))
 
         connection_cmp()
         For i As Integer = 0 To dtg_cash.Rows.Count - 1
@@ -148,9 +148,9 @@ Public Class restore
                 Dim sc_name As String = dtg_cash.Rows(i).Cells(1).Value
                 restoreDB_2(filename, sc_name)
             End If
-            incremento += Minimo
-            If incremento > 100 Then incremento = 100
-            formProgress.UpdateProgress(CInt(Math.Round(incremento)), "Restoring Database is " & Math.Round(incremento) & "% Complete...")
+            progress_value += progress_iteration
+            If progress_value > 100 Then progress_value = 100
+            formProgress.UpdateProgress(CInt(Math.Round(progress_value)), "Restoring Database is " & Math.Round(progress_value) & "% Complete...")
         Next
 
         conn.Close()
