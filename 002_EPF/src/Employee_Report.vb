@@ -14,14 +14,14 @@ Public Class Employee_Report
     ''' KeyPreview is on, so these keys reach the form before the focused control. Enter moves focus
     ''' forward the way Tab does.
     ''' </summary>
-    Private Sub Employer_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Employee_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = Keys.Enter Then
             Me.ProcessTabKey(True)
         End If
     End Sub
-    Private Sub Employer_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Employee_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This must run before the firm_detail query below, which uses conn.
         connection()
         txt_add_line.SelectedIndex = 1

@@ -8,7 +8,7 @@ Partial Public Class Employee_Report1
     Dim adp As New MySqlDataAdapter
     Dim reader As MySqlDataReader
 
-    Private Sub Employer_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Employee_Report1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' These keys reach the form only because KeyPreview is set. Enter moves focus along the
         ' tab order instead of clicking a button.
         If e.KeyData = Keys.Escape Then
@@ -18,7 +18,7 @@ Partial Public Class Employee_Report1
         End If
     End Sub
 
-    Private Sub Employer_Report_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Employee_Report1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Selects "Half Year", the first designer item. This throws if those items are removed.
         cmb_desi.SelectedIndex = 0
     End Sub
@@ -69,7 +69,7 @@ Partial Public Class Employee_Report1
         obj.ShowDialog()
     End Sub
 
-    Private Sub Employee_Report_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Employee_Report1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         connection()
     End Sub
 

@@ -11,7 +11,7 @@ Public Class Employee_Report_bonus
     Public from_date As String
     Public to_date As String
 
-    Private Sub Employer_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Employee_Report_bonus_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = Keys.Enter Then
@@ -28,7 +28,7 @@ Public Class Employee_Report_bonus
 
     End Sub
 
-    Private Sub Employer_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Employee_Report_bonus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Item 0 is the "--Select Any--" placeholder, so SelectedIndex equals the month number,
         ' and index 3 is March.

@@ -1,5 +1,5 @@
 Public Class Employee_Report_left_join
-    Private Sub Employer_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Employee_Report_left_join_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = Keys.Enter Then
@@ -13,7 +13,7 @@ Public Class Employee_Report_left_join
         set_theme_in_forms(Me)
         set_theme_in_forms(pnl_dt)
     End Sub
-    Private Sub Employer_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Employee_Report_left_join_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmb_type.SelectedIndex = 0
         visible_st()
     End Sub

@@ -36,7 +36,7 @@ Public Class text_file
     ''' <summary>
     ''' Fires for keys pressed on any control because KeyPreview is set.
     ''' </summary>
-    Private Sub report_challan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub text_file_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.X) Then

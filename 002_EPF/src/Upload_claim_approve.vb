@@ -16,11 +16,11 @@ Public Class Upload_claim_approve
     End Sub
 
     Dim conn_failed As Boolean = False
-    Private Sub Upload_kyc_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_claim_approve_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
 
-    Private Sub Upload_kyc_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Upload_claim_approve_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
 
 

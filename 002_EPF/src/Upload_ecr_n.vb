@@ -19,7 +19,7 @@ Partial Public Class Upload_ecr_n
 
 
     Dim conn_failed As Boolean = False
-    Private Sub Upload_ecr_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_ecr_n_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not conn_failed Then btn_logout_Click(sender, e)
     End Sub
 
@@ -35,7 +35,7 @@ Partial Public Class Upload_ecr_n
     Dim htXpath As Hashtable
     Dim wait As WebDriverWait
 
-    Private Sub Upload_ecr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Upload_ecr_n_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
         If Not connection() Then
             conn_failed = True

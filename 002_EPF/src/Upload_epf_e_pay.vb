@@ -13,13 +13,13 @@ Public Class Upload_epf_e_pay
     Dim idx As Integer
     Dim w1, w2, w3, w4 As String
     Dim stp As Integer = 0
-    Private Sub Upload_ecr_icc_sale_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Upload_epf_e_pay_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
 
-    Private Sub Upload_ecr_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_epf_e_pay_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub
 
-    Private Sub Upload_ecr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Upload_epf_e_pay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -29,7 +29,7 @@ Public Class Upload_epf_e_pay
 
 
     End Sub
-    Private Sub Upload_ecr_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Upload_epf_e_pay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
         Else

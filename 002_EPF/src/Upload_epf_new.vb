@@ -18,14 +18,14 @@ Public Class Upload_epf_new
         AddHandler WebBrowser1.DocumentComplete, AddressOf WebBrowser1_DocumentComplete
     End Sub
 
-    Private Sub Upload_kyc_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_epf_new_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If (conn_failed = True) Then
             Exit Sub
         End If
         btn_logout_Click(sender, e)
     End Sub
     
-    Private Sub Upload_kyc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Upload_epf_new_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
         If (connection() = False) Then
             conn_failed = True

@@ -18,21 +18,21 @@ Public Class Upload_epf_regi
     Dim w1, w2, w3, w4 As String
     Dim stp As Integer = 0
 
-    Private Sub Upload_ecr_icc_sale_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Upload_epf_regi_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 
-    Private Sub Upload_ecr_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_epf_regi_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub
 
-    Private Sub Upload_ecr_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Upload_epf_regi_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyData = Keys.Escape) Then
             Me.Close()
         End If
     End Sub
     Sub fill_month()
     End Sub
-    Private Sub Upload_ecr_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub Upload_epf_regi_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         If connection() = False Then
             Me.Close()

@@ -22,14 +22,14 @@ Public Class Upload_esi_pending_challan
     Dim stp As Integer = 0
 
 #Region "Methods"
-    Private Sub Upload_ecr_icc_sale_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Upload_esi_pending_challan_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
-    Private Sub Upload_ecr_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_esi_pending_challan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
 
-    Private Sub Upload_ecr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Upload_esi_pending_challan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -41,7 +41,7 @@ Public Class Upload_esi_pending_challan
 
 #Region "Form Events"
 
-    Private Sub Upload_ecr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Upload_esi_pending_challan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
             Exit Sub

@@ -26,7 +26,7 @@ Public Class all_Dept
             End If
         Next
     End Sub
-    Private Sub m_from_party_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub all_Dept_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
@@ -75,7 +75,7 @@ Public Class all_Dept
         InitializeComponent()
         set_theme_in_forms(Me)
     End Sub
-    Private Sub term_type_group_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub all_Dept_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         connection()
         ticked_ids.Clear()
         fill_grid()

@@ -90,7 +90,7 @@ Public Class all_branch
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Private Sub term_type_group_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub all_branch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         connection()
         Call fill_grid()
         Call dis_header(dtg_cash)

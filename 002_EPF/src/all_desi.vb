@@ -40,7 +40,7 @@ Public Class all_desi
         Call set_theme_in_forms(Me)
     End Sub
     '==========================================================
-    Private Sub m_from_party_KeyDown( _
+    Private Sub all_desi_KeyDown( _
        ByVal sender As Object, _
        ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so the form sees keys before the grid or the search box does.
@@ -86,7 +86,7 @@ Public Class all_desi
         End If
     End Sub
 
-    Private Sub term_type_group_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub all_desi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The connection is opened first because fill_grid uses conn.
         Call connection()
         ticked_ids.Clear()

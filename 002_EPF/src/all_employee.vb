@@ -27,7 +27,7 @@ Public Class all_employee
             End If
         Next
     End Sub
-    Private Sub m_from_party_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub all_employee_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
@@ -78,7 +78,7 @@ Public Class all_employee
         ' Add any initialization after the InitializeComponent() call.
         Call set_theme_in_forms(Me)
     End Sub
-    Private Sub term_type_group_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub all_employee_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         connection()
         ticked_ids.Clear()

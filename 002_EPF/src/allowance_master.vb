@@ -12,11 +12,11 @@ Public Class allowance_master
     Dim btn_status As String
     Public bMgr As BindingManagerBase
 
-    Private Sub bill_type_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub allowance_master_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
 
-    Private Sub bill_type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub allowance_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = Keys.Enter Then
@@ -25,7 +25,7 @@ Public Class allowance_master
         End If
     End Sub
 
-    Private Sub group_master_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub allowance_master_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
     Public Sub New()
@@ -33,7 +33,7 @@ Public Class allowance_master
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub bill_type_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub allowance_master_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         connection()
         btn_edit.Enabled = False
         btn_delete.Enabled = False
@@ -486,7 +486,7 @@ Public Class allowance_master
 
     End Sub
 
-    Private Sub bill_type_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub allowance_master_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         btn_add.Focus()
 
     End Sub

@@ -32,7 +32,7 @@ Public Class bank_detail_new
 
         selection_report.ShowDialog()
     End Sub
-    Private Sub bank_detail_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub bank_detail_new_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
 
         If e.KeyData = Keys.Escape Then
@@ -40,7 +40,7 @@ Public Class bank_detail_new
         End If
     End Sub
 
-    Private Sub bank_detail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub bank_detail_new_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is set, so Enter moves focus to the next control from any field.
         If e.KeyChar = Chr(Keys.Enter) Then
             Me.ProcessTabKey(True)
@@ -52,7 +52,7 @@ Public Class bank_detail_new
 
     End Sub
 
-    Private Sub bank_detail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub bank_detail_new_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not connection() Then
             Me.Close()
             Exit Sub

@@ -44,7 +44,7 @@ Public Class designation_master
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub designation_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The dialog closes at once if no connection can be made.
         If connection() = False Then
             Me.Close()

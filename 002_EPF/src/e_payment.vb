@@ -7,7 +7,7 @@ Public Class e_payment
     Dim FILE_NAME As String = Application.StartupPath & "\ESI.txt"
     Dim rich As New RichTextBox
     Dim m_result, r, j, l, fn, sexx, rel, date_of_birth As String
-    Private Sub text_file_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub e_payment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not connection() Then
             Me.Close()
             Exit Sub
@@ -21,7 +21,7 @@ Public Class e_payment
         InitializeComponent()
         set_theme_in_forms(Me)
     End Sub
-    Private Sub report_challan_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub e_payment_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so these keys close the form even when a list has focus.
         If e.KeyData = Keys.Escape Then
             Me.Close()

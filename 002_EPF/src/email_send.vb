@@ -31,7 +31,7 @@ Public Class email_send
     'For Export to PDF'end
     '----------------------------------------------- form functions
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub email_send_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not connection() Then
             Me.Close()
         Else
@@ -349,7 +349,7 @@ Public Class email_send
         rpt.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.PortableDocFormat, File_path)
         Return File_path
     End Function
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub email_send_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview on the form lets these keys work while the grid has focus. Alt+A and Alt+U
         ' match the Select All and UnSelect All links.
         If e.KeyData = Keys.Escape Then

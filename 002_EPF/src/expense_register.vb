@@ -17,14 +17,14 @@ Public Class expense_register
     Dim allowedchars As String
     Dim row_idx, col_idx As Integer
 
-    Private Sub cash_book_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub expense_register_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
-    Private Sub cash_book_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub expense_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub cash_book_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub expense_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not connection() Then Me.Close() : Exit Sub
         ' Month names are stored as text, and index 0 is the placeholder, so the current month
         ' number maps directly to its name. Setting the index raises SelectedIndexChanged, which

@@ -152,7 +152,7 @@ Public Class expense_register_new
         End If
 
     End Sub
-    Private Sub cash_book_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub expense_register_new_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Close()
         End If
@@ -161,7 +161,7 @@ Public Class expense_register_new
         InitializeComponent()
         set_theme_in_forms(Me)
     End Sub
-    Private Sub cash_book_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub expense_register_new_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If connection() = False Then
             Me.Close()
         Else

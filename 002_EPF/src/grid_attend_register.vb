@@ -14,7 +14,7 @@ Public Class grid_attend_register
     Dim tot_cols() As String = {"tot_p", "tot_l", "tot_s", "tot_cl", "tot_el", "tot_sl", "tot_fl", "tot_lwi", "tot_t"}
     Dim tot_heads() As String = {"P", "A", "W/Off", "CL", "EL", "SL", "FL", "LWI", "Total"}
 
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub grid_attend_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -28,7 +28,7 @@ Public Class grid_attend_register
         Call set_theme_in_forms(Me)
     End Sub
 
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_attend_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
         Else
@@ -39,7 +39,7 @@ Public Class grid_attend_register
         End If
     End Sub
 
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub grid_attend_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Call fill_grid()
         Call dis_header(Me.dtg_Cash)
     End Sub

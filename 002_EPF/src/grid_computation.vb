@@ -10,7 +10,7 @@ Public Class grid_computation
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form even while the grid has focus.
     ''' </summary>
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub grid_computation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
 
             Me.Close()
@@ -24,7 +24,7 @@ Public Class grid_computation
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub grid_salary_register_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_computation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Without a connection the form closes before any query runs.
         If connection() = False Then
             Me.Close()
@@ -39,7 +39,7 @@ Public Class grid_computation
 
     End Sub
 
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub grid_computation_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Runs on Shown, so the grid fills after the form is first displayed.
         fill_grid()
         dis_header(dtg_Cash)

@@ -7,7 +7,7 @@ Public Class grid_computation_annual
     ''' Escape closes the form. KeyPreview lets the form see the key before the focused control
     ''' does.
     ''' </summary>
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub grid_computation_annual_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -19,7 +19,7 @@ Public Class grid_computation_annual
         ' Add any initialization after the InitializeComponent() call.
         Call set_theme_in_forms(Me)
     End Sub
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_computation_annual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form closes if the database connection cannot be made.
         If Not connection() Then
             Me.Close()
@@ -43,7 +43,7 @@ Public Class grid_computation_annual
     ''' <summary>
     ''' The grid is filled after the form is first displayed.
     ''' </summary>
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub grid_computation_annual_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         fill_grid()
 
         dis_header(dtg_Cash)

@@ -22,13 +22,13 @@ Public Class grid_computation_annual_new
     set_theme_in_forms(Me)
   End Sub
 
-  Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+  Private Sub grid_computation_annual_new_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     If e.KeyData = Keys.Escape Then
       Me.Close()
     End If
   End Sub
 
-  Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub grid_computation_annual_new_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     If connection() = False Then
       Me.Close()
     Else
@@ -53,7 +53,7 @@ Public Class grid_computation_annual_new
     End If
   End Sub
 
-  Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+  Private Sub grid_computation_annual_new_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
     ' Runs on Shown, so the form is already on screen before the queries run.
     fill_grid()
     dis_header(Me.dtg_Cash)

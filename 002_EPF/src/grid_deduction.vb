@@ -13,7 +13,7 @@ Public Class grid_deduction
     ' First and last column of each master block, set by fill_header.
     Dim ded_start, ded_end, loan_start, loan_end As Integer
 
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub grid_deduction_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -27,7 +27,7 @@ Public Class grid_deduction
         Call set_theme_in_forms(Me)
     End Sub
 
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_deduction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
         Else
@@ -38,7 +38,7 @@ Public Class grid_deduction
         End If
     End Sub
 
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub grid_deduction_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Call fill_header()
         Call fill_grid()
         Call dis_header(Me.dtg_Cash)

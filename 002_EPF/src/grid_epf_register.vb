@@ -15,7 +15,7 @@ Public Class grid_epf_register
     ''' <summary>
     ''' KeyPreview is set on the form, so Escape closes it even while the grid has focus.
     ''' </summary>
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub grid_epf_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -29,7 +29,7 @@ Public Class grid_epf_register
         Call set_theme_in_forms(Me)
     End Sub
 
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_epf_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
         Else
@@ -208,7 +208,7 @@ Public Class grid_epf_register
     ''' fill_header must run before fill_grid, which appends the two total columns last and writes
     ''' cells by index.
     ''' </summary>
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub grid_epf_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Call fill_header()
         Call fill_grid()
         Call dis_header(Me.dtg_Cash)

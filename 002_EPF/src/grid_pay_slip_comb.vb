@@ -11,7 +11,7 @@ Public Class grid_pay_slip_comb
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form even while the grid has focus.
     ''' </summary>
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub grid_pay_slip_comb_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -32,7 +32,7 @@ Public Class grid_pay_slip_comb
     Dim adp As New MySqlDataAdapter
     Dim reader As MySqlDataReader
 
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_pay_slip_comb_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Without a database connection the form closes before any sizing or header text is set.
         If connection() = False Then
@@ -56,7 +56,7 @@ Public Class grid_pay_slip_comb
 
     End Sub
 
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub grid_pay_slip_comb_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' The grid is filled after Load has already set the header text.
         fill_grid()
         dis_header(dtg_Cash)

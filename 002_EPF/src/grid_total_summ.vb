@@ -7,7 +7,7 @@ Public Class grid_total_summ
     ''' <summary>
     ''' KeyPreview is set on the form, so Escape reaches this handler even while the grid has focus.
     ''' </summary>
-    Private Sub grid_salary_register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub grid_total_summ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then ' Check if the pressed key is the Escape key 
             Me.Close()
         End If
@@ -47,7 +47,7 @@ Public Class grid_total_summ
     ''' <summary>
     ''' If the connection fails the window closes before Shown, so no query runs.
     ''' </summary>
-    Private Sub grid_salary_register_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub grid_total_summ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ret_val As Boolean = connection()
         If ret_val = False Then
             Me.Close()
@@ -72,7 +72,7 @@ Public Class grid_total_summ
     ''' The grid is filled in Shown rather than Load, so the window is already visible while the
     ''' queries run. Columns must exist before rows are written.
     ''' </summary>
-    Private Sub grid_salary_register_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub grid_total_summ_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Call fill_header()
         Call fill_grid()
         Call dis_header(dtg_Cash)

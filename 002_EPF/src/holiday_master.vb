@@ -16,11 +16,11 @@ Public Class holiday_master
     Dim a As Integer
     Dim btn_status As String
     Public bMgr As BindingManagerBase
-    Private Sub bill_type_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub holiday_master_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
     End Sub
 
-    Private Sub bill_type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub holiday_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is set in the designer, so these keys reach the form before the focused
         ' control.
         If e.KeyData = Keys.Escape Then
@@ -31,7 +31,7 @@ Public Class holiday_master
         End If
     End Sub
 
-    Private Sub group_master_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub holiday_master_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 
@@ -44,7 +44,7 @@ Public Class holiday_master
 
     End Sub
 
-    Private Sub bill_type_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub holiday_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Runs before bind_records, which queries conn.
         connection()
         btn_edit.Enabled = False
@@ -411,7 +411,7 @@ Public Class holiday_master
 
     End Sub
 
-    Private Sub bill_type_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub holiday_master_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         btn_add.Focus()
     End Sub
 

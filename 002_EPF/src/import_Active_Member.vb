@@ -18,7 +18,7 @@ Public Class import_Active_Member
     Dim opd As New OpenFileDialog
     Dim opd1 As New OpenFileDialog
 
-    Private Sub import_employee_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub import_Active_Member_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
     End Sub

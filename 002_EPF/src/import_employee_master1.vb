@@ -27,7 +27,7 @@ Public Class import_employee_master1
     Dim dept As Boolean
     Dim dup As String
     Dim mycode As String
-    Private Sub import_employee_master_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub import_employee_master1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -108,7 +108,7 @@ Partial Public Class import_employee_master_text
     Dim stat As Boolean
     Dim level As Boolean
     Dim dup As String
-    Private Sub import_employee_master_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub import_employee_master_text_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
     Public Sub New()

@@ -15,7 +15,7 @@ Public Class kyc_text_file
     Dim rel As String
     Dim date_of_birth As String
     Public from_date, to_date As String
-    Private Sub text_file_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub kyc_text_file_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
             Exit Sub
@@ -57,7 +57,7 @@ Public Class kyc_text_file
     ''' KeyPreview is set on the form, so Escape and Alt+X reach here even while a combo box has
     ''' focus.
     ''' </summary>
-    Private Sub report_challan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub kyc_text_file_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.X) Then

@@ -9,7 +9,7 @@ Public Class level_master
     ''' KeyPreview lets the form see these keys first, and each shortcut fires only while its button
     ''' is enabled.
     ''' </summary>
-    Private Sub designation_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub level_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
 
@@ -43,7 +43,7 @@ Public Class level_master
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub level_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Without a connection the form closes before any query runs.
         If connection() = False Then
             Me.Close()

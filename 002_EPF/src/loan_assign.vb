@@ -20,7 +20,7 @@ Public Class loan_assign
     ''' KeyPreview is on, so the form sees keys first. Enter moves focus to the next control as Tab
     ''' would, and Escape closes the form.
     ''' </summary>
-    Private Sub bill_type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub loan_assign_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = Keys.Enter Then
@@ -36,7 +36,7 @@ Public Class loan_assign
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Private Sub bill_type_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub loan_assign_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call connection()
         Me.btn_edit.Enabled = False
         Me.btn_delete.Enabled = False
@@ -525,7 +525,7 @@ Public Class loan_assign
 
     End Sub
 
-    Private Sub bill_type_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub loan_assign_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' Runs after Load, whose clr and enbl calls move focus to other fields, so Add ends up
         ' with focus.
         Me.btn_add.Focus()

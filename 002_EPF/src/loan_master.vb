@@ -10,7 +10,7 @@ Public Class loan_master
     ''' KeyPreview lets the form see these keys first; each shortcut runs only while its button is
     ''' enabled, except Exit.
     ''' </summary>
-    Private Sub Department_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub loan_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.A) Then
@@ -43,7 +43,7 @@ Public Class loan_master
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub Department_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub loan_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
         Else

@@ -16,7 +16,7 @@ Public Class restore
         set_theme_in_forms(pnl2)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub restore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         dtg_cash.Visible = True
         btn_brs.Text = "Select .zip File"

@@ -27,7 +27,7 @@ Public Class select_year_grid
     ''' KeyPreview is on, so the form sees keys before the grid. Alt+A and Alt+U repeat the Select
     ''' All and UnSelect All links.
     ''' </summary>
-    Private Sub m_from_party_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub select_year_grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.A) Then
@@ -70,7 +70,7 @@ Public Class select_year_grid
             End Try
         End If
     End Sub
-    Private Sub term_type_group_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub select_year_grid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         connection()
         dtg_cash.Rows.Clear()
         dtg_cash.Columns(1).Width = 80

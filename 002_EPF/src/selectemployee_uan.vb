@@ -65,7 +65,7 @@ Public Class selectemployee_uan
     ''' <summary>
     ''' This only sees Escape because KeyPreview is on, so it works whichever control has focus.
     ''' </summary>
-    Private Sub selectemployee_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub selectemployee_uan_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
@@ -79,7 +79,7 @@ Public Class selectemployee_uan
         Call set_theme_in_forms(Me)
     End Sub
 
-    Private Sub selectemployee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub selectemployee_uan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' fill_grid and every lookup use conn, so it must be set up first.
         connection()
         Call fill_grid()

@@ -6,7 +6,7 @@ Public Class station_master
     Dim adp As New MySqlDataAdapter
     Dim reader As MySqlDataReader
 
-    Private Sub Department_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub station_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.A Or Keys.Alt) Then
@@ -40,7 +40,7 @@ Public Class station_master
 
     End Sub
 
-    Private Sub Department_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub station_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If connection() = False Then
             Me.Close()
             Exit Sub

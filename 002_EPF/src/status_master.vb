@@ -15,7 +15,7 @@ Public Class status_master
     ''' This fires only because KeyPreview is set on the form. Each Alt shortcut runs only while its
     ''' button is enabled, so keys and buttons keep the same rules.
     ''' </summary>
-    Private Sub Department_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub status_master_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyData = (Keys.Alt Or Keys.A) Then
@@ -45,7 +45,7 @@ Public Class status_master
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub Department_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub status_master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ''connecting to database
         If connection() = False Then
             ' Closing inside Load stops the grid fill from running without a connection.

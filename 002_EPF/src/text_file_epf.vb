@@ -17,7 +17,7 @@ Public Class text_file_epf
     Dim sexx As String
     Dim rel As String
     Dim date_of_birth As String
-    Private Sub text_file_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub text_file_epf_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If Not connection() Then Me.Close() : Exit Sub
         ' Item 0 is "--Select Any--", so the index equals the month number; March selects index 3.
@@ -35,7 +35,7 @@ Public Class text_file_epf
         set_theme_in_forms(Me)
     End Sub
 
-    Private Sub report_challan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub text_file_epf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
             Exit Sub

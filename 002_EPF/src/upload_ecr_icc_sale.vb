@@ -27,16 +27,16 @@ Public Class Upload_ecr_icc_sale
     Dim stp As Integer = 0
     Private Sub Upload_ecr_icc_sale_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
-    Private Sub Upload_ecr_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Upload_ecr_icc_sale_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub
-    Private Sub Upload_ecr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Upload_ecr_icc_sale_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
         End If
     End Sub
     Sub fill_month()
     End Sub
-    Private Sub Upload_ecr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Upload_ecr_icc_sale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If connection() = False Then
             Me.Close()
             Exit Sub
