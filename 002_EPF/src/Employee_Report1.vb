@@ -73,7 +73,7 @@ Partial Public Class Employee_Report1
         connection()
     End Sub
 
-    Private Sub cmb_type_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_desi.SelectedIndexChanged
+    Private Sub cmb_desi_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_desi.SelectedIndexChanged
 
     End Sub
 End Class

@@ -385,7 +385,7 @@ Partial Public Class Salary_generation
 
     End Sub
 
-    Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_daily_salary.TextChanged
+    Private Sub txt_daily_salary_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_daily_salary.TextChanged
 
     End Sub
 End Class

@@ -16,7 +16,7 @@ Public Class bank_detail
     ''' Runs for the Show Report button (btn_save). Deleting every row before the insert keeps the
     ''' table at one record, the one just entered.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
+    Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
 
         Using tr As MySqlTransaction = conn.BeginTransaction()
         cmd = New MySqlCommand("Delete From bank_detail", conn, tr)
@@ -99,7 +99,7 @@ Public Class bank_detail
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 

@@ -14,7 +14,7 @@ Public Class bank_detail_new
     ''' <summary>
     ''' Handles btn_save, the Show Report button, despite its name.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
+    Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
 
 
         ' Deleting first turns the insert into a replace, so only one row with status ESI is kept;
@@ -75,7 +75,7 @@ Public Class bank_detail_new
     ''' <summary>
     ''' Handles Button1, the Exit button.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Me.Close()
     End Sub

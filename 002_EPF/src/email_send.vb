@@ -87,7 +87,7 @@ Public Class email_send
     End Sub
     '----------------------------------------------- save button and validations
 
-    Private Sub button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_send.Click
+    Private Sub btn_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_send.Click
 
         If Not check_internet_connection() Then
             MsgBox("Connect To Internet First", MsgBoxStyle.Critical)
@@ -398,7 +398,7 @@ Public Class email_send
     End Sub
 
     '----------------------------------------------- button: back
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_exit.Click
+    Private Sub btn_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_exit.Click
 
         Me.Close()
 

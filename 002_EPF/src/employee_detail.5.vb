@@ -76,15 +76,15 @@ Partial Public Class employee_detail
 
     End Sub
 
-    Private Sub txt_b_pay_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_basic.KeyPress
+    Private Sub txt_basic_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_basic.KeyPress
         Call num(e)
     End Sub
 
-    Private Sub txt_b_pay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_basic.TextChanged
+    Private Sub txt_basic_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_basic.TextChanged
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_desi.Click
+    Private Sub btn_desi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_desi.Click
         ' Set before the modal picker opens, so the value is in place while the picker is shown.
         FORMVAR = "employee_desi"
         designation_master.ShowDialog()

@@ -148,7 +148,7 @@ Partial Public Class employee_detail
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_leave.CheckedChanged
+    Private Sub chk_leave_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_leave.CheckedChanged
         leave_date()
     End Sub
 
@@ -211,7 +211,7 @@ Partial Public Class employee_detail
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_find.Click
+    Private Sub btn_find_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_find.Click
         ' FINDVAR is set before the modal dialog opens, so it is already in place while the dialog
         ' runs.
         FINDVAR = "employee"

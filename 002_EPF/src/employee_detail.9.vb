@@ -15,7 +15,7 @@ Partial Public Class employee_detail
         fill_physically_handicaped()
     End Sub
 
-    Private Sub MaskedTextBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_exp.Leave
+    Private Sub txt_exp_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_exp.Leave
         Dim d As String
         Try
             ' A blank mask trims to "/  /" and is skipped, so an empty date field is accepted
@@ -32,7 +32,7 @@ Partial Public Class employee_detail
             txt_exp.Focus()
         End Try
     End Sub
-    Private Sub MaskedTextBox1_MaskInputRejected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txt_exp.MaskInputRejected
+    Private Sub txt_exp_MaskInputRejected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txt_exp.MaskInputRejected
 
     End Sub
 
@@ -168,7 +168,7 @@ Partial Public Class employee_detail
 
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_refresh.LinkClicked
+    Private Sub lbl_refresh_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_refresh.LinkClicked
         PIC.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
     End Sub
 

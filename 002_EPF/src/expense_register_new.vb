@@ -9,7 +9,7 @@ Public Class expense_register_new
     Dim iRowIndex As Integer
     Dim isEdited As Boolean
 
-    Private Sub dtg_con_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellEndEdit
+    Private Sub dtg_cash_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg_cash.CellEndEdit
         ' These fields tell SelectionChanged to move to the next cell once the edit is committed.
         isEdited = True
         iColumnIndex = e.ColumnIndex
@@ -54,7 +54,7 @@ Public Class expense_register_new
         cmd.ExecuteNonQuery()
     End Sub
 
-    Private Sub dtg_con_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dtg_cash.EditingControlShowing
+    Private Sub dtg_cash_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dtg_cash.EditingControlShowing
         Dim dtg As DataGridView
         Dim SCRow, iRow, iColumn As Integer
         dtg = DirectCast(sender, DataGridView)
@@ -83,7 +83,7 @@ Public Class expense_register_new
 
         End If
     End Sub
-    Private Sub dtg_con_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtg_cash.KeyDown
+    Private Sub dtg_cash_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtg_cash.KeyDown
         Dim dtg As DataGridView
         dtg = DirectCast(sender, DataGridView)
         If e.KeyCode = Keys.Enter Then
@@ -131,7 +131,7 @@ Public Class expense_register_new
         End Try
     End Sub
 
-    Private Sub dtg_con_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtg_cash.SelectionChanged
+    Private Sub dtg_cash_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtg_cash.SelectionChanged
 
         Dim dtg As DataGridView
         dtg = DirectCast(sender, DataGridView)

@@ -673,27 +673,27 @@ Public Class firm_detail
         txt_c_id.Text = 1
     End Sub
 
-    Private Sub txt_p1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_name.KeyPress
+    Private Sub txt_sign_name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_name.KeyPress
         alpha(e)
     End Sub
 
-    Private Sub txt_p1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_name.TextChanged
+    Private Sub txt_sign_name_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_name.TextChanged
 
     End Sub
 
-    Private Sub txt_p2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_desi.KeyPress
+    Private Sub txt_sign_desi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_desi.KeyPress
         alpha(e)
     End Sub
 
-    Private Sub txt_p2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_desi.TextChanged
+    Private Sub txt_sign_desi_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_desi.TextChanged
 
     End Sub
 
-    Private Sub txt_p3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_mob.KeyPress
+    Private Sub txt_sign_mob_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_sign_mob.KeyPress
 
     End Sub
 
-    Private Sub txt_p3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_mob.TextChanged
+    Private Sub txt_sign_mob_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_sign_mob.TextChanged
 
     End Sub
 

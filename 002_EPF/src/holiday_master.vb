@@ -421,7 +421,7 @@ Public Class holiday_master
         End If
     End Sub
 
-    Private Sub txt_to_date_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_date.Leave
+    Private Sub txt_date_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_date.Leave
         If get_year_valid(txt_date) = False Then
             MsgBox("Invalid Date", MsgBoxStyle.Critical)
             ' Focus is sent back to the date field until get_year_valid accepts it.
@@ -429,7 +429,7 @@ Public Class holiday_master
         End If
     End Sub
 
-    Private Sub txt_to_date_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txt_date.MaskInputRejected
+    Private Sub txt_date_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txt_date.MaskInputRejected
 
     End Sub
 End Class

@@ -121,7 +121,7 @@ Public Class select_employee
         datagrid_data()
     End Sub
 
-    Private Sub txt_id_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_pfno.KeyDown
+    Private Sub txt_pfno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_pfno.KeyDown
         If e.KeyData = Keys.Down Then
             dtg_emp.Focus()
             If dtg_emp.RowCount = 1 Then
@@ -130,7 +130,7 @@ Public Class select_employee
         End If
     End Sub
 
-    Private Sub txt_id_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_pfno.TextChanged
+    Private Sub txt_pfno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_pfno.TextChanged
         datagrid_data()
     End Sub
 

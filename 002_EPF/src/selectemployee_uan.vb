@@ -330,7 +330,7 @@ Public Class selectemployee_uan
 
     End Sub
 
-    Private Sub txt_epfno_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_uanno.KeyPress
+    Private Sub txt_uanno_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_uanno.KeyPress
         If Asc(e.KeyChar) = 13 Then
             e.Handled = True ' howler sound avoid
             ' This mirrors the code lookup, but keys on uan and fills the code box. Focus stays in
@@ -350,7 +350,7 @@ Public Class selectemployee_uan
         End If
     End Sub
 
-    Private Sub txt_epfno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_uanno.Leave
+    Private Sub txt_uanno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_uanno.Leave
         cmd = New MySqlCommand("select emp_id,emp_code,uan,emp_name from employee_detail where  uan=@uan   order by id", conn)
         cmd.Parameters.AddWithValue("@uan", Trim(Me.txt_uanno.Text))
         Dim found As Boolean = False
@@ -365,7 +365,7 @@ Public Class selectemployee_uan
 
     End Sub
 
-    Private Sub txt_epfno_TextChanged(sender As Object, e As System.EventArgs) Handles txt_uanno.TextChanged
+    Private Sub txt_uanno_TextChanged(sender As Object, e As System.EventArgs) Handles txt_uanno.TextChanged
 
     End Sub
 

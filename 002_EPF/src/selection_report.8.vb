@@ -344,7 +344,7 @@ Partial Public Class selection_report
             End If
         End If
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
+    Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_save.Click
         ' Same shared menu as the e-mail button, filled here with the save handlers.
         ContextMenuStrip1.Items.Clear()
         ContextMenuStrip1.Items.Add("Crystal Report", ImageList1.Images(1), AddressOf Save_CrystalReport)

@@ -288,7 +288,7 @@ Partial Public Class selection_report
     ''' The Handles clause ties this to btn_Exit whatever the method is called, so renaming the
     ''' button means updating this clause.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
+    Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Me.Close()
     End Sub
 End Class
