@@ -1414,4 +1414,17 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Keeps the ids of the ticked rows of a selection grid (id in column 0, tick in column 1) in
+    ''' ticked_ids, so a search that refills the grid does not lose them.
+    ''' </summary>
+    Public Sub save_ticks(ByVal dtg As DataGridView, ByVal ticked_ids As HashSet(Of String))
+        For r As Integer = 0 To dtg.Rows.Count - 1
+            If dtg.Rows(r).Cells(1).Value = -1 Or dtg.Rows(r).Cells(1).Value = 1 Then
+                ticked_ids.Add(CStr(dtg.Rows(r).Cells(0).Value))
+            Else
+                ticked_ids.Remove(CStr(dtg.Rows(r).Cells(0).Value))
+            End If
+        Next
+    End Sub
 End Module

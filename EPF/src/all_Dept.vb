@@ -17,15 +17,6 @@ Public Class all_Dept
     Dim btn_status As String
     Public bMgr As BindingManagerBase
     Private ticked_ids As New HashSet(Of String)
-    Private Sub save_ticks()
-        For r As Integer = 0 To dtg_cash.Rows.Count - 1
-            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
-                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            Else
-                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            End If
-        Next
-    End Sub
     Private Sub all_Dept_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
@@ -136,7 +127,7 @@ Public Class all_Dept
                 Department_Id_Report_new = Department_Id_Report_new + "," & dtg_cash.Rows(i).Cells(0).Value
             End If
         Next
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         For Each id As String In ticked_ids
             If Not ("," & Department_Id_Report_new & ",").Contains("," & id & ",") Then
                 Department_Id_Report_new = Department_Id_Report_new & "," & id
@@ -170,7 +161,7 @@ Public Class all_Dept
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         Call fill_grid()
     End Sub
 End Class

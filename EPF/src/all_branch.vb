@@ -12,15 +12,6 @@ Public Class all_branch
     Dim website As New Regex("www+.\S+\.\S+")
     Dim a As Integer
     Private ticked_ids As New HashSet(Of String)
-    Private Sub save_ticks()
-        For r As Integer = 0 To dtg_cash.Rows.Count - 1
-            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
-                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            Else
-                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            End If
-        Next
-    End Sub
     ''' <summary>
     ''' KeyPreview lets the form see keys before the grid does.
     ''' </summary>
@@ -97,7 +88,7 @@ Public Class all_branch
     End Sub
     Public Sub fill_grid()
         ' Refilling keeps earlier ticks, so typing in the search box does not lose earlier choices.
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         dtg_cash.Rows.Clear()
         ds = New DataSet
         ds.Clear()
@@ -153,7 +144,7 @@ Public Class all_branch
                 Branch_Id_Report_new = Branch_Id_Report_new & "," & dtg_cash.Rows(i).Cells(0).Value
             End If
         Next
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         For Each id As String In ticked_ids
             If Not ("," & Branch_Id_Report_new & ",").Contains("," & id & ",") Then
                 Branch_Id_Report_new = Branch_Id_Report_new & "," & id

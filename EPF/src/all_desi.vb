@@ -21,15 +21,6 @@ Public Class all_desi
     Dim btn_status As String
     Public bMgr As BindingManagerBase
     Private ticked_ids As New HashSet(Of String)
-    Private Sub save_ticks()
-        For r As Integer = 0 To dtg_cash.Rows.Count - 1
-            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
-                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            Else
-                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            End If
-        Next
-    End Sub
     Public tb As New DataTable
     Public dd As New DataTable
 
@@ -156,7 +147,7 @@ Public Class all_desi
                 Desi_Id_Report_new = Desi_Id_Report_new & "," & dtg_cash.Rows(i).Cells(0).Value
             End If
         Next
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         For Each id As String In ticked_ids
             If Not ("," & Desi_Id_Report_new & ",").Contains("," & id & ",") Then
                 Desi_Id_Report_new = Desi_Id_Report_new & "," & id
@@ -250,7 +241,7 @@ Public Class all_desi
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         Call fill_grid()
     End Sub
 End Class

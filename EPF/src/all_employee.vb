@@ -18,15 +18,6 @@ Public Class all_employee
     Public dd As New DataTable
     Dim tb1 As New DataTable
     Private ticked_ids As New HashSet(Of String)
-    Private Sub save_ticks()
-        For r As Integer = 0 To dtg_cash.Rows.Count - 1
-            If dtg_cash.Rows(r).Cells(1).Value = -1 Or dtg_cash.Rows(r).Cells(1).Value = 1 Then
-                ticked_ids.Add(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            Else
-                ticked_ids.Remove(CStr(dtg_cash.Rows(r).Cells(0).Value))
-            End If
-        Next
-    End Sub
     Private Sub all_employee_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyData = Keys.Escape Then
             Me.Close()
@@ -243,7 +234,7 @@ Public Class all_employee
 
             End If
         Next
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         For Each id As String In ticked_ids
             If Not ("," & Employee_Id_Report_new & ",").Contains("," & id & ",") Then
                 Employee_Id_Report_new = Employee_Id_Report_new & "," & id
@@ -445,7 +436,7 @@ Public Class all_employee
     End Sub
 
     Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
-        save_ticks()
+        save_ticks(dtg_cash, ticked_ids)
         Call fill_grid()
 
     End Sub
