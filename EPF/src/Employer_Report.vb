@@ -93,7 +93,6 @@ Public Class Employer_Report
         Dim year As String = MDIParent1.txt_year.Text
         Dim arr() As String = year.Split("-")
         Dim mon As String
-        Dim log As Process
         If cmb_month.SelectedIndex < 1 Then
             MsgBox("Please select a month.", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -171,12 +170,10 @@ Public Class Employer_Report
 
         Dim file_name As String = Application.StartupPath & "\PTax-" & Trim(MDIParent1.txt_year.Text) & "\" & cmb_month.Text & "\" & MDIParent1.txt_employer.Text & "_" & Format(Now(), "dd-MM-yyyy_HH-mm-ss") & ".xls"
         oXlApp.ActiveCell.Worksheet.SaveAs(file_name)
+        ' Only the hidden instance that wrote the file is ended, before a new visible instance
+        ' opens the saved copy; other Excel windows stay open.
+        oXlApp.Quit()
         oXlApp = Nothing
-        ' Every process named EXCEL is ended, including any the user had open, before a new
-        ' visible instance opens the saved copy.
-        For Each log In Process.GetProcessesByName("EXCEL")
-            log.Kill()
-        Next
         Dim excelApp As New Microsoft.Office.Interop.Excel.ApplicationClass()
         oXlBook = excelApp.Workbooks.Open(file_name)
         excelApp.Visible = True

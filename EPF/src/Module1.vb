@@ -830,12 +830,9 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         Dim filepath As String = desktop & "\" & filename & "_" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".xls"
         obj.ActiveCell.Worksheet.SaveAs(filepath)
         obj = Nothing
+        ex.Quit()
         Marshal.ReleaseComObject(ex)
         ex = Nothing
-        Dim p As Process
-        For Each p In System.Diagnostics.Process.GetProcessesByName("EXCEL")
-            p.Kill()
-        Next
         Dim xlapp As New Microsoft.Office.Interop.Excel.Application
         xlwb = xlapp.Workbooks.Open(filepath)
         xlapp.Visible = True
@@ -1352,11 +1349,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         obj.ActiveCell.Worksheet.SaveAs(filepath)
 
         obj = Nothing
-
-        Dim p As Process
-        For Each p In System.Diagnostics.Process.GetProcessesByName("EXCEL")
-            p.Kill()
-        Next
+        ex.Quit()
         Dim xlapp As New Microsoft.Office.Interop.Excel.Application
         xlwb = xlapp.Workbooks.Open(filepath)
         xlapp.Visible = True

@@ -1090,14 +1090,11 @@ line1:
             ' Closed once, after the last row has been processed.
             progBar.Close()
 
+            ' Only the instance created above is ended. The workbook opened here is never saved,
+            ' so the allowance headings written into row 1 last only for this run.
+            excel.DisplayAlerts = False
+            excel.Quit()
             excel = Nothing
-            ' Ends every process named EXCEL that GetProcessesByName returns, not only the
-            ' instance created above. Any other workbooks open in Excel close without being saved.
-            ' The workbook opened here is never saved either, so the allowance headings written
-            ' into row 1 last only for this run.
-            For Each ExcelProcess As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName("EXCEL")
-                ExcelProcess.Kill()
-            Next
         End If
     End Sub
 

@@ -1054,11 +1054,8 @@ Partial Public Class import_employee_master_text
 
 
         xlsheet = Nothing
-        ' This ends every process named EXCEL on the machine, including instances this method did
-        ' not start and any unsaved workbooks open in them.
-        Dim xlProcess As Process() = Process.GetProcessesByName("EXCEL")
-        For Each Process As Process In xlProcess
-            Process.Kill()
-        Next
+        ' Only the instance this method started is ended; its workbook is not saved.
+        xlapp.DisplayAlerts = False
+        xlapp.Quit()
     End Sub
 End Class
