@@ -1293,11 +1293,7 @@ Public Class Import_From_Excel
 
 
         Catch ex As Exception
-            Try
-                oXL.DisplayAlerts = False
-                oXL.Quit()
-            Catch
-            End Try
+            quit_excel(oXL)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

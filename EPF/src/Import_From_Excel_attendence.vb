@@ -857,11 +857,7 @@ nx1:
 
         Catch ex As Exception
             ' On any error the Excel instance started here is ended before the message is shown.
-            Try
-                objExcel.DisplayAlerts = False
-                objExcel.Quit()
-            Catch
-            End Try
+            quit_excel(objExcel)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

@@ -1096,11 +1096,7 @@ Public Class Import_From_Excel_biomatrix
             proceso = Nothing
         Catch ex As Exception
             ' On any error the Excel instance started here is ended before the message is shown.
-            Try
-                excel_app.DisplayAlerts = False
-                excel_app.Quit()
-            Catch
-            End Try
+            quit_excel(excel_app)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

@@ -687,11 +687,7 @@ Public Class Import_From_Excel_daywise
             xlbook.Activate()
             xlsheet = Nothing
         Catch ex As Exception
-            Try
-                xlapp.DisplayAlerts = False
-                xlapp.Quit()
-            Catch
-            End Try
+            quit_excel(xlapp)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Sub
 

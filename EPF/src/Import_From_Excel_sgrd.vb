@@ -832,11 +832,7 @@ Public Class Import_From_Excel_sgrd
 
             objExcel = Nothing
         Catch ex As Exception
-            Try
-                excel_obj.DisplayAlerts = False
-                excel_obj.Quit()
-            Catch
-            End Try
+            quit_excel(excel_obj)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

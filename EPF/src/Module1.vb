@@ -1224,13 +1224,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             xlwb.Activate()
             obj = Nothing
         Catch ex As Exception
-            Try
-                If xl IsNot Nothing Then
-                    xl.DisplayAlerts = False
-                    xl.Quit()
-                End If
-            Catch
-            End Try
+            quit_excel(xl)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -1419,5 +1413,17 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
                 ticked_ids.Remove(CStr(dtg.Rows(r).Cells(0).Value))
             End If
         Next
+    End Sub
+    ''' <summary>
+    ''' Ends an Excel instance that the program started, without asking to save its workbooks. An
+    ''' error in doing so is ignored: callers use it while cleaning up after another error.
+    ''' </summary>
+    Public Sub quit_excel(ByVal app As Object)
+        If app Is Nothing Then Exit Sub
+        Try
+            app.DisplayAlerts = False
+            app.Quit()
+        Catch
+        End Try
     End Sub
 End Module

@@ -189,13 +189,7 @@ Public Class all_employee
             oBook.Activate()
         Catch ex As Exception
             ' This closes only the Excel instance started here.
-            Try
-                If oExcel IsNot Nothing Then
-                    oExcel.DisplayAlerts = False
-                    oExcel.Quit()
-                End If
-            Catch
-            End Try
+            quit_excel(oExcel)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -412,11 +406,7 @@ Public Class all_employee
         oSheet = Nothing
         Catch ex As Exception
             If p IsNot Nothing Then p.Close()
-            Try
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            Catch
-            End Try
+            quit_excel(oExcel)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 

@@ -124,10 +124,7 @@ Partial Public Class employee_detail
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             ' A hidden Excel left by a failed export is closed without prompting.
-            If xlapp IsNot Nothing AndAlso Not CBool(xlapp.Visible) Then
-                xlapp.DisplayAlerts = False
-                xlapp.Quit()
-            End If
+            If xlapp IsNot Nothing AndAlso Not CBool(xlapp.Visible) Then quit_excel(xlapp)
         End Try
     End Sub
 

@@ -442,11 +442,7 @@ Public Class grid_computation_annual
             End With
 
         Catch ex As Exception
-            If xlApp IsNot Nothing Then
-                xlApp.DisplayAlerts = False
-                xlApp.Quit()
-                xlApp = Nothing
-            End If
+            quit_excel(xlApp)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try

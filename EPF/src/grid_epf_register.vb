@@ -409,11 +409,7 @@ jmp:
 
             End With
         Catch ex As Exception
-            If xlsht IsNot Nothing Then
-                xlsht.DisplayAlerts = False
-                xlsht.Quit()
-                xlsht = Nothing
-            End If
+            quit_excel(xlsht)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

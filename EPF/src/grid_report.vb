@@ -111,11 +111,7 @@ Module grid_report
 
             End With
         Catch ex As Exception
-            If xlsht IsNot Nothing Then
-                xlsht.DisplayAlerts = False
-                xlsht.Quit()
-                xlsht = Nothing
-            End If
+            quit_excel(xlsht)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub

@@ -456,11 +456,7 @@ Public Class grid_total_summ
 
             End With
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-                oExcel = Nothing
-            End If
+            quit_excel(oExcel)
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 

@@ -1092,9 +1092,7 @@ line1:
 
             ' Only the instance created above is ended. The workbook opened here is never saved,
             ' so the allowance headings written into row 1 last only for this run.
-            excel.DisplayAlerts = False
-            excel.Quit()
-            excel = Nothing
+            quit_excel(excel)
         End If
     End Sub
 

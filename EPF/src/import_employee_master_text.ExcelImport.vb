@@ -1055,7 +1055,6 @@ Partial Public Class import_employee_master_text
 
         xlsheet = Nothing
         ' Only the instance this method started is ended; its workbook is not saved.
-        xlapp.DisplayAlerts = False
-        xlapp.Quit()
+        quit_excel(xlapp)
     End Sub
 End Class
