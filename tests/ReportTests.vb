@@ -239,6 +239,25 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub GratuityReport_OpensOverAnEmployeeListAndAReportChoiceLeftOpen()
+        Company()
+        Messages.Clear()
+        Dim main = EpfApp.Main()
+        ' The list of employees without PAN stays open as a child, the ESI inspection choice on its own.
+        main.WITHOUTPANToolStripMenuItem.PerformClick()
+        main.ESIInspectionReportToolStripMenuItem.PerformClick()
+        Dim modal = False
+        WhenOpen("all_employee", Sub(f)
+                                     WhenOpen("selection_report", Sub(sr) modal = sr.Modal)
+                                     PickBoth(f)
+                                 End Sub)
+        main.r4.PerformClick()
+        Pump()
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.True(modal)
+    End Sub
+
+    <Fact>
     Public Sub EstimatedComputation_ProjectsEachEmployeeOverHisOwnSalaryMonths()
         Company()
         Messages.Clear()

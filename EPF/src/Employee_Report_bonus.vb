@@ -61,6 +61,7 @@ Public Class Employee_Report_bonus
         ' Dates are day/month/year; a March from-month gives "01/03/" plus the year.
         from_date = "01/" & Format(cmb_month_from.SelectedIndex, "00") & "/" & get_year_using_month(cmb_month_from.SelectedIndex)
         to_date = Format(cal_days(cmb_mon_to), "00") & "/" & Format(cmb_mon_to.SelectedIndex, "00") & "/" & get_year_using_month(cmb_mon_to.SelectedIndex)
+        If all_employee.Visible Then all_employee.Dispose()
         all_employee.ShowDialog()
     End Sub
 End Class

@@ -40,6 +40,7 @@ Public Class Employee_Report_left_join
                 Exit Sub
             End If
         End If
+        If My.Forms.selection_report.Visible Then My.Forms.selection_report.Dispose()
         My.Forms.selection_report.ShowDialog()
     End Sub
     Public Sub visible_st()

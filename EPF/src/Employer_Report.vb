@@ -192,6 +192,7 @@ Public Class Employer_Report
         ElseIf REPORTVAR = "professional" Then
             professional_tax()
         Else
+            If selection_report.Visible Then selection_report.Dispose()
             selection_report.ShowDialog()
         End If
     End Sub

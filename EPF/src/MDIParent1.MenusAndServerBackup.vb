@@ -176,6 +176,7 @@ Partial Public Class MDIParent1
     Private Sub GratuityReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r4.Click
         REPORTVAR = "Gratuity_Report"
         ' ShowDialog is modal, so this handler waits until the dialog closes.
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -229,6 +230,7 @@ Partial Public Class MDIParent1
     Private Sub Form6AToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep4.Click
         close_from()
         REPORTVAR = "Form_6A"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -244,6 +246,7 @@ Partial Public Class MDIParent1
     Private Sub Form3AToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ep2.Click
         close_from()
         REPORTVAR = "Form_3A"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
     Private Sub txt_year_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_year.Click

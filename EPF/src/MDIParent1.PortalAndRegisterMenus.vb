@@ -287,6 +287,7 @@ Partial Public Class MDIParent1
 
     Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
         REPORTVAR = "Multiple_Uan"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -307,6 +308,7 @@ Partial Public Class MDIParent1
 
     Private Sub BulkAdharUploadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BulkAdharUploadToolStripMenuItem.Click
         REPORTVAR = "bulk_adhar"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
 
     End Sub
@@ -373,11 +375,13 @@ Partial Public Class MDIParent1
     Private Sub YealyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles YealyToolStripMenuItem.Click
         close_from()
         REPORTVAR = "Leave_Wage"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
     Private Sub MonthlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MonthlyToolStripMenuItem.Click
         REPORTVAR = "Leave_Wage_monthly"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -444,6 +448,7 @@ Partial Public Class MDIParent1
 
         End If
         REPORTVAR = "Epf_Annexure"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
@@ -549,16 +554,19 @@ Partial Public Class MDIParent1
 
     Private Sub ComputationReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComputationReportToolStripMenuItem.Click
         REPORTVAR = "Compu"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
     Private Sub EstimatedComputationReportToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EstimatedComputationReportToolStripMenuItem1.Click
         REPORTVAR = "Compu_annu"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
     Private Sub TaxComputationReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TaxComputationReportToolStripMenuItem.Click
         REPORTVAR = "Compu_annu_new"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 

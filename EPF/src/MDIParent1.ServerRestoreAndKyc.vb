@@ -261,11 +261,13 @@ Partial Public Class MDIParent1
 
     Private Sub Form10CToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Form10CToolStripMenuItem.Click
         REPORTVAR = "Form10C"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 
     Private Sub Form13RevisedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Form13RevisedToolStripMenuItem.Click
         REPORTVAR = "Form13R"
+        If all_employee.Visible Then all_employee.Close()
         all_employee.ShowDialog()
     End Sub
 

@@ -161,8 +161,10 @@ Public Class all_desi
             ' Removes the leading comma, so ",4,9" becomes "4,9".
             Desi_Id_Report_new = Mid(Desi_Id_Report_new, 2)
             If REPORTVAR = "EMP_DETAIL" Then
+                If all_employee.Visible Then all_employee.Dispose()
                 all_employee.ShowDialog()
             Else
+                If selection_report.Visible Then selection_report.Dispose()
                 selection_report.ShowDialog()
             End If
         End If

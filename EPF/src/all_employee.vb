@@ -301,6 +301,7 @@ Public Class all_employee
             text_file_epf.MdiParent = MDIParent1
             text_file_epf.Show()
         Else
+            If selection_report.Visible Then selection_report.Dispose()
             selection_report.ShowDialog()
         End If
 

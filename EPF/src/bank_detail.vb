@@ -39,6 +39,7 @@ Public Class bank_detail
         End Using
         ' The report selection opens modally only once both commands have run; an exception from
         ' either one stops before it.
+        If My.Forms.selection_report.Visible Then My.Forms.selection_report.Dispose()
         My.Forms.selection_report.ShowDialog()
 
     End Sub

@@ -30,6 +30,7 @@ Public Class bank_detail_new
         cmd.Parameters.AddWithValue("status", "ESI")
         cmd.ExecuteNonQuery()
 
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
     Private Sub bank_detail_new_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -87,11 +87,13 @@ Partial Public Class employee_detail
     Private Sub btn_desi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_desi.Click
         ' Set before the modal picker opens, so the value is in place while the picker is shown.
         FORMVAR = "employee_desi"
+        If designation_master.Visible Then designation_master.Dispose()
         designation_master.ShowDialog()
     End Sub
 
     Private Sub btn_dept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_dept.Click
         FORMVAR = "employee_dept"
+        If Department_master.Visible Then Department_master.Dispose()
         Department_master.ShowDialog()
     End Sub
 

@@ -82,6 +82,7 @@ Partial Public Class employee_detail
 
     Private Sub btn_station_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_station.Click
         FORMVAR = "employee_station"
+        If station_master.Visible Then station_master.Dispose()
         station_master.ShowDialog()
     End Sub
 
@@ -134,6 +135,7 @@ Partial Public Class employee_detail
 
     Private Sub btn_batch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_batch.Click
         FORMVAR = "employee_batch"
+        If branch_master.Visible Then branch_master.Dispose()
         branch_master.ShowDialog()
     End Sub
 
@@ -150,6 +152,7 @@ Partial Public Class employee_detail
 
     Private Sub btn_level_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_level.Click
         FORMVAR = "employee_level"
+        If level_master.Visible Then level_master.Dispose()
         level_master.ShowDialog()
     End Sub
 

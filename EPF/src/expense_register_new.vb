@@ -225,6 +225,7 @@ Public Class expense_register_new
 
     Private Sub btn_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_print.Click
         REPORTVAR = "Exp_Register"
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
 
     End Sub

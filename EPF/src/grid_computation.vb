@@ -351,6 +351,7 @@ Public Class grid_computation
 
         Next
         tb_for_report = tb_for_report
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
 
     End Sub

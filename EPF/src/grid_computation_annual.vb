@@ -388,6 +388,7 @@ Public Class grid_computation_annual
                                                       IIf(CMP_Website = "", "", "Website:" & CMP_Website)), _
                                        "" & Employee_Report.cmb_month.Text, "" & get_year_using_month(Employee_Report.cmb_month.SelectedIndex))
         Next
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
 

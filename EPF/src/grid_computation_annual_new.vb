@@ -635,6 +635,7 @@ Public Class grid_computation_annual_new
       ' The "" & prefixes turn Nothing cells into empty strings.
       tb_for_report.Rows.Add("" & dtg_Cash.Rows(i_for_pic).Cells(0).Value, "" & dtg_Cash.Rows(i_for_pic).Cells(1).Value, "" & dtg_Cash.Rows(i_for_pic).Cells(2).Value, "" & dtg_Cash.Rows(i_for_pic).Cells(3).Value, "" & dtg_Cash.Rows(i_for_pic).Cells(4).Value, "" & dtg_Cash.Rows(i_for_pic).Cells(5).Value, b, "" & MDIParent1.txt_employer.Text, "" & Trim(CMP_ADDRESS + " " + CMP_CITY + CMP_State + vbNewLine & IIf(CMP_Phone = "", "", "Phone:" + CMP_Phone + " ") & IIf(CMP_Email = "", "", "Email:" + CMP_Email + " ") & IIf(CMP_Website = "", "", "Website:" + CMP_Website)), "" & Employee_Report.cmb_month.Text, "" & get_year_using_month(Employee_Report.cmb_month.SelectedIndex))
     Next
+    If selection_report.Visible Then selection_report.Dispose()
     selection_report.ShowDialog()
 
   End Sub

@@ -110,6 +110,7 @@ Public Class grid_deduction
             tb_for_report.Rows.Add(r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray())
         Next
         REPORT_HEAD = Label1.Text
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
 

@@ -410,6 +410,7 @@ Public Class grid_pay_slip_comb
 
         Next
         ' tb_for_report holds every slip row before the dialog opens.
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
 

@@ -237,6 +237,7 @@ Public Class selectemployee
             form_10d()
             Exit Sub
         End If
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
 
 
@@ -405,6 +406,7 @@ aq:
         dd = dd
         ' dd is emptied before the loop, so every Next press on this form holds only these six
         ' rows when the viewer opens.
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
     ''' <summary>
@@ -518,6 +520,7 @@ aq:
             End If
         Next
         tb1 = tb1
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
 
     End Sub
@@ -581,6 +584,7 @@ aq:
             End If
         Next
         tb = tb
+        If selection_report.Visible Then selection_report.Dispose()
         selection_report.ShowDialog()
     End Sub
     ''' <summary>

@@ -245,6 +245,7 @@ Public Class selectemployee_uan
                 Exit Sub
             End If
             ' This is modal, so the picker waits here until the report chooser closes.
+            If selection_report.Visible Then selection_report.Dispose()
             selection_report.ShowDialog()
         End If
     End Sub
