@@ -1426,4 +1426,12 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
         Catch
         End Try
     End Sub
+    ''' <summary>
+    ''' Lets the portal page that a browser is loading finish before the caller goes on.
+    ''' </summary>
+    Public Sub wait_for_browser(ByVal browser As AxSHDocVw.AxWebBrowser)
+        Do While browser.Busy
+            Application.DoEvents()
+        Loop
+    End Sub
 End Module

@@ -158,15 +158,7 @@ Public Class Upload_claim_approve
         cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
-        If reader.Read = True Then
-            If Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text)) Then
-                MsgBox("Invalid Password", MsgBoxStyle.Critical)
-                txt_pre_pass.Focus()
-                TextBox2.UseSystemPasswordChar = True
-                reader.Close()
-                Exit Sub
-            End If
-        Else
+        If Not reader.Read OrElse Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text)) Then
             MsgBox("Invalid Password", MsgBoxStyle.Critical)
             txt_pre_pass.Focus()
             TextBox2.UseSystemPasswordChar = True
@@ -219,9 +211,7 @@ Public Class Upload_claim_approve
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                Do While WebBrowser1.Busy
-                    Application.DoEvents()
-                Loop
+                wait_for_browser(WebBrowser1)
                 CType(GetCurrentWebDoc(), mshtml.HTMLDocument).parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
                 Me.Size = New Size(1100, 700)
                 Exit Sub

@@ -202,15 +202,7 @@ Public Class Upload_ecr
         cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
-        If reader.Read = True Then
-            If Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text)) Then
-                MsgBox("Invalid Password", MsgBoxStyle.Critical)
-                txt_pre_pass.Focus()
-                TextBox2.UseSystemPasswordChar = True
-                reader.Close()
-                Exit Sub
-            End If
-        Else
+        If Not reader.Read OrElse Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text)) Then
             MsgBox("Invalid Password", MsgBoxStyle.Critical)
             txt_pre_pass.Focus()
             TextBox2.UseSystemPasswordChar = True

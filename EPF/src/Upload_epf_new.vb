@@ -173,13 +173,13 @@ Public Class Upload_epf_new
         If (REPORTVAR = "employee's_uan_no") Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
-            wait_for_browser()
+            wait_for_browser(WebBrowser1)
             WebBrowser1.Navigate("about:blank")
         End If
         If (REPORTVAR = "Upload_kyc") Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
-            wait_for_browser()
+            wait_for_browser(WebBrowser1)
             WebBrowser1.Navigate("about:blank")
         End If
         Panel2.Visible = False
@@ -272,7 +272,7 @@ Public Class Upload_epf_new
         If (REPORTVAR = "employee's_uan_no") Then
             If (WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php") Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                wait_for_browser()
+                wait_for_browser(WebBrowser1)
                 GetCurrentWebDoc().parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
 
                 Me.Size = New System.Drawing.Size(1100, 700)
@@ -282,11 +282,6 @@ Public Class Upload_epf_new
     End Sub
 
 
-    Private Sub wait_for_browser()
-        Do While WebBrowser1.Busy
-            Application.DoEvents()
-        Loop
-    End Sub
 
     Private Sub WebBrowser1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles WebBrowser1.Enter
 

@@ -200,17 +200,13 @@ Partial Public Class Upload_kyc
         If REPORTVAR = "employee's_uan_no" Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
-            Do While WebBrowser1.Busy
-                Application.DoEvents()
-            Loop
+            wait_for_browser(WebBrowser1)
             WebBrowser1.Navigate("about:blank")
         End If
         If REPORTVAR = "Upload_kyc" Then
             Label6.Text = "https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true"
             WebBrowser1.Navigate("https://employerclaims.epfoservices.in/upload_kyc_text_file.php?doLogout=true")
-            Do While WebBrowser1.Busy
-                Application.DoEvents()
-            Loop
+            wait_for_browser(WebBrowser1)
             WebBrowser1.Navigate("about:blank")
         End If
         Panel2.Visible = False
@@ -253,16 +249,7 @@ Partial Public Class Upload_kyc
         cmd = New MySqlCommand("select password from paydyn.create_user where name=@name", conn)
         cmd.Parameters.AddWithValue("@name", Trim(txt_name.Text))
         reader = cmd.ExecuteReader
-        If reader.Read Then
-            If Not (Trim(LCase(reader(0))) = Trim(LCase(txt_pre_pass.Text))) Then
-                MsgBox("Invalid Password", MsgBoxStyle.Critical)
-                txt_pre_pass.Focus()
-                TextBox2.UseSystemPasswordChar = True
-                reader.Close()
-                Exit Sub
-
-            End If
-        Else
+        If Not reader.Read OrElse Trim(LCase(reader(0))) <> Trim(LCase(txt_pre_pass.Text)) Then
             MsgBox("Invalid Password", MsgBoxStyle.Critical)
             txt_pre_pass.Focus()
             TextBox2.UseSystemPasswordChar = True
@@ -321,9 +308,7 @@ Partial Public Class Upload_kyc
         If REPORTVAR = "employee's_uan_no" Then
             If WebBrowser1.LocationURL = "https://employerclaims.epfoservices.in/uan_listing.php" Then
                 WebBrowser1.Navigate("https://employerclaims.epfoservices.in/download_uan_pdf.php")
-                Do While WebBrowser1.Busy
-                    Application.DoEvents()
-                Loop
+                wait_for_browser(WebBrowser1)
                 CType(GetCurrentWebDoc(), DispHTMLDocument).parentWindow.execScript("window.location.href='https://employerclaims.epfoservices.in/download_uan_pdf.php?download_file=t';", "javascript")
                 Me.Size = New System.Drawing.Size(1100, 700)
             End If
