@@ -113,6 +113,37 @@ Public Class SalaryTests
         End Try
     End Sub
 
+    ' With auto HRA, the deduction linked to HRA holds the exemption worked out from the rent, its fixed amount.
+    <Fact>
+    Public Sub HraExemption_StaysTheSameEachTimeTheMonthIsWorkedOut()
+        Dim main = EpfApp.Main()
+        EpfApp.NewCompany("Hra Works")
+        Scalar("insert into allowance_master (id, name, type, cal, status, esi, epf, link, cal_type) values " &
+               "(30, 'HRA', 'Allowance', 'Monthly', 'User', 'No', 'No', 'HRA', 'Additon/Subtraction'), (31, 'HRA Exempt', 'Deduction', 'Monthly', 'User', 'No', 'No', 'HRA', 'Additon/Subtraction')")
+        Scalar("insert into employee_detail (emp_id, emp_code, emp_name, basic_pay, esi_status, epf_status, dob) values ('1', 'H1', 'Hema', 20000, 'No', 'No', '1990-01-01')")
+        Scalar("insert into allowance_fix (emp_id, a_id, amt) values ('1', 30, 9000), ('1', 31, 10000)")
+        Scalar("update system_setup set auto_hra='Yes'")
+        Global.EPF.Module1.system_set()
+        Dim f = OpenSalary(main)
+        Try
+            Generate(f, "Hema", 27)
+            ' The least of HRA 9000, 40% of basic 8000, and rent 10000 less 10% of basic 8000.
+            Assert.Equal(8000, Dtg("1", "HRA Exempt"))
+            ' Overtime hours work the month out again without reloading the fixed amounts.
+            f.btn_edit.PerformClick()
+            f.txt_ot_hour.Text = "1"
+            f.txt_ot_hour.Text = "0"
+            f.btn_save.PerformClick()
+            Pump(2)
+            Assert.Equal(8000, Dtg("1", "HRA Exempt"))
+        Finally
+            f.Close()
+            Scalar("update system_setup set auto_hra='No'")
+            Global.EPF.Module1.system_set()
+            Pump()
+        End Try
+    End Sub
+
     ' Without a PAN, a yearly income over 10 lakh is taxed at 30% of the whole.
     <Fact>
     Public Sub Tds_WithoutPanAboveTenLakh_DeductsThirtyPercent()

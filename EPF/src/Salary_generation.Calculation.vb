@@ -314,9 +314,12 @@ Partial Public Class Salary_generation
                     ' of basic, floored at 0. For example, basic 20000, HRA 9000 and rent 10000
                     ' give min(9000, 8000, 8000) = 8000.
                     hra_basic_10 = Math.Round((Val(txt_basic.Text) * 40) / 100)
-                    ' The rent is read from the same deduction cell that receives the exemption,
-                    ' so each call reads the value the previous call wrote.
-                    deduc_cal = Math.Round(Val(dtg_deduc.Rows(deduc_id).Cells(2).Value - (Val(txt_basic.Text) * 10 / 100)))
+                    ' The rent is the employee's fixed amount for the deduction, as cal_auto_allow
+                    ' reads it, since the deduction cell receives the exemption.
+                    cmd = New MySqlCommand("select if(m.cal_type='Additon/Subtraction', a.amt, round((e.basic_pay*a.amt)/100)) from allowance_fix a left join allowance_master m on m.id=a.a_id left join employee_detail e on e.emp_id=a.emp_id where a.emp_id=@emp_id and a.a_id=@a_id", Module1.conn)
+                    cmd.Parameters.AddWithValue("@emp_id", txt_emp_id.Text)
+                    cmd.Parameters.AddWithValue("@a_id", dtg_deduc.Rows(deduc_id).Cells(0).Value)
+                    deduc_cal = Math.Round(Val(cmd.ExecuteScalar & "") - (Val(txt_basic.Text) * 10 / 100))
                     If (hra_allow < (hra_basic_10)) And (hra_allow < deduc_cal) Then
                         dtg_deduc.Rows(deduc_id).Cells(2).Value = hra_allow
                     Else
