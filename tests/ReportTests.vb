@@ -100,6 +100,32 @@ Public Class ReportTests
 
     <Fact>
     Public Sub PaySlipMail_ReachesTheMailServerWithEachEmployeesPaySlip()
+        Dim mails = MailPaySlips("payroll@example.com", Sub(r) Return)
+        Assert.Equal("", String.Join("|", Messages))
+        Assert.Equal(2, mails.Count)
+        Dim asha = mails.Single(Function(m) m.Contains("To: asha@epflocal.com"))
+        Assert.Contains("Reply-To: payroll@example.com", asha)
+        Dim slip = Text.RegularExpressions.Regex.Match(asha, "attachment; filename=\S+\.pdf\r\n\r\n([\s\S]+?)\r\n\r\n").Groups(1).Value
+        Dim pdf = Text.Encoding.UTF8.GetString(Convert.FromBase64String(slip))
+        Assert.Contains("Asha Rao", pdf)
+        Assert.DoesNotContain("Binu Das", pdf)
+        Assert.Equal(2L, Scalar("select count(*) from email_log where from1 = 'payroll@example.com'"))
+    End Sub
+
+    <Fact>
+    Public Sub PaySlipMail_ToAMalformedAddress_IsNotLoggedAsSent()
+        Try
+            Dim mails = MailPaySlips("slips@example.com", Sub(r) If CStr(r.Cells(4).Value) = "binu@epflocal.com" Then r.Cells(4).Value = "binu.epflocal.com")
+            Assert.Single(mails)
+            Assert.Single(Messages)
+            Assert.Equal("101", Scalar("select group_concat(emp_id) from email_log where from1 = 'slips@example.com'"))
+        Finally
+            Scalar("update employee_detail set email = 'binu@epflocal.com' where emp_id = '102'")
+        End Try
+    End Sub
+
+    ' Mails both employees' April pay slips from the given address, after edit has seen each row of the mail grid.
+    Private Function MailPaySlips(ByVal from As String, ByVal edit As Action(Of DataGridViewRow)) As List(Of String)
         Company()
         Messages.Clear()
         Dim before = Directory.GetFiles(MailFolder)
@@ -109,26 +135,19 @@ Public Class ReportTests
         WhenOpen("grid_pay_slip_comb", Sub(f) CType(f, Global.EPF.grid_pay_slip_comb).Button2.PerformClick())
         WhenOpen("email_send", Sub(f)
                                    Dim m = CType(f, Global.EPF.email_send)
-                                   m.txt_from.Text = "payroll@example.com"
+                                   m.txt_from.Text = from
                                    m.txt_pass.Text = "secret"
                                    For Each r As DataGridViewRow In m.dtg_cash.Rows
                                        r.Cells(1).Value = 1
+                                       edit(r)
                                    Next
                                    CType(m.Controls.Find("btn_send", True)(0), Button).PerformClick()
                                End Sub)
         Forms.Employee_Report.Button3.PerformClick()
         Pump()
         Forms.Employee_Report.Close()
-        Assert.Equal("", String.Join("|", Messages))
-        Dim mails = Directory.GetFiles(MailFolder).Except(before).Select(Function(p) File.ReadAllText(p)).ToList()
-        Assert.Equal(2, mails.Count)
-        Dim asha = mails.Single(Function(m) m.Contains("To: asha@epflocal.com"))
-        Dim slip = Text.RegularExpressions.Regex.Match(asha, "attachment; filename=\S+\.pdf\r\n\r\n([\s\S]+?)\r\n\r\n").Groups(1).Value
-        Dim pdf = Text.Encoding.UTF8.GetString(Convert.FromBase64String(slip))
-        Assert.Contains("Asha Rao", pdf)
-        Assert.DoesNotContain("Binu Das", pdf)
-        Assert.Equal(2L, Scalar("select count(*) from email_log where from1 = 'payroll@example.com'"))
-    End Sub
+        Return Directory.GetFiles(MailFolder).Except(before).Select(Function(p) File.ReadAllText(p)).ToList()
+    End Function
 
     ' Where the run's mail server (stubs/MailServer, started by tests/run.sh) keeps what it receives.
     Private Const MailFolder As String = "/tmp/epf-mail"

@@ -157,6 +157,7 @@ Public Class email_send
 
         progressForm = ProgressWaitForm.ShowProgress(Me)
         Dim Current As Double = 0
+        Dim not_sent As New List(Of Integer)
 
         Dim Slice As Double = 100 / Val(extra_month)
 
@@ -173,9 +174,8 @@ Public Class email_send
                     Exit Sub
                 End If
 
-                ' The result is not checked, so the loop below logs every selected row even when
-                ' this send showed an error.
-                send_mail(i)
+                ' A row whose send showed an error is not logged by the loop below.
+                If Not send_mail(i) Then not_sent.Add(i)
                 Current += Slice
                 If Current > 100 Then
                     Current = 100
@@ -192,6 +192,7 @@ Public Class email_send
                 cmd.Parameters.AddWithValue("@email", dtg_cash.Rows(i).Cells(4).Value)
                 cmd.Parameters.AddWithValue("@emp_id", dtg_cash.Rows(i).Cells(0).Value)
                 cmd.ExecuteNonQuery()
+                If not_sent.Contains(i) Then Continue For
                 cmd = New MySqlCommand("insert into email_log(emp_id, cc, mon, date1, subject, body, from1) values(@emp_id, @cc, @mon, @date1, @subject, @body, @from1)", conn)
                 cmd.Parameters.AddWithValue("@emp_id", dtg_cash.Rows(i).Cells(0).Value)
                 cmd.Parameters.AddWithValue("@cc", txt_cc.Text)
@@ -307,7 +308,7 @@ Public Class email_send
                 passer.IsBodyHtml = True
 
                 passer.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
-                passer.ReplyTo = New MailAddress(t)
+                passer.ReplyTo = New MailAddress(txt_from.Text)
                 Smtp_Server.Send(passer)
 
                 Return True
@@ -347,6 +348,7 @@ Public Class email_send
         ' path is the Temp environment folder. The name has the form dd-MM-yyyy_hh-mm-ss.pdf.
         Dim File_path As String = path & "\" & Format(Now, "dd-MM-yyyy_HH-mm-ss") & ".pdf"
         rpt.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.PortableDocFormat, File_path)
+        rpt.Close()
         Return File_path
     End Function
     Private Sub email_send_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -40,6 +40,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
                                  CrystalDecisions.ReportSource.ReportText.Render(Me)
             System.IO.File.WriteAllText(fileName, text)
         End Sub
+
+        ''' <summary>Lets go of the report's data.</summary>
+        Public Sub Close()
+            Tables.Clear()
+        End Sub
     End Class
 
     ''' <summary>The base of the program's report classes; each one names its report by its class name.</summary>
