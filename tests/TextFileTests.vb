@@ -63,7 +63,14 @@ Public Class TextFileTests
         Pump()
         Assert.Equal("https://employerclaims.epfoservices.in/", f.WebBrowser1.LocationURL)
         Assert.Equal("kycuser2", Scalar("select name from login where type='KYC'"))
+        ' The portal password is saved encrypted, and the next opening shows it as it was typed.
+        Assert.NotEqual("kycpass", Scalar("select pass from login where type='KYC'"))
         f.Close()
+        Pump()
+        main.UploadKYCToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("kycpass", Forms.Upload_kyc.TextBox2.Text)
+        Forms.Upload_kyc.Close()
         Pump()
     End Sub
 

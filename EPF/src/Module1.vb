@@ -763,6 +763,14 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
 
         End Try
     End Function
+    ''' <summary>
+    ''' The portal password of a saved login, which is kept encrypted. One saved before that is
+    ''' read as it was stored.
+    ''' </summary>
+    Public Function saved_pass(ByVal pass As String) As String
+        saved_pass = Decrypt(pass)
+        If saved_pass = "cannotencript" Then saved_pass = pass
+    End Function
     Public Function Encrypt(ByVal stringToEncrypt As String) As String
 
         Try

@@ -35,7 +35,7 @@ Public Class Upload_claim_approve
         reader = cmd.ExecuteReader
         If reader.Read = True Then
             TextBox1.Text = reader("name")
-            TextBox2.Text = reader("pass")
+            TextBox2.Text = saved_pass(reader("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()
@@ -98,7 +98,7 @@ Public Class Upload_claim_approve
 
                 cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
                 cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-                cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+                cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
                 cmd.Parameters.AddWithValue("@type", "PF")
                 cmd.ExecuteNonQuery()
 
@@ -125,7 +125,7 @@ Public Class Upload_claim_approve
         reader = cmd.ExecuteReader
         If reader.Read = True Then
             TextBox1.Text = reader("name")
-            TextBox2.Text = reader("pass")
+            TextBox2.Text = saved_pass(reader("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()

@@ -41,7 +41,7 @@ Public Class Upload_ecr
             reader = cmd.ExecuteReader
             If reader.Read = True Then
                 TextBox1.Text = reader("name")
-                TextBox2.Text = reader("pass")
+                TextBox2.Text = saved_pass(reader("pass"))
                 CheckBox1.Checked = True
             End If
             reader.Close()
@@ -115,7 +115,7 @@ Public Class Upload_ecr
                     cmd.ExecuteNonQuery()
                     cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
                     cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-                    cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+                    cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
                     cmd.Parameters.AddWithValue("@type", "PF")
                     cmd.ExecuteNonQuery()
                 Else
@@ -153,7 +153,7 @@ Public Class Upload_ecr
         reader = cmd.ExecuteReader
         If reader.Read = True Then
             TextBox1.Text = reader("name")
-            TextBox2.Text = reader("pass")
+            TextBox2.Text = saved_pass(reader("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()

@@ -53,7 +53,7 @@ Partial Public Class Upload_ecr_n
         reader = cmd.ExecuteReader
         If reader.Read Then
             TextBox1.Text = reader.Item("name")
-            TextBox2.Text = reader.Item("pass")
+            TextBox2.Text = saved_pass(reader.Item("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()
@@ -119,7 +119,7 @@ Partial Public Class Upload_ecr_n
                     cmd.ExecuteNonQuery()
                     cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
                     cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-                    cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+                    cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
                     cmd.Parameters.AddWithValue("@type", "PF")
                     cmd.ExecuteNonQuery()
                 Else
@@ -229,7 +229,7 @@ Partial Public Class Upload_ecr_n
         reader = cmd.ExecuteReader
         If reader.Read Then
             TextBox1.Text = reader.Item("name")
-            TextBox2.Text = reader.Item("pass")
+            TextBox2.Text = saved_pass(reader.Item("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()

@@ -73,7 +73,7 @@ Public Class Upload_epf_e_pay
             cmd.ExecuteNonQuery()
             cmd = New MySql.Data.MySqlClient.MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-            cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
             cmd.Parameters.AddWithValue("@type", "EPF")
             cmd.ExecuteNonQuery()
         Else

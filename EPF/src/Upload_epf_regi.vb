@@ -142,7 +142,7 @@ Public Class Upload_epf_regi
             cmd.ExecuteNonQuery()
             cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-            cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
             cmd.Parameters.AddWithValue("@type", "ESIC")
             cmd.ExecuteNonQuery()
 

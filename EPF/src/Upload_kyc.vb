@@ -34,7 +34,7 @@ Partial Public Class Upload_kyc
                 reader = cmd.ExecuteReader
                 If reader.Read Then
                     TextBox1.Text = reader.Item("name")
-                    TextBox2.Text = reader.Item("pass")
+                    TextBox2.Text = saved_pass(reader.Item("pass"))
                     CheckBox1.Checked = True
                 End If
                 reader.Close()
@@ -56,7 +56,7 @@ Partial Public Class Upload_kyc
                 reader = cmd.ExecuteReader
                 If reader.Read Then
                     TextBox1.Text = reader.Item("name")
-                    TextBox2.Text = reader.Item("pass")
+                    TextBox2.Text = saved_pass(reader.Item("pass"))
                     CheckBox1.Checked = True
                 End If
                 reader.Close()
@@ -144,7 +144,7 @@ Partial Public Class Upload_kyc
 
                     cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
                     cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-                    cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+                    cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
                     cmd.Parameters.AddWithValue("@type", "KYC")
                     cmd.ExecuteNonQuery()
                 Else
@@ -171,7 +171,7 @@ Partial Public Class Upload_kyc
 
                     cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
                     cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-                    cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+                    cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
                     cmd.Parameters.AddWithValue("@type", "KYC")
                     cmd.ExecuteNonQuery()
                 Else
@@ -219,7 +219,7 @@ Partial Public Class Upload_kyc
         reader = cmd.ExecuteReader
         If reader.Read Then
             TextBox1.Text = reader.Item("name")
-            TextBox2.Text = reader.Item("pass")
+            TextBox2.Text = saved_pass(reader.Item("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()

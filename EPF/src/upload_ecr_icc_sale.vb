@@ -47,7 +47,7 @@ Public Class Upload_ecr_icc_sale
         reader = cmd.ExecuteReader()
         If reader.Read Then
             TextBox1.Text = reader("name")
-            TextBox2.Text = reader("pass")
+            TextBox2.Text = saved_pass(reader("pass"))
             CheckBox1.Checked = True
         End If
         reader.Close()
@@ -142,7 +142,7 @@ Public Class Upload_ecr_icc_sale
             cmd.ExecuteNonQuery()
             cmd = New MySqlCommand("insert into login (name,pass,type) values (@name,@pass,@type)", conn)
             cmd.Parameters.AddWithValue("@name", Trim(TextBox1.Text))
-            cmd.Parameters.AddWithValue("@pass", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@pass", Encrypt(Trim(TextBox2.Text)))
             cmd.Parameters.AddWithValue("@type", "ESIC")
             cmd.ExecuteNonQuery()
         Else
