@@ -102,7 +102,8 @@ Public Class Upload_ecr_icc_sale
         If WebBrowser1.Url.AbsoluteUri = "http://www.esic.in/ESICInsurance1/Employee/EmployeeCounterFoilRegistration.aspx?emprMasterPk=5vmQrXZYNNo=&emprTmpPK=5vmQrXZYNNo=&subUnitCode=&subunitMasterPk=5vmQrXZYNNo=&Flag=5vmQrXZYNNo=&emprCode=EMPLOYER_CODE_PLACEHOLDER&isdisable=yes" Then
             ds = New DataSet
             ds.Clear()
-            cmd = New MySqlCommand("Select *,substring(address,1,50) as address1,substring(address,51,100) as address2,substring(address,101,150) as address3,if(documenttype='A',documentnumber,'') as adhar from employee_detail where id=23", conn)
+            cmd = New MySqlCommand("Select *,substring(address,1,50) as address1,substring(address,51,100) as address2,substring(address,101,150) as address3,if(documenttype='A',documentnumber,'') as adhar from employee_detail where id=@id", conn)
+            cmd.Parameters.AddWithValue("@id", E_ID)
             adp.SelectCommand = cmd
             adp.Fill(ds)
             If ds.Tables(0).Rows.Count > 0 Then
