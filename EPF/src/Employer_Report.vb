@@ -107,7 +107,7 @@ Public Class Employer_Report
             mon = dt_mon.Date
         End If
 
-        Dim t8 As Object = CreateObject("Excel.Application")
+        Dim t8 As Object = create_excel()
         If t8 Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub

@@ -788,7 +788,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
     End Function
     Public Sub datagrid_to_excel_mod(ByVal s, ByVal filename)
 
-        Dim ex As Object = CreateObject("Excel.Application")
+        Dim ex As Object = create_excel()
         If ex Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub
@@ -1257,7 +1257,7 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             Dim d As String = dt.Date
         End If
 
-        Dim ex As Object = CreateObject("Excel.Application")
+        Dim ex As Object = create_excel()
         If ex Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub
@@ -1422,6 +1422,16 @@ Public Function esi_EmployerSharePercent(ByVal date1) As Double
             End If
         Next
     End Sub
+    ''' <summary>
+    ''' Starts Excel, or gives Nothing where it isn't installed, as CreateObject then throws.
+    ''' </summary>
+    Public Function create_excel() As Object
+        Try
+            Return CreateObject("Excel.Application")
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
     ''' <summary>
     ''' Ends an Excel instance that the program started, without asking to save its workbooks. An
     ''' error in doing so is ignored: callers use it while cleaning up after another error.

@@ -171,7 +171,7 @@ Public Class all_desi
     End Sub
     Public Sub re_excel()
         Dim obj
-        obj = CreateObject("Excel.Application")
+        obj = create_excel()
 
         If obj Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)

@@ -90,7 +90,7 @@ Public Class import_Active_Member
     Sub import_from_excel_employee_record()
         Dim appXL As Object
 
-        appXL = CreateObject("Excel.Application")
+        appXL = create_excel()
 
         If appXL Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
@@ -341,7 +341,7 @@ Public Class import_Active_Member
         Dim appXL As Object
         Dim folder As String
 
-        appXL = CreateObject("Excel.Application")
+        appXL = create_excel()
 
 
         If appXL Is Nothing Then

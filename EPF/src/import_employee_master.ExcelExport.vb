@@ -20,7 +20,7 @@ Partial Public Class import_employee_master
         Dim str_file, o As String
         Dim amt, noofemp1, value, prec As Double
         Dim style1 As Excel.Style
-        xlsApp = CreateObject("Excel.Application")
+        xlsApp = create_excel()
         Dim i, k As Integer
         If xlsApp Is Nothing Then
             pb.Close()

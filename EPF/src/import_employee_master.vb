@@ -10,7 +10,7 @@ Partial Public Class import_employee_master
     Sub import_from_excel_employee_record()
         ' Excel is driven through a late-bound Object, so member names on it are resolved only at
         ' run time.
-        Dim x = CreateObject("Excel.Application")
+        Dim x = create_excel()
         If x Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
         Else

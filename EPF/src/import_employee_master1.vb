@@ -90,7 +90,7 @@ Public Class import_employee_master1
         Dim my_app As Object
         Dim my_workbook As Microsoft.Office.Interop.Excel.Workbook
 
-        excel_app = CreateObject("Excel.Application")
+        excel_app = create_excel()
         If excel_app Is Nothing Then
             MsgBox("It appears that Excel is not installed on this " & _
                   "machine. This operation requires MS Excel to be " & _
@@ -686,7 +686,7 @@ Public Class import_employee_master1
         Dim my_workbook As Microsoft.Office.Interop.Excel.Workbook
 
 
-        excel_app = CreateObject("Excel.Application")
+        excel_app = create_excel()
         If excel_app Is Nothing Then
             pg.Close()
             MsgBox("It appears that Excel is not installed on this " & _

@@ -10,7 +10,7 @@ Partial Public Class import_employee_master_text
         Dim t As ProgressWaitForm = ProgressWaitForm.ShowProgress(Me)
         Dim xlApp
         Dim xlBook As Microsoft.Office.Interop.Excel.Workbook
-        xlApp = CreateObject("Excel.Application")
+        xlApp = create_excel()
         If xlApp Is Nothing Then
             t.Close()
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)

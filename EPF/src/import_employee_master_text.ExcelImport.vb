@@ -16,7 +16,7 @@ Partial Public Class import_employee_master_text
     ''' bank_ifs_code, 45 pincode, 46 documenttype, and 47 onward allowances.
     ''' </summary>
     Public Sub import_from_excel_employee_record()
-        Dim xlapp As Object = CreateObject("Excel.Application")
+        Dim xlapp As Object = create_excel()
         If xlapp Is Nothing Then
             MsgBox("It appears that Excel is not installed on this machine. This operation requires MS Excel to be installed on this machine.", MsgBoxStyle.Critical)
             Exit Sub
