@@ -64,6 +64,21 @@ Public Class SalaryTests
         Return CInt(Scalar("select d.amt from sal_gen_dtg d join allowance_master m on m.id=d.a_id where d.mon=5 and d.emp_id='" & emp & "' and m.name='" & head & "'"))
     End Function
 
+    ' Works the salary screen with one system_setup switch set to Yes, and sets it back to No after.
+    Private Sub WithSwitchOn(ByVal main As Global.EPF.MDIParent1, ByVal switch As String, ByVal work As Action(Of Global.EPF.Salary_generation))
+        Scalar("update system_setup set " & switch & "='Yes'")
+        Global.EPF.Module1.system_set()
+        Dim f = OpenSalary(main)
+        Try
+            work(f)
+        Finally
+            f.Close()
+            Scalar("update system_setup set " & switch & "='No'")
+            Global.EPF.Module1.system_set()
+            Pump()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SalaryGeneration_ForAMonth_StoresTheFiguresOfTheRules()
         Messages.Clear()
@@ -122,26 +137,18 @@ Public Class SalaryTests
                "(30, 'HRA', 'Allowance', 'Monthly', 'User', 'No', 'No', 'HRA', 'Additon/Subtraction'), (31, 'HRA Exempt', 'Deduction', 'Monthly', 'User', 'No', 'No', 'HRA', 'Additon/Subtraction')")
         Scalar("insert into employee_detail (emp_id, emp_code, emp_name, basic_pay, esi_status, epf_status, dob) values ('1', 'H1', 'Hema', 20000, 'No', 'No', '1990-01-01')")
         Scalar("insert into allowance_fix (emp_id, a_id, amt) values ('1', 30, 9000), ('1', 31, 10000)")
-        Scalar("update system_setup set auto_hra='Yes'")
-        Global.EPF.Module1.system_set()
-        Dim f = OpenSalary(main)
-        Try
-            Generate(f, "Hema", 27)
-            ' The least of HRA 9000, 40% of basic 8000, and rent 10000 less 10% of basic 8000.
-            Assert.Equal(8000, Dtg("1", "HRA Exempt"))
-            ' Overtime hours work the month out again without reloading the fixed amounts.
-            f.btn_edit.PerformClick()
-            f.txt_ot_hour.Text = "1"
-            f.txt_ot_hour.Text = "0"
-            f.btn_save.PerformClick()
-            Pump(2)
-            Assert.Equal(8000, Dtg("1", "HRA Exempt"))
-        Finally
-            f.Close()
-            Scalar("update system_setup set auto_hra='No'")
-            Global.EPF.Module1.system_set()
-            Pump()
-        End Try
+        WithSwitchOn(main, "auto_hra", Sub(f)
+                                           Generate(f, "Hema", 27)
+                                           ' The least of HRA 9000, 40% of basic 8000, and rent 10000 less 10% of basic 8000.
+                                           Assert.Equal(8000, Dtg("1", "HRA Exempt"))
+                                           ' Overtime hours work the month out again without reloading the fixed amounts.
+                                           f.btn_edit.PerformClick()
+                                           f.txt_ot_hour.Text = "1"
+                                           f.txt_ot_hour.Text = "0"
+                                           f.btn_save.PerformClick()
+                                           Pump(2)
+                                           Assert.Equal(8000, Dtg("1", "HRA Exempt"))
+                                       End Sub)
     End Sub
 
     ' Without a PAN, a yearly income over 10 lakh is taxed at 30% of the whole.
@@ -150,19 +157,11 @@ Public Class SalaryTests
         Dim main = EpfApp.Main()
         EpfApp.NewCompany("Tds Works")
         Scalar("insert into employee_detail (emp_id, emp_code, emp_name, basic_pay, esi_status, epf_status, dob) values ('1', 'T1', 'Tara', 100000, 'No', 'No', '1990-01-01')")
-        Scalar("update system_setup set tds='Yes'")
-        Global.EPF.Module1.system_set()
-        Dim f = OpenSalary(main)
-        Try
-            Generate(f, "Tara", 27)
-            ' 100000 a month is 1200000 a year: 30% is 360000, 30000 a month.
-            Assert.Equal(30000, CInt(Scalar("select tax from tds_cal where mon=5 and emp_id='1'")))
-        Finally
-            f.Close()
-            Scalar("update system_setup set tds='No'")
-            Global.EPF.Module1.system_set()
-            Pump()
-        End Try
+        WithSwitchOn(main, "tds", Sub(f)
+                                      Generate(f, "Tara", 27)
+                                      ' 100000 a month is 1200000 a year: 30% is 360000, 30000 a month.
+                                      Assert.Equal(30000, CInt(Scalar("select tax from tds_cal where mon=5 and emp_id='1'")))
+                                  End Sub)
     End Sub
 
     <Fact>
